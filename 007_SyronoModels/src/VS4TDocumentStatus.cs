@@ -1,0 +1,29 @@
+using System;
+using System.Collections.Generic;
+
+namespace Syrono.Models
+{
+    public partial class VS4TDocumentStatus
+    {
+        /// <summary>
+        /// Starts the quotation collection empty so a new status record never exposes null.
+        /// </summary>
+        public VS4TDocumentStatus()
+        {
+            this.VS4TQuotation = new HashSet<VS4TQuotation>();
+        }
+
+        public string TDStCode { get; set; }
+        public string TDStName { get; set; }
+        public string TDStName2 { get; set; }
+        public string TDStDocCode { get; set; }
+        /// <summary>
+        /// Nullable sort key; code ordering by it must decide where null values go.
+        /// </summary>
+        public Nullable<short> TDStSort { get; set; }
+        public Nullable<short> TDStFlag1 { get; set; }
+        public Nullable<short> TDStFlag2 { get; set; }
+        public Nullable<System.DateTime> TDStFlag3 { get; set; }
+        public virtual ICollection<VS4TQuotation> VS4TQuotation { get; set; }
+    }
+}

@@ -1,0 +1,81 @@
+using System;
+
+namespace Syrono.RDL
+{
+    public class Formating
+    {
+        public static string ThaiBahtText(decimal amount)
+        {
+            var BahtText = "";
+            var strAmount = "";
+            var strCh = "";
+
+            // Rounds to two decimals, so Stang always has two digits. A value under one baht has
+            // no leading digits, which leaves Baht empty.
+            strAmount = amount.ToString("####.00");
+
+            var strNumber = new string[] { "ศูนย์", "หนึ่ง", "สอง", "สาม", "สี่", "ห้า", "หก", "เจ็ด", "แปด", "เก้า", "สิบ" };
+            var strPosition = new string[] { "", "สิบ", "ร้อย", "พัน", "หมื่น", "แสน", "ล้าน" };
+            // Baht, Stang
+
+            var strAmt = strAmount.Split(new char[] { '.' });
+            var Baht = strAmt[0];
+            var Stang = strAmt[1];
+            // Zero is handled here because the digit loops skip every "0" and would otherwise
+            // produce no number words.
+            if (Convert.ToDouble(strAmount) == 0)
+                BahtText = "ศูนย์บาทถ้วน";
+            else
+            {
+                // BAHT
+                for (int i = 0; i < Baht.Length; i++)
+                {
+                    strCh = Baht.Substring(i, 1);
+                    if (strCh != "0")
+                    {
+                        // A final 1 after other digits is read as "เอ็ด", so 21 gives ยี่สิบเอ็ด.
+                        if (i == Baht.Length - 1 && strCh == "1" && Baht.Length > 1)
+                            BahtText += "เอ็ด";
+                        else if (i == Baht.Length - 2 && strCh == "2")
+                            BahtText += "ยี่";
+                        else if (i == Baht.Length - 2 && strCh == "1")
+                            BahtText = BahtText ?? (BahtText = "");
+                        else
+                            BahtText += strNumber[Convert.ToInt32(strCh)];
+                        // The place word comes from the digit's distance from the right: 125 reads
+                        // หนึ่งร้อยยี่สิบห้า. Eight or more baht digits run past strPosition and
+                        // throw.
+                        BahtText += strPosition[Baht.Length - i - 1];
+                    }
+                }
+                BahtText += "บาท";
+                // STANG
+                if (Stang == "00")
+                    BahtText += "ถ้วน";
+                else
+                {
+                    for (int j = 0; j < Stang.Length; j++)
+                    {
+                        strCh = Stang.Substring(j, 1);
+                        if (strCh != "0")
+                        {
+                            // "เอ็ด" is used only when the tens digit is non-zero, so 0.01 is
+                            // หนึ่งสตางค์ and 0.21 is ยี่สิบเอ็ดสตางค์.
+                            if (j == Stang.Length - 1 && strCh == "1" && Stang[0] != '0')
+                                BahtText += "เอ็ด";
+                            else if (j == Stang.Length - 2 && strCh == "2")
+                                BahtText += "ยี่";
+                            else if (j == Stang.Length - 2 && strCh == "1")
+                                BahtText = BahtText ?? (BahtText = "");
+                            else
+                                BahtText += strNumber[Convert.ToInt32(strCh)];
+                            BahtText += strPosition[Stang.Length - j - 1];
+                        }
+                    }
+                    BahtText += "สตางค์";
+                }
+            }
+            return BahtText;
+        }
+    }
+}

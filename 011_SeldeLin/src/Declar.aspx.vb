@@ -1,0 +1,3 @@
+Public Class Declar
+
+End Class

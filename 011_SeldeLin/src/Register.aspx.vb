@@ -1,0 +1,23 @@
+Imports System.Web
+Imports System.Web.UI
+Imports System.Web.UI.WebControls
+Imports System.Web.Security
+
+Public Partial Class Register
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        RegisterUser.ContinueDestinationPageUrl = Request.QueryString("ReturnUrl")
+    End Sub
+
+    Protected Sub RegisterUser_CreatedUser(ByVal sender As Object, ByVal e As EventArgs) Handles RegisterUser.CreatedUser
+        FormsAuthentication.SetAuthCookie(RegisterUser.UserName, False) ' createPersistentCookie
+
+        Dim continueUrl As String = RegisterUser.ContinueDestinationPageUrl
+        If String.IsNullOrEmpty(continueUrl) Then
+            continueUrl = "~/"
+        End If
+        Response.Redirect(continueUrl)
+    End Sub
+
+End Class

@@ -14,6 +14,7 @@ Public Class StandardObject
         VS4YYYY_MM_DD = 11
         VS4MMMD_YYYY = 12
         VS4MMMYYYY = 13
+        DDMMYYYY = VS4DMYYYY
     End Enum
     Public Function ArrayString(ByVal i1 As String, Optional ByVal i2 As String = "", Optional ByVal i3 As String = "", Optional ByVal i4 As String = "", Optional ByVal i5 As String = "", Optional ByVal i6 As String = "", Optional ByVal i7 As String = "", Optional ByVal i8 As String = "", Optional ByVal i9 As String = "", Optional ByVal i10 As String = "", Optional ByVal i11 As String = "", Optional ByVal i12 As String = "", Optional ByVal i13 As String = "", Optional ByVal i14 As String = "", Optional ByVal i15 As String = "", Optional ByVal i16 As String = "", Optional ByVal i17 As String = "", Optional ByVal i18 As String = "", Optional ByVal i19 As String = "", Optional ByVal i20 As String = "", Optional ByVal i21 As String = "", Optional ByVal i22 As String = "", Optional ByVal i23 As String = "", Optional ByVal i24 As String = "", Optional ByVal i25 As String = "", Optional ByVal i26 As String = "", Optional ByVal i27 As String = "", Optional ByVal i28 As String = "", Optional ByVal i29 As String = "", Optional ByVal i30 As String = "") As String()
         'ถ้าจะขยายเพื่อรับค่า Param เพิ่มขึ้นเพื่อรับ parameter แบบไม่จำกัดจำนวน ให้เพิ่มค่า Normal Text ต่อท้าย ; ไปปกติ
@@ -336,6 +337,14 @@ Public Class StandardObject
                     Return Day(InDate) & "/" & Month(InDate) & "/" & Right("0000" & Year2000(InDate), iYear)
                 End If
         End Select
+    End Function
+    Public Function FormatQueryDate(ByVal InDate As Date) As String
+        'วันที่สำหรับ SQL แบบ yyyy-M-d
+        Return Year2000(InDate) & "-" & Month(InDate) & "-" & Day(InDate)
+    End Function
+    Public Function FormatHour(ByVal InDate As Date, ByVal ShowSecond As Boolean) As String
+        If ShowSecond Then Return FormatTimeFull(InDate)
+        Return FormatTime(InDate)
     End Function
     Public Function FormatTDateEnglishFull(ByVal InDate As Date) As String
         Return FormatTDate(InDate, CTDateType.VS4MMMD_YYYY)

@@ -66,7 +66,7 @@ Public Class DatabaseEnvironment
     ''' Only begins a transaction when the connection is open and no transaction is already active.
     ''' A second call returns 0 until CommitTrans or RollbackTrans clears the flag.
     ''' </summary>
-    Public Function BeginTrans(ByVal Trans As OleDbTransaction) As Integer
+    Public Function BeginTrans(ByRef Trans As OleDbTransaction) As Integer
         If mvarConStatus = 1 And mvarTransActionStatus = 0 Then
             Trans = mvarConObj.BeginTransaction(IsolationLevel.ReadCommitted)
             mvarTransActionStatus = 1

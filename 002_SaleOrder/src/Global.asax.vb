@@ -9,6 +9,8 @@ Public Class Global_asax
 
     Sub Session_Start(ByVal sender As Object, ByVal e As EventArgs)
         ' Fires when the session is started
+        Session("ConnString") = System.Configuration.ConfigurationManager.ConnectionStrings("ConnStr").ConnectionString
+        Session("ConnString2") = Session("ConnString")
     End Sub
 
     Sub Application_BeginRequest(ByVal sender As Object, ByVal e As EventArgs)

@@ -162,30 +162,30 @@ Partial Public Class SaleOrder
             da.Fill(dt)
 
             If dt.Rows.Count > 0 Then
-                txtARCode.Text = "" & dt(0)("TSODTARNCode")
-                Session("PriceChannel") = vs4std.StrInt("" & dt(0)("TSODPriceChannel"), -1)
-                txtARName.Text = "" & dt(0)("TSODCustomerName")
-                txtAddress.Text = "" & dt(0)("TSODCusAddress")
-                txtRefNo.Text = "" & dt(0)("TSODRefNo")
-                txtContactName.Text = "" & dt(0)("TSODTEmpCode") & " - " & dt(0)("TSODSaleName")
+                txtARCode.Text = "" & dt.Rows(0)("TSODTARNCode")
+                Session("PriceChannel") = vs4std.StrInt("" & dt.Rows(0)("TSODPriceChannel"), -1)
+                txtARName.Text = "" & dt.Rows(0)("TSODCustomerName")
+                txtAddress.Text = "" & dt.Rows(0)("TSODCusAddress")
+                txtRefNo.Text = "" & dt.Rows(0)("TSODRefNo")
+                txtContactName.Text = "" & dt.Rows(0)("TSODTEmpCode") & " - " & dt.Rows(0)("TSODSaleName")
 
                 ' When there is no delivery date, the order date is shown in its place.
-                If Not IsDBNull(dt(0)("TSODDeliveryDate")) Then
-                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt(0)("TSODDeliveryDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                If Not IsDBNull(dt.Rows(0)("TSODDeliveryDate")) Then
+                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDeliveryDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
                 Else
-                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt(0)("TSODDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
                 End If
 
 
                 ' When there is no reference date, the picker keeps its current value.
-                If Not IsDBNull(dt(0)("TSODRefDate")) Then
-                    txtRefDate.SelectedDate = vs4std.FormatTDate(CType(dt(0)("TSODRefDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                If Not IsDBNull(dt.Rows(0)("TSODRefDate")) Then
+                    txtRefDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODRefDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
                 End If
-                TextBox5.Text = "" & dt(0)("TSODDiscountText")
-                TextBox8.Text = "" & dt(0)("TSODDescription")
-                txtSaleNo.Text = "" & dt(0)("TSODNo")
-                txtSaleDate.Text = vs4std.FormatTDate(CType(dt(0)("TSODDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
-                ddlVATType.SelectedIndex = vs4std.StrInt("" & dt(0)("TSODVATType"), -1) 'V.1.0.1 
+                TextBox5.Text = "" & dt.Rows(0)("TSODDiscountText")
+                TextBox8.Text = "" & dt.Rows(0)("TSODDescription")
+                txtSaleNo.Text = "" & dt.Rows(0)("TSODNo")
+                txtSaleDate.Text = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                ddlVATType.SelectedIndex = vs4std.StrInt("" & dt.Rows(0)("TSODVATType"), -1) 'V.1.0.1 
 
                 ' BindDataSO filters on txtSaleNo.Text, so it must run after that box is filled
                 ' from the header row.

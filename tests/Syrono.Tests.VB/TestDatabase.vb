@@ -1,11 +1,11 @@
 Imports System.Data.OleDb
 
 ''' <summary>
-''' The test database on the SQL Server stand-in that run-tests.sh starts. Each test adds the rows
+''' The database of the programs on the SQL Server stand-in, which run-tests.sh starts afresh. Each test adds the rows
 ''' it needs, under codes of its own.
 ''' </summary>
 Public Module TestDatabase
-    Public ReadOnly ConnectionString As String = "Provider=SQLOLEDB;Data Source=127.0.0.1,1433;Initial Catalog=ERPTest;User ID=sa;Password=sa"
+    Public ReadOnly ConnectionString As String = "Provider=SQLOLEDB;Data Source=127.0.0.1,1433;Initial Catalog=ERP;User ID=sa;Password=sa"
 
     Public Sub Execute(ByVal SQL As String, ParamArray Values() As Object)
         Using Con As New OleDbConnection(ConnectionString)

@@ -3314,52 +3314,9 @@ GO
 -- VS4VPointTrans
 -- Point transaction lines with their header and the customer's name (010 ERPEntities).
 CREATE VIEW VS4VPointTrans AS
-SELECT
-    VS4TPointTrans.TPTrNo,
-    VS4TPointTrans.TPTrTPBkCode,
-    VS4TPointTrans.TPTrDate,
-    VS4TPointTrans.TPTrType,
-    VS4TPointTrans.TPTrTARNCode,
-    VS4TPointTrans.TPTrTPntCode,
-    VS4TPointTrans.TPTrToTARNCode,
-    VS4TPointTrans.TPTrRefNo,
-    VS4TPointTrans.TPTrRefDate,
-    VS4TPointTrans.TPTrDescription,
-    VS4TPointTrans.TPTrTotalPoint,
-    VS4TPointTrans.TPTrTBraCode,
-    VS4TPointTrans.TPTrCreateCode,
-    VS4TPointTrans.TPTrCreateBy,
-    VS4TPointTrans.TPTrCreateDate,
-    VS4TPointTrans.TPTrEditCode,
-    VS4TPointTrans.TPTrEditBy,
-    VS4TPointTrans.TPTrEditDate,
-    VS4TPointTrans.TPTrApproveStatus,
-    VS4TPointTrans.TPTrApproveBy,
-    VS4TPointTrans.TPTrApproveDate,
-    VS4TPointTrans.TPTrCancelStatus,
-    VS4TPointTrans.TPTrCancelBy,
-    VS4TPointTrans.TPTrCancelDate,
-    VS4TPointTrans.TPTrCancelNote,
-    VS4TPointTrans.TPTrFlag1,
-    VS4TPointTrans.TPTrFlag2,
-    VS4TPointTrans.TPTrFlag3,
-    VS4TPointTransMB.TPTMTPTrNo,
-    VS4TPointTransMB.TPTMLn,
-    VS4TPointTransMB.TPTMTPOSCode,
-    VS4TPointTransMB.TPTMDescription,
-    VS4TPointTransMB.TPTMAmount,
-    VS4TPointTransMB.TPTMPoint,
-    VS4TPointTransMB.TPTMExpireDate,
-    VS4TPointTransMB.TPTMRefNo,
-    VS4TPointTransMB.TPTMRefLn,
-    VS4TPointTransMB.TPTMFlag1,
-    VS4TPointTransMB.TPTMFlag2,
-    VS4TPointTransMB.TPTMFlag3,
-    VS4TAR.TARNName,
-    VS4TAR.TARNName2
-FROM VS4TPointTrans
-INNER JOIN VS4TPointTransMB ON VS4TPointTransMB.TPTMTPTrNo = VS4TPointTrans.TPTrNo
-LEFT JOIN VS4TAR ON VS4TAR.TARNCode = VS4TPointTrans.TPTrTARNCode
+SELECT VS4VPointTransH.*, VS4TPointTransMB.*
+FROM VS4VPointTransH
+INNER JOIN VS4TPointTransMB ON VS4TPointTransMB.TPTMTPTrNo = VS4VPointTransH.TPTrNo
 GO
 
 -- ---------------------------------------------------------------------------------------------

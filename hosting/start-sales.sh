@@ -4,7 +4,7 @@
 # Stop it with: hosting/start-sales.sh stop
 set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
-export SALES_RUN=/tmp/syrono-sales SALES_PORT=${SALES_PORT:-8080}
+export SALES_RUN=${SALES_RUN:-/tmp/syrono-sales} SALES_PORT=${SALES_PORT:-8080}
 export SALES_ROOT="$SALES_RUN/site"
 conf="$root/hosting/sales-apache.conf"
 if [ "${1:-}" = stop ]; then

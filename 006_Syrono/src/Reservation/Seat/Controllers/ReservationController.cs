@@ -109,7 +109,7 @@ namespace Syrono.Reservation.Seat.Controllers
 
             VS4TSaleOrderDataContext Db = new VS4TSaleOrderDataContext();
             var result = from c in Db.VS4TSOMBs
-                         where c.TSOBUseDate.Equals(VS4Std.CTDATE(Seat.mDate)) && c.TSOBStatus.Equals(0) && c.TSOBTPOSCode.Equals(Seat.mPdt) && Arr1.Contains(c.TSOBCustom1)
+                         where c.TSOBUseDate.Equals(VS4Std.CTDATE(Seat.mDate)) && c.TSOBStatus.Equals(0) && c.TSOBTUntCode.Equals(Seat.mPdt) && Arr1.Contains(c.TSOBCustom1)
                          select new
                          {
                              c.TSOBCustom1

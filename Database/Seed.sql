@@ -52,6 +52,10 @@ GO
 INSERT INTO VS4TSOBook (TSBKCode, TSBKName, TSBKName2, TSBKDocCode)
 VALUES ('DM', 'Sale Order', 'Sale Order', 'SO')
 GO
+-- Book SD: the booking pages' book (SONew.aspx.vb DefaultBook).
+INSERT INTO VS4TSOBook (TSBKCode, TSBKName, TSBKName2, TSBKDocCode)
+VALUES ('SD', 'Booking', 'Booking', 'SD')
+GO
 
 -- ---------------------------------------------------------------------------------------------
 -- System values read by name (Database2Object.GetSystemValue3 -> VS4TSystem.TSysValue by TSysName):

@@ -8,7 +8,7 @@
     <ul>
         <li><asp:LinkButton ID="btnQuotation" runat="server" Text="Quotation" /></li>
         <li><asp:LinkButton ID="btnSOMain" runat="server" Text="Sale Order" /></li>
-        <li><asp:LinkButton ID="btnSOBooking" runat="server" Text="Booking" /></li>
+        <li><asp:LinkButton ID="btnSOBooking" runat="server" Text="Booking" PostBackUrl="Machine.aspx" /></li>
         <li><asp:LinkButton ID="btnSOReport" runat="server" Text="Sale Order Report" /></li>
     </ul>
 </asp:Content>

@@ -33,6 +33,9 @@ Public Class SODetail
         tPdtCode.Text = bPdtCode
         tPdtName.Text = bPdtName
         bDataUse = Request.QueryString("TSOBUseDate").Replace("-", "/")
+        ' The buttons act on HDSoNo and split lDate: the booking and day this page was opened for.
+        HDSoNo.Value = Request.QueryString("SOMID")
+        lDate.Text = bDataUse
         If Not Page.IsPostBack Then
             loaddata()
         End If

@@ -24,16 +24,26 @@ Public Class SiteBrowser
             Form(Hidden.Groups(1).Value) = WebUtility.HtmlDecode(Hidden.Groups(2).Value)
         Next
         For i As Integer = 0 To Fields.Length - 1 Step 2
-            Dim Name As String = If(Fields(i).StartsWith("__"), Fields(i), "ctl00$MainContent$" & Fields(i))
+            Dim Name As String = If(Fields(i).StartsWith("__"), Fields(i), Prefix() & Fields(i))
             Form(Name) = Fields(i + 1)
         Next
         Dim Action As String = WebUtility.HtmlDecode(Regex.Match(Html, "<form method=""post"" action=""([^""]*)""").Groups(1).Value).TrimStart("/"c)
-        Html = Client.PostAsync(Action, New FormUrlEncodedContent(Form)).Result.Content.ReadAsStringAsync().Result
+        ' Encoded here: FormUrlEncodedContent refuses a value (a large view state) past 65519 characters.
+        Dim Body As String = String.Join("&", Form.Select(Function(f) WebUtility.UrlEncode(f.Key) & "=" & WebUtility.UrlEncode(f.Value)))
+        Html = Client.PostAsync(Action, New StringContent(Body, System.Text.Encoding.UTF8, "application/x-www-form-urlencoded")).Result.Content.ReadAsStringAsync().Result
         Return Html
     End Function
 
+    ''' <summary>Pages without the master page name their controls by ID alone.</summary>
+    Private Function Prefix() As String
+        Return If(Html.Contains("ctl00$MainContent$"), "ctl00$MainContent$", "")
+    End Function
+
+    ''' <summary>A link with a PostBackUrl posts the form to that page.</summary>
     Public Function Click(ByVal LinkID As String) As String
-        Return Post("__EVENTTARGET", "ctl00$MainContent$" & LinkID)
+        Dim Url As Match = Regex.Match(Html, "_" & LinkID & """ href=""javascript:WebForm_DoPostback\(&quot;[^&]*&quot;,&quot;&quot;,&quot;([^&]+)&quot;")
+        If Url.Success Then Html = Regex.Replace(Html, "<form method=""post"" action=""[^""]*""", "<form method=""post"" action=""" & Url.Groups(1).Value & """")
+        Return Post("__EVENTTARGET", Prefix() & LinkID)
     End Function
 
     Public Function LogIn(ByVal UserName As String, ByVal Password As String) As String
@@ -43,11 +53,11 @@ Public Class SiteBrowser
 
     ''' <summary>The text of each element whose ID ends with the given control ID, in page order.</summary>
     Public Function Texts(ByVal ControlID As String) As String()
-        Return Regex.Matches(Html, "id=""[^""]*_" & ControlID & "(_\d+)?""[^>]*>([^<]*)<").Cast(Of Match).Select(Function(m) m.Groups(2).Value).ToArray()
+        Return Regex.Matches(Html, "id=""(?:[^""]*_)?" & ControlID & "(_\d+)?""[^>]*>([^<]*)<").Cast(Of Match).Select(Function(m) m.Groups(2).Value).ToArray()
     End Function
 
     Public Function Value(ByVal ControlID As String) As String
-        Return Regex.Match(Html, "<input(?=[^>]*name=""[^""]*\$" & ControlID & """)[^>]*value=""([^""]*)""").Groups(1).Value
+        Return Regex.Match(Html, "<input(?=[^>]*name=""(?:[^""]*\$)?" & ControlID & """)[^>]*value=""([^""]*)""").Groups(1).Value
     End Function
 End Class
 

@@ -78,3 +78,14 @@ GO
 INSERT INTO VS4TCode (TCodAlias, TCodName, TCodTable, TCodPrimaryKey, TCodFormat, TCodSupportManual)
 VALUES ('WQUOTATION', 'Quotation', 'VS4TQuotation', 'TQuoNo', 'QT{YY}{MM}-####', 0)
 GO
+
+-- ---------------------------------------------------------------------------------------------
+-- A customer and two products for a first sale order (SaleOrder.aspx): the customer picker lists
+-- VS4TAR; the product picker lists VS4TPOSLastPrice rows of no customer (TPLPTARNCode ''), priced
+-- by the customer's price channel (0 reads TPLPPrice1). The customer's credit limit is all available.
+INSERT INTO VS4TAR (TARNCode, TARNName, TARNAddressBill, TARNPhone, TARNCreditDay, TARNPriceChannel, TARNCreditLimit, TARNCreditAvaiBal)
+VALUES ('CUS001', 'First Customer', '1 Main Road', '02-000-0000', 30, 0, 100000, 100000)
+GO
+INSERT INTO VS4TPOSLastPrice (TPLPTPOSCode, TPLPTARNCode, TPLPTUntCode, TPLPName, TPLPPrice1)
+VALUES ('PDT001', '', 'PCS', 'First product', 100), ('PDT002', '', 'BOX', 'Second product', 250)
+GO

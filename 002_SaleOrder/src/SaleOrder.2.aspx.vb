@@ -313,7 +313,7 @@ Partial Public Class SaleOrder
         Session("ErrorMsg") = ""
 
         If txtARName.Text = "" Then
-            Session("ChkSave") = "กรุณา ระบุรหัสลูกค้า"
+            Session("ErrorMsg") = "กรุณา ระบุรหัสลูกค้า"
         End If
 
         If Session("ErrorMsg") = "" Then
@@ -323,7 +323,7 @@ Partial Public Class SaleOrder
             For i = 0 To GridSO.Rows.Count - 1
                 lblDescription = CType(GridSO.Rows(i).FindControl("lblItemNumber"), CheckBox)
                 If lblDescription.Text = "" Then
-                    Session("ChkSave") = "กรุณาระบุ รายละเอียดให้ครบ"
+                    Session("ErrorMsg") = "กรุณาระบุ รายละเอียดให้ครบ"
                     Exit For
                 End If
             Next

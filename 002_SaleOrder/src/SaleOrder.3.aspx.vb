@@ -273,7 +273,10 @@ Partial Public Class SaleOrder
         sb.Append("</script>")
         ClientScript.RegisterStartupScript(Me.GetType(), "GridPrint", sb.ToString())
         GridSO.PagerSettings.Visible = True
-        GridSO.DataBind()
+        ' No DataBind here: GridSO has no data source on this request, so binding it emptied the order.
+    End Sub
+    ' PrintCurrentPage renders GridSO on its own, outside the page's form.
+    Public Overrides Sub VerifyRenderingInServerForm(ByVal control As Control)
     End Sub
     Protected Sub UpdateConfirm(ByVal bChoice As Byte)
         Image2.Visible = True

@@ -58,7 +58,7 @@ Public Class SalesSiteTests
 
     Private ReadOnly Site As New SiteBrowser
 
-    Private Shared Function PasswordHash(ByVal Password As String) As String
+    Friend Shared Function PasswordHash(ByVal Password As String) As String
         Dim std As New StandardObject
         Return std.CalculateMD5(std.EncryptBS(Password, "<SYSTEM_PASSWORD>"))
     End Function

@@ -4,7 +4,6 @@ using System.Linq;
 using System.Web;
 using System.Web.Http;
 using System.Web.Http.Description;
-using Syrono.Web.Library;
 using Syrono.Web.Authentication;
 using System.Data.SqlClient;
 using Syrono.Library;
@@ -17,7 +16,6 @@ namespace Syrono.Web.Controllers.SO
 {
     public partial class SOB1Controller : ApiController
     {
-        private ERPEntities db = new ERPEntities("SubscriberEntities");
 
         [HttpPost]
         [ResponseType(typeof(List<VS4TQuotation>))]

@@ -15,9 +15,8 @@ using Syrono.Web.Models;
 
 namespace Syrono.Web.Controllers.SO
 {
-    public class SOB1Controller : ApiController
+    public partial class SOB1Controller : ApiController
     {
-        private ERPEntities db;
 
         [HttpPost]
         [ResponseType(typeof(string))]

@@ -16,7 +16,6 @@ namespace Syrono.Web.Controllers.SO
     public partial class SOB5Controller : ApiController
     {
 
-        private ERPEntities db;
 
         /// <summary>
         /// ApproveStatus

@@ -19,9 +19,8 @@ using Syrono.Library;
 
 namespace Syrono.Web.Controllers.SO
 {
-    public class SOB5Controller : ApiController
+    public partial class SOB5Controller : ApiController
     {
-        private ERPEntities db = new ERPEntities();
 
         [HttpPost]
         [ResponseType(typeof(string))]

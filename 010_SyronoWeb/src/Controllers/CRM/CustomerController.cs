@@ -78,6 +78,7 @@ namespace Syrono.Web.Controllers.CRM
             dynamic atDate = Convert.ToDateTime(data.atDate);
             
             DatabaseEnvironment env = new DatabaseEnvironment();
+            env.ConnectionString = conStr;
 
             dynamic result = vs4dbl2.GetCustomerPoint2(env, customerId, atDate, atDate); 
 

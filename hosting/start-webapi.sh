@@ -16,7 +16,7 @@ dotnet build "$root/010_SyronoWeb/src/SyronoWeb.csproj" -v q -nologo
 # Apache's workers run as www-data: they serve a copy of the site (010_SyronoWeb/src: Global.asax,
 # Web.config, bin) that they can read, and write its log under App_Data.
 mkdir -p "$WEBAPI_RUN" && rm -rf "$WEBAPI_ROOT" && cp -r "$root/010_SyronoWeb/src" "$WEBAPI_ROOT"
-rm -rf "$WEBAPI_ROOT/obj" && mkdir -p "$WEBAPI_ROOT/App_Data/Logs"
+rm -rf "$WEBAPI_ROOT/obj" && mkdir -p "$WEBAPI_ROOT/App_Data/Logs" "$WEBAPI_ROOT/App_Data/Temp"
 chown -R www-data:www-data "$WEBAPI_RUN"
 apache2 -f "$conf" -k start
 for i in $(seq 90); do

@@ -7,4 +7,3 @@ namespace Syrono.Library.Helper { }
 namespace Syrono.Library.Authentication.Models { }
 namespace Syrono.Library.Data.Models { }
 namespace Syrono.DraneNix.SO { }
-namespace Microsoft.Reporting.WebForms { }

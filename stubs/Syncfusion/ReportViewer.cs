@@ -1,9 +1,12 @@
 // Stand-in for Syncfusion's report viewer service (Syncfusion.EJ.ReportViewer with its report
 // parameter types and RDL DOM), a report renderer that can't be had here: the types and members
 // that 010's ReportApiController names. The RDL DOM reads a report definition (.rdl) with
-// XmlSerializer. ReportHelper, the renderer proper, processes no report yet.
+// XmlSerializer. ReportHelper, the renderer proper, loads the report through the controller and
+// answers its data rather than rendered pages.
 using System;
 using System.Collections.Generic;
+using System.Linq;
+using System.Xml.Linq;
 using System.Xml.Serialization;
 
 namespace Syncfusion.EJ.ReportViewer
@@ -38,21 +41,36 @@ namespace Syncfusion.EJ.ReportViewer
         public IEnumerable<Reports.EJ.ReportDataSource> DataSources { get; set; } = new List<Reports.EJ.ReportDataSource>();
     }
 
+    /// <summary>
+    /// Processes a request of the viewer: the report named by "reportPath" is initialised and loaded
+    /// through the controller (OnInitReportOptions, OnReportLoaded), which fills its parameters and
+    /// data sources; the answer is that report model (path, parameters, data of each data set).
+    /// The stand-in renders no pages, so it has no resources.
+    /// </summary>
     public static class ReportHelper
     {
+        [ThreadStatic] private static string reportPath;
+
         public static object ProcessReport(Dictionary<string, object> jsonResult, IReportController controller)
         {
-            throw new NotSupportedException("The report viewer stand-in processes no report yet.");
+            var options = new ReportViewerOptions();
+            options.ReportModel.ReportPath = (string)jsonResult["reportPath"];
+            controller.OnInitReportOptions(options);
+            reportPath = options.ReportModel.ReportPath;
+            controller.OnReportLoaded(options);
+            return options.ReportModel;
         }
 
         public static object GetResource(string key, string resourcetype, bool isPrint)
         {
-            throw new NotSupportedException("The report viewer stand-in has no resources yet.");
+            throw new NotSupportedException("The report viewer stand-in renders no pages, so it has no resources.");
         }
 
+        /// <summary>The data set names of the report being loaded (DataSet elements of its definition).</summary>
         public static IList<string> GetDataSetNames()
         {
-            throw new NotSupportedException("The report viewer stand-in processes no report yet.");
+            return XDocument.Load(reportPath).Descendants().Where(e => e.Name.LocalName == "DataSet")
+                .Select(e => (string)e.Attribute("Name")).ToList();
         }
     }
 }

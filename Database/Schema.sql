@@ -55,6 +55,55 @@ CREATE TABLE VS4TUserEmployee (
 GO
 
 -- ---------------------------------------------------------------------------------------------
+-- AspNetUsers, AspNetRoles, AspNetUserRoles, AspNetUserClaims, AspNetUserLogins
+-- ASP.NET Identity 2's tables (010 ApplicationDbContext, an IdentityDbContext<ApplicationUser>,
+-- connection DefaultConnection): the users the /Token endpoint signs in, with their roles, claims
+-- and outside logins, which the user store reads with each user.
+CREATE TABLE AspNetUsers (
+    Id                   nvarchar(128) NOT NULL,
+    Email                nvarchar(256) NULL,
+    EmailConfirmed       bit           NOT NULL,
+    PasswordHash         nvarchar(max) NULL,
+    SecurityStamp        nvarchar(max) NULL,
+    PhoneNumber          nvarchar(max) NULL,
+    PhoneNumberConfirmed bit           NOT NULL,
+    TwoFactorEnabled     bit           NOT NULL,
+    LockoutEndDateUtc    datetime      NULL,
+    LockoutEnabled       bit           NOT NULL,
+    AccessFailedCount    int           NOT NULL,
+    UserName             nvarchar(256) NOT NULL,
+    CONSTRAINT PK_AspNetUsers PRIMARY KEY (Id)
+)
+GO
+CREATE TABLE AspNetRoles (
+    Id   nvarchar(128) NOT NULL,
+    Name nvarchar(256) NOT NULL,
+    CONSTRAINT PK_AspNetRoles PRIMARY KEY (Id)
+)
+GO
+CREATE TABLE AspNetUserRoles (
+    UserId nvarchar(128) NOT NULL,
+    RoleId nvarchar(128) NOT NULL,
+    CONSTRAINT PK_AspNetUserRoles PRIMARY KEY (UserId, RoleId)
+)
+GO
+CREATE TABLE AspNetUserClaims (
+    Id         int IDENTITY(1,1) NOT NULL,
+    UserId     nvarchar(128)     NOT NULL,
+    ClaimType  nvarchar(max)     NULL,
+    ClaimValue nvarchar(max)     NULL,
+    CONSTRAINT PK_AspNetUserClaims PRIMARY KEY (Id)
+)
+GO
+CREATE TABLE AspNetUserLogins (
+    LoginProvider nvarchar(128) NOT NULL,
+    ProviderKey   nvarchar(128) NOT NULL,
+    UserId        nvarchar(128) NOT NULL,
+    CONSTRAINT PK_AspNetUserLogins PRIMARY KEY (LoginProvider, ProviderKey, UserId)
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
 -- VS4TEmployee
 -- from: 007_SyronoModels/src/VS4TEmployee.cs
 CREATE TABLE VS4TEmployee (

@@ -4,6 +4,7 @@
 --   * one branch, aliased HEADOFFICE (the sale order pages and the 010 APIs find the branch with
 --     "SELECT TBraCode FROM VS4TBranch WHERE TBraTBrTAlias='HEADOFFICE'");
 --   * one user, admin, linked to one employee, ADMIN;
+--   * one ASP.NET Identity user, apiuser, of the Web API's /Token;
 --   * the sale order book DM that the sale order page (SaleOrder.aspx.vb DefaultBook) uses;
 --   * the VS4TSystem values the code reads by name.
 -- Nothing more: tests add their own rows.
@@ -44,6 +45,13 @@ GO
 -- The link the login page follows from TUsrID to the employee code (TUsETUsrID -> TUsETEmpCode).
 INSERT INTO VS4TUserEmployee (TUsETUsrID, TUsETEmpCode)
 SELECT TUsrID, 'ADMIN' FROM VS4TUser WHERE TUsrName = 'admin'
+GO
+
+-- ASP.NET Identity user of the Web API's /Token endpoint: name apiuser, password Api-pass1.
+-- PasswordHash made once by Identity's own hasher (Microsoft.AspNet.Identity.PasswordHasher
+-- .HashPassword("Api-pass1")); the token's identity carries the SecurityStamp as a claim.
+INSERT INTO AspNetUsers (Id, Email, EmailConfirmed, PasswordHash, SecurityStamp, PhoneNumberConfirmed, TwoFactorEnabled, LockoutEnabled, AccessFailedCount, UserName)
+VALUES ('5d8c2f0e-4a7b-4c1e-9f3a-1b2c3d4e5f60', 'apiuser@syrono.local', 0, 'AMWlOE2xRNx6xTBhdgaorB2X2LY4VlC7K9iw7mrk83iEeFCvWceJKLFMtO+nFya+8A==', '0b7e4c8a-2d5f-4e61-8a93-6c1d2e3f4a5b', 0, 0, 0, 0, 'apiuser')
 GO
 
 -- ---------------------------------------------------------------------------------------------

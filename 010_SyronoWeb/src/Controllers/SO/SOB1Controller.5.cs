@@ -20,6 +20,7 @@ namespace Syrono.Web.Controllers.SO
         /// number, Conflict when a new number already exists, or BadRequest when the number is
         /// empty.
         /// </summary>
+        [Syrono.Web.Authentication.ValidateSubscriber]
         public async System.Threading.Tasks.Task<IHttpActionResult> Post(JObject jsonData)
         {
             dynamic data = jsonData;

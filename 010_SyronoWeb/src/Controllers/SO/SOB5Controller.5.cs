@@ -16,6 +16,7 @@ namespace Syrono.Web.Controllers.SO
     public partial class SOB5Controller : ApiController
     {
         [HttpPost]
+        [Syrono.Web.Authentication.ValidateSubscriber]
         public async Task<IHttpActionResult> PostVS4TSOSKUC([FromBody]dynamic jsonData)
         {
             string id = jsonData.formData.PK_TSODNo;

@@ -1,0 +1,221 @@
+using System;
+using System.Data.SqlClient;
+using System.Linq;
+using System.Net;
+using System.Net.Http;
+using System.Reflection;
+using System.Text;
+using Newtonsoft.Json.Linq;
+using Syrono.DraneNix;
+using Syrono.Web.Controllers;
+using Xunit;
+
+namespace Syrono.Tests
+{
+    /// <summary>
+    /// The quotation API (SOB1) and the sale order API (SOB5) of the Web API that run-tests.sh starts,
+    /// called as their client calls them: after api/System/Login, a POST of the JSON the actions read,
+    /// with the header token "UserName#Token". Its documents are dated July 2031 (numbers QT3107-…, and
+    /// TB3107-… of the test's book T13 with document code TB) or carry numbers of their own (…-T13-…).
+    /// </summary>
+    public class QuotationAndSaleOrderApiTests
+    {
+        static readonly HttpClient Api = new HttpClient { BaseAddress = new Uri("http://127.0.0.1:8081/") };
+
+        static SqlCommand Command(SqlConnection con, string sql, object[] values)
+        {
+            var cmd = new SqlCommand(sql, con);
+            for (int i = 0; i < values.Length; i++) cmd.Parameters.AddWithValue("@p" + i, values[i]);
+            return cmd;
+        }
+
+        static void Execute(string sql, params object[] values)
+        {
+            using (var con = new SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=ERP;User ID=sa;Password=sa"))
+            {
+                con.Open();
+                Command(con, sql, values).ExecuteNonQuery();
+            }
+        }
+
+        /// <summary>The rows of a query, fields joined by |, rows by ; (dates as yyyy-MM-dd).</summary>
+        static string Rows(string sql, params object[] values)
+        {
+            using (var con = new SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=ERP;User ID=sa;Password=sa"))
+            {
+                con.Open();
+                var rows = new System.Collections.Generic.List<string>();
+                using (var reader = Command(con, sql, values).ExecuteReader())
+                    while (reader.Read())
+                        rows.Add(string.Join("|", Enumerable.Range(0, reader.FieldCount).Select(i =>
+                            reader[i] is DateTime d ? d.ToString("yyyy-MM-dd") : Convert.ToString(reader[i]))));
+                return string.Join(";", rows);
+            }
+        }
+
+        /// <summary>API user sob1 of employee SOB1 (branch 00), the book T13, no documents of the tests.</summary>
+        static QuotationAndSaleOrderApiTests()
+        {
+            string key = (string)typeof(SystemController).GetField("SystemPassword", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(new SystemController());
+            var std = new StandardObject();
+            Execute("DELETE FROM VS4TUserEmployee WHERE TUsETEmpCode = 'SOB1'");
+            Execute("DELETE FROM VS4TUser WHERE TUsrName = 'sob1'");
+            Execute("DELETE FROM VS4TEmployee WHERE TEmpCode = 'SOB1'");
+            Execute("INSERT INTO VS4TEmployee (TEmpCode, TEmpFullName, TEmpTBraCode) VALUES ('SOB1', 'Sales Api', '00')");
+            Execute("INSERT INTO VS4TUser (TUsrName, TUsrPassword) VALUES ('sob1', @p0)", std.CalculateMD5(std.EncryptBS("pw-sob1", key)));
+            Execute("INSERT INTO VS4TUserEmployee (TUsETUsrID, TUsETEmpCode) SELECT TUsrID, 'SOB1' FROM VS4TUser WHERE TUsrName = 'sob1'");
+            Execute("DELETE FROM VS4TSOBook WHERE TSBKCode = 'T13'");
+            Execute("INSERT INTO VS4TSOBook (TSBKCode, TSBKName, TSBKDocCode) VALUES ('T13', 'Test book', 'TB')");
+            foreach (var no in new[] { "QT3107-%", "QT-T13-%" }) {
+                Execute("DELETE FROM VS4TQuotationMB WHERE TQuBTQuoNo LIKE @p0", no);
+                Execute("DELETE FROM VS4TQuotation WHERE TQuoNo LIKE @p0", no);
+            }
+            foreach (var no in new[] { "TB3107-%", "SO-T13-%" }) {
+                Execute("DELETE FROM VS4TSODelivery WHERE TMDSTSOBTSODNo LIKE @p0", no);
+                Execute("DELETE FROM VS4TSOMB WHERE TSOBTSODNo LIKE @p0", no);
+                Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE @p0", no);
+            }
+            var body = new JObject { ["UserName"] = "sob1", ["Password"] = "pw-sob1" };
+            var login = JObject.Parse(Api.PostAsync("api/System/Login", new StringContent(body.ToString(), Encoding.UTF8, "application/json")).Result.Content.ReadAsStringAsync().Result);
+            Api.DefaultRequestHeaders.Add("token", "sob1#" + login["Token"]);
+        }
+
+        static HttpResponseMessage Post(string path, JObject body)
+        {
+            return Api.PostAsync("api/" + path, new StringContent(body.ToString(), Encoding.UTF8, "application/json")).Result;
+        }
+
+        static JToken Answer(string path, JObject body)
+        {
+            var response = Post(path, body);
+            string text = response.Content.ReadAsStringAsync().Result;
+            Assert.True(response.IsSuccessStatusCode, text);
+            return JToken.Parse(text);
+        }
+
+        static string GetCode(string controller, JObject document)
+        {
+            return (string)Answer(controller + "/GetCode", new JObject { ["runMode"] = "ADD", ["manualDocNo"] = false, ["formData"] = document });
+        }
+
+        /// <summary>The form of a quotation as the client posts it: dates in UTC, as a browser at UTC+7 sends midnight.</summary>
+        static JObject Quotation(string pk, string no, params string[] products)
+        {
+            var lines = new JArray(products.Select((code, i) => new JObject { ["TQuBTPOSCode"] = code, ["TQuBUseDate"] = "2031-07-0" + (i + 1) + "T17:00:00.000Z", ["TQuBQuantity"] = i + 1, ["TQuBPrice"] = 100 }));
+            var head = new JObject { ["TQuoNo"] = no, ["TQuoTQBkCode"] = "", ["TQuoTPrjCode"] = "", ["TQuoTARNCode"] = "CUS001", ["TQuoDate"] = "2031-07-09T17:00:00.000Z",
+                ["TQuoDueDate"] = "2031-08-08T17:00:00.000Z", ["TQuoDeliveryDate"] = "2031-07-19T17:00:00.000Z", ["TQuoGrandTotal"] = 300, ["TQuoExchangeRate"] = 1 };
+            return new JObject { ["programId"] = "SOB1", ["formData"] = new JObject { ["PK_TQuoNo"] = pk, ["VS4TQuotation"] = head, ["VS4TQuotationMB"] = lines } };
+        }
+
+        static JObject SaleOrder(string pk, string no, params string[] products)
+        {
+            var lines = new JArray(products.Select((code, i) => new JObject { ["TSOBTPOSCode"] = code, ["TSOBPOSName"] = "Product " + code, ["TSOBTUntCode"] = "BOX", ["TSOBUnitFactor"] = 12,
+                ["TSOBUseDate"] = "2031-07-0" + (i + 1) + "T17:00:00.000Z", ["TSOBQuantity"] = i + 1, ["TSOBTotalArrear"] = i + 1, ["TSOBPrice"] = 100 }));
+            var head = new JObject { ["TSODNo"] = no, ["TSODTSBkCode"] = "T13", ["TSODTPrjCode"] = "", ["TSODTARNCode"] = "CUS001", ["TSODDate"] = "2031-07-09T17:00:00.000Z",
+                ["TSODDueDate"] = "2031-08-08T17:00:00.000Z", ["TSODDeliveryDate"] = "2031-07-19T17:00:00.000Z", ["TSODGrandTotal"] = 300, ["TSODExchangeRate"] = 0 };
+            return new JObject { ["programId"] = "SOB5", ["formData"] = new JObject { ["PK_TSODNo"] = pk, ["VS4TSO"] = head, ["VS4TSOMB"] = lines } };
+        }
+
+        static JObject Process(string action, string table, string no, short? revision = null)
+        {
+            string key = table == "VS4TQuotation" ? "TQuo" : "TSOD";
+            var document = new JObject { [key + "No"] = no, [key + "Revision"] = revision };
+            return new JObject { ["programId"] = "SO", ["empName"] = "Sales Api", ["formData"] = new JObject { ["processAction"] = action, [table] = document } };
+        }
+
+        [Fact]
+        public void GetCodeGivesTheNextNumberOfTheBookAndMonth()
+        {
+            var quotation = new JObject { ["VS4TQuotation"] = new JObject { ["TQuoTQBkCode"] = "", ["TQuoDate"] = "2031-07-10T00:00:00", ["TQuoTARNCode"] = "CUS001", ["TQuoTPrjCode"] = "" } };
+            Assert.Equal("QT3107-0001", GetCode("SOB1", quotation));
+            Answer("SOB1/Post", Quotation("", "QT3107-0001", "PDT001", "PDT002"));
+            Assert.Equal("QT3107-0002", GetCode("SOB1", quotation));
+
+            var order = new JObject { ["VS4TSO"] = new JObject { ["TSODTSBkCode"] = "T13", ["TSODDate"] = "2031-07-10T00:00:00", ["TSODTARNCode"] = "CUS001", ["TSODTPrjCode"] = "" } };
+            Assert.Equal("TB3107-0001", GetCode("SOB5", order));
+            Answer("SOB5/PostVS4TSOSKUC", SaleOrder("", "TB3107-0001", "PDT001", "PDT002"));
+            Assert.Equal("TB3107-0002", GetCode("SOB5", order));
+        }
+
+        [Fact]
+        public void PostSavesAQuotationWithItsLinesAndUpdatesAnExistingOne()
+        {
+            Assert.Equal("QT-T13-1", (string)Answer("SOB1/Post", Quotation("", "QT-T13-1", "PDT001", "PDT002")));
+            Assert.Equal("2031-07-10|2031-08-09|2031-07-20|00|-|01|sob1|0|300.0000",
+                Rows("SELECT TQuoDate, TQuoDueDate, TQuoDeliveryDate, TQuoTBraCode, TQuoTRCACode, TQuoTDStCode, TQuoCreateBy, TQuoApproveStatus, TQuoGrandTotal FROM VS4TQuotation WHERE TQuoNo = 'QT-T13-1'"));
+            Assert.Equal("1|PDT001|2031-07-02|1;2|PDT002|2031-07-03|2",
+                Rows("SELECT TQuBLn, TQuBTPOSCode, TQuBUseDate, TQuBQuantity FROM VS4TQuotationMB WHERE TQuBTQuoNo = 'QT-T13-1' ORDER BY TQuBLn"));
+
+            var edited = Quotation("QT-T13-1", "QT-T13-1", "PDT002", "PDT001", "PDT002");
+            edited["formData"]["VS4TQuotation"]["TQuoRefNo"] = "PO-1";
+            Assert.Equal("QT-T13-1", (string)Answer("SOB1/Post", edited));
+            Assert.Equal("PO-1", Rows("SELECT TQuoRefNo FROM VS4TQuotation WHERE TQuoNo = 'QT-T13-1'"));
+            Assert.Equal("1|PDT002;2|PDT001;3|PDT002", Rows("SELECT TQuBLn, TQuBTPOSCode FROM VS4TQuotationMB WHERE TQuBTQuoNo = 'QT-T13-1' ORDER BY TQuBLn"));
+        }
+
+        [Fact]
+        public void PostVS4TSOSKUCSavesASaleOrderWithLinesAndDeliveriesAndUpdatesAnExistingOne()
+        {
+            Assert.Equal("SO-T13-1", (string)Answer("SOB5/PostVS4TSOSKUC", SaleOrder("", "SO-T13-1", "PDT001", "PDT002")));
+            Assert.Equal("2031-07-10|2031-08-09|00|-|sob1|0|0.0000",
+                Rows("SELECT TSODDate, TSODDueDate, TSODTBraCode, TSODTRCACode, TSODCreateBy, TSODApproveStatus, TSODExchangeRate FROM VS4TSO WHERE TSODNo = 'SO-T13-1'"));
+            Assert.Equal("1|PDT001|2031-07-02;2|PDT002|2031-07-03", Rows("SELECT TSOBLn, TSOBTPOSCode, TSOBUseDate FROM VS4TSOMB WHERE TSOBTSODNo = 'SO-T13-1' ORDER BY TSOBLn"));
+            Assert.Equal("1|1|PDT001|1|12;2|1|PDT002|2|24", Rows("SELECT TMDSTSOBLn, TMDSLn, TMDSProductCode, TMDSQuantity, TMDSQuantityBase FROM VS4TSODelivery WHERE TMDSTSOBTSODNo = 'SO-T13-1' ORDER BY TMDSTSOBLn"));
+
+            Assert.Equal("SO-T13-1", (string)Answer("SOB5/PostVS4TSOSKUC", SaleOrder("SO-T13-1", "SO-T13-1", "PDT002", "PDT001", "PDT002")));
+            Assert.Equal("1.0000", Rows("SELECT TSODExchangeRate FROM VS4TSO WHERE TSODNo = 'SO-T13-1'"));
+            Assert.Equal("1|PDT002;2|PDT001;3|PDT002", Rows("SELECT TSOBLn, TSOBTPOSCode FROM VS4TSOMB WHERE TSOBTSODNo = 'SO-T13-1' ORDER BY TSOBLn"));
+            Assert.Equal("1|PDT002;2|PDT001;3|PDT002", Rows("SELECT TMDSTSOBLn, TMDSProductCode FROM VS4TSODelivery WHERE TMDSTSOBTSODNo = 'SO-T13-1' ORDER BY TMDSTSOBLn"));
+        }
+
+        [Fact]
+        public void ApproveStatusShowsTheApproveStateThatApprovingChanges()
+        {
+            Answer("SOB1/Post", Quotation("", "QT-T13-2", "PDT001", "PDT002"));
+            var query = new JObject { ["programId"] = "SOB1", ["documentNo"] = "QT-T13-2" };
+            Assert.Equal(0, (int)Answer("SOB1/ApproveStatus", query)["Result"][0]["TQuoApproveStatus"]);
+            Answer("SOB1/ProcessStatus", Process("approve", "VS4TQuotation", "QT-T13-2"));
+            var quotation = Answer("SOB1/ApproveStatus", query)["Result"][0];
+            Assert.Equal("1|Sales Api", quotation["TQuoApproveStatus"] + "|" + quotation["TQuoApproveBy"]);
+
+            Answer("SOB5/PostVS4TSOSKUC", SaleOrder("", "SO-T13-2", "PDT001", "PDT002"));
+            query = new JObject { ["programId"] = "SOB5", ["documentNo"] = "SO-T13-2" };
+            Assert.Equal(0, (int)Answer("SOB5/ApproveStatus", query)[0]["TSODApproveStatus"]);
+            Answer("SOB5/ProcessStatus", Process("approve", "VS4TSO", "SO-T13-2"));
+            var order = Answer("SOB5/ApproveStatus", query)[0];
+            Assert.Equal("1|Sales Api", order["TSODApproveStatus"] + "|" + order["TSODApproveBy"]);
+        }
+
+        [Fact]
+        public void ProcessStatusChecksRevisesAndCancels()
+        {
+            Answer("SOB1/Post", Quotation("", "QT-T13-3", "PDT001", "PDT002"));
+            Answer("SOB1/ProcessStatus", Process("check", "VS4TQuotation", "QT-T13-3"));
+            Answer("SOB1/ProcessStatus", Process("approve", "VS4TQuotation", "QT-T13-3"));
+            Assert.Equal("1|1|", Rows("SELECT TQuoConfirmStatus, TQuoApproveStatus, TQuoRevision FROM VS4TQuotation WHERE TQuoNo = 'QT-T13-3'"));
+            Answer("SOB1/ProcessStatus", Process("revise", "VS4TQuotation", "QT-T13-3", 1));
+            Assert.Equal("0|0|2|sob1|Sales Api", Rows("SELECT TQuoConfirmStatus, TQuoApproveStatus, TQuoRevision, TQuoEditCode, TQuoEditBy FROM VS4TQuotation WHERE TQuoNo = 'QT-T13-3'"));
+            Answer("SOB1/ProcessStatus", Process("cancelDoc", "VS4TQuotation", "QT-T13-3"));
+            Assert.Equal("1|Sales Api", Rows("SELECT TQuoCancelStatus, TQuoCancelBy FROM VS4TQuotation WHERE TQuoNo = 'QT-T13-3'"));
+
+            Answer("SOB5/PostVS4TSOSKUC", SaleOrder("", "SO-T13-3", "PDT001", "PDT002"));
+            Answer("SOB5/ProcessStatus", Process("check", "VS4TSO", "SO-T13-3"));
+            Answer("SOB5/ProcessStatus", Process("revise", "VS4TSO", "SO-T13-3"));
+            Assert.Equal("0|0|1|sob1", Rows("SELECT TSODConfirmStatus, TSODApproveStatus, TSODRevision, TSODEditCode FROM VS4TSO WHERE TSODNo = 'SO-T13-3'"));
+            Answer("SOB5/ProcessStatus", Process("cancelDoc", "VS4TSO", "SO-T13-3"));
+            Assert.Equal("\"\"", Answer("SOB5/BatchUpdate", new JObject { ["TPrjCode"] = "" }).ToString(Newtonsoft.Json.Formatting.None));
+            Assert.Equal("1|Sales Api|1", Rows("SELECT TSODCancelStatus, TSODCancelBy, TSODRevision FROM VS4TSO WHERE TSODNo = 'SO-T13-3'"));
+        }
+
+        [Fact]
+        public void ANewDocumentUnderAnExistingNumberOrAnUnknownNumberGetsTheCodesAnswer()
+        {
+            Answer("SOB5/PostVS4TSOSKUC", SaleOrder("", "SO-T13-4", "PDT001", "PDT002"));
+            Assert.Equal(HttpStatusCode.Conflict, Post("SOB5/PostVS4TSOSKUC", SaleOrder("", "SO-T13-4", "PDT002")).StatusCode);
+            Assert.Equal("1|PDT001;2|PDT002", Rows("SELECT TSOBLn, TSOBTPOSCode FROM VS4TSOMB WHERE TSOBTSODNo = 'SO-T13-4' ORDER BY TSOBLn"));
+
+            Assert.Empty(Answer("SOB5/ApproveStatus", new JObject { ["programId"] = "SOB5", ["documentNo"] = "SO-T13-NONE" }));
+            Assert.Equal("\"\"", Answer("SOB1/ProcessStatus", Process("approve", "VS4TQuotation", "QT-T13-NONE")).ToString(Newtonsoft.Json.Formatting.None));
+        }
+    }
+}

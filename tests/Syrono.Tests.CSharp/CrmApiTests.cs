@@ -1,12 +1,6 @@
 using System;
-using System.Data.SqlClient;
 using System.Linq;
-using System.Net.Http;
-using System.Reflection;
-using System.Text;
 using Newtonsoft.Json.Linq;
-using Syrono.DraneNix;
-using Syrono.Web.Controllers;
 using Xunit;
 
 namespace Syrono.Tests
@@ -18,32 +12,15 @@ namespace Syrono.Tests
     /// </summary>
     public class CrmApiTests
     {
-        static readonly HttpClient Api = new HttpClient { BaseAddress = new Uri("http://127.0.0.1:8081/") };
         static readonly string Token;
-
-        static void Execute(string sql, params object[] values)
-        {
-            using (var con = new SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=ERP;User ID=sa;Password=sa"))
-            {
-                con.Open();
-                var cmd = new SqlCommand(sql, con);
-                for (int i = 0; i < values.Length; i++) cmd.Parameters.AddWithValue("@p" + i, values[i]);
-                cmd.ExecuteNonQuery();
-            }
-        }
 
         static CrmApiTests()
         {
-            string key = (string)typeof(SystemController).GetField("SystemPassword", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(new SystemController());
-            var std = new StandardObject();
-            Execute("DELETE FROM VS4TUserEmployee WHERE TUsETEmpCode = 'WACRM'");
-            Execute("DELETE FROM VS4TUser WHERE TUsrName = 'webapicrm'");
-            Execute("INSERT INTO VS4TUser (TUsrName, TUsrPassword) VALUES ('webapicrm', @p0)", std.CalculateMD5(std.EncryptBS("pw-webapicrm", key)));
-            Execute("INSERT INTO VS4TUserEmployee (TUsETUsrID, TUsETEmpCode) SELECT TUsrID, 'WACRM' FROM VS4TUser WHERE TUsrName = 'webapicrm'");
-            Execute("DELETE FROM VS4TPointTransMB WHERE TPTMTPTrNo LIKE 'CRMT%'");
-            Execute("DELETE FROM VS4TPointTrans WHERE TPTrNo LIKE 'CRMT%'");
-            Execute("DELETE FROM VS4TAR WHERE TARNCode = 'ARCRM'");
-            Execute("INSERT INTO VS4TAR (TARNCode, TARNName) VALUES ('ARCRM', 'Crm Customer')");
+            WebApi.MakeUser("webapicrm", "pw-webapicrm", "WACRM");
+            WebApi.Execute("DELETE FROM VS4TPointTransMB WHERE TPTMTPTrNo LIKE 'CRMT%'");
+            WebApi.Execute("DELETE FROM VS4TPointTrans WHERE TPTrNo LIKE 'CRMT%'");
+            WebApi.Execute("DELETE FROM VS4TAR WHERE TARNCode = 'ARCRM'");
+            WebApi.Execute("INSERT INTO VS4TAR (TARNCode, TARNName) VALUES ('ARCRM', 'Crm Customer')");
             // number, date, type, cancelled, points, expiry
             foreach (var t in new[] {
                 new object[] { "CRMT1", new DateTime(2024, 2, 14), 1, 0, 1.0, DBNull.Value },
@@ -53,22 +30,13 @@ namespace Syrono.Tests
                 new object[] { "CRMT5", new DateTime(2024, 2, 16), 1, 0, 1000.0, DBNull.Value },
                 new object[] { "CRMT6", new DateTime(2024, 3, 1), 2, 0, -4.0, DBNull.Value } })
             {
-                Execute("INSERT INTO VS4TPointTrans (TPTrNo, TPTrDate, TPTrType, TPTrTARNCode, TPTrCancelStatus) VALUES (@p0, @p1, @p2, 'ARCRM', @p3)", t[0], t[1], t[2], t[3]);
-                Execute("INSERT INTO VS4TPointTransMB (TPTMTPTrNo, TPTMLn, TPTMPoint, TPTMExpireDate) VALUES (@p0, 1, @p1, @p2)", t[0], t[4], t[5]);
+                WebApi.Execute("INSERT INTO VS4TPointTrans (TPTrNo, TPTrDate, TPTrType, TPTrTARNCode, TPTrCancelStatus) VALUES (@p0, @p1, @p2, 'ARCRM', @p3)", t[0], t[1], t[2], t[3]);
+                WebApi.Execute("INSERT INTO VS4TPointTransMB (TPTMTPTrNo, TPTMLn, TPTMPoint, TPTMExpireDate) VALUES (@p0, 1, @p1, @p2)", t[0], t[4], t[5]);
             }
-            var login = new StringContent("{\"UserName\":\"webapicrm\",\"Password\":\"pw-webapicrm\"}", Encoding.UTF8, "application/json");
-            Token = "webapicrm#" + (string)JObject.Parse(Api.PostAsync("api/System/Login", login).Result.Content.ReadAsStringAsync().Result)["Token"];
+            Token = WebApi.Token("webapicrm", "pw-webapicrm");
         }
 
-        static JToken Post(string action, string json)
-        {
-            var request = new HttpRequestMessage(HttpMethod.Post, "api/" + action) { Content = new StringContent(json, Encoding.UTF8, "application/json") };
-            request.Headers.Add("token", Token);
-            var response = Api.SendAsync(request).Result;
-            string body = response.Content.ReadAsStringAsync().Result;
-            Assert.True(response.IsSuccessStatusCode, body);
-            return JToken.Parse(body);
-        }
+        static JToken Post(string action, string json) { return WebApi.Answer("api/" + action, json, Token); }
 
         [Fact]
         public void PointsAtADateCountThatDaysTransactionsNotCancelled()

@@ -1,13 +1,8 @@
 using System;
-using System.Data.SqlClient;
 using System.Linq;
 using System.Net;
 using System.Net.Http;
-using System.Reflection;
-using System.Text;
 using Newtonsoft.Json.Linq;
-using Syrono.DraneNix;
-using Syrono.Web.Controllers;
 using Xunit;
 
 namespace Syrono.Tests
@@ -20,78 +15,38 @@ namespace Syrono.Tests
     /// </summary>
     public class QuotationAndSaleOrderApiTests
     {
-        static readonly HttpClient Api = new HttpClient { BaseAddress = new Uri("http://127.0.0.1:8081/") };
-
-        static SqlCommand Command(SqlConnection con, string sql, object[] values)
-        {
-            var cmd = new SqlCommand(sql, con);
-            for (int i = 0; i < values.Length; i++) cmd.Parameters.AddWithValue("@p" + i, values[i]);
-            return cmd;
-        }
-
-        static void Execute(string sql, params object[] values)
-        {
-            using (var con = new SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=ERP;User ID=sa;Password=sa"))
-            {
-                con.Open();
-                Command(con, sql, values).ExecuteNonQuery();
-            }
-        }
+        static readonly string Token;
 
         /// <summary>The rows of a query, fields joined by |, rows by ; (dates as yyyy-MM-dd).</summary>
         static string Rows(string sql, params object[] values)
         {
-            using (var con = new SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=ERP;User ID=sa;Password=sa"))
-            {
-                con.Open();
-                var rows = new System.Collections.Generic.List<string>();
-                using (var reader = Command(con, sql, values).ExecuteReader())
-                    while (reader.Read())
-                        rows.Add(string.Join("|", Enumerable.Range(0, reader.FieldCount).Select(i =>
-                            reader[i] is DateTime d ? d.ToString("yyyy-MM-dd") : Convert.ToString(reader[i]))));
-                return string.Join(";", rows);
-            }
+            return string.Join(";", WebApi.Query("ERP", sql, values).Select(row => string.Join("|", row.Select(value =>
+                value is DateTime d ? d.ToString("yyyy-MM-dd") : Convert.ToString(value)))));
         }
 
         /// <summary>API user sob1 of employee SOB1 (branch 00), the book T13, no documents of the tests.</summary>
         static QuotationAndSaleOrderApiTests()
         {
-            string key = (string)typeof(SystemController).GetField("SystemPassword", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(new SystemController());
-            var std = new StandardObject();
-            Execute("DELETE FROM VS4TUserEmployee WHERE TUsETEmpCode = 'SOB1'");
-            Execute("DELETE FROM VS4TUser WHERE TUsrName = 'sob1'");
-            Execute("DELETE FROM VS4TEmployee WHERE TEmpCode = 'SOB1'");
-            Execute("INSERT INTO VS4TEmployee (TEmpCode, TEmpFullName, TEmpTBraCode) VALUES ('SOB1', 'Sales Api', '00')");
-            Execute("INSERT INTO VS4TUser (TUsrName, TUsrPassword) VALUES ('sob1', @p0)", std.CalculateMD5(std.EncryptBS("pw-sob1", key)));
-            Execute("INSERT INTO VS4TUserEmployee (TUsETUsrID, TUsETEmpCode) SELECT TUsrID, 'SOB1' FROM VS4TUser WHERE TUsrName = 'sob1'");
-            Execute("DELETE FROM VS4TSOBook WHERE TSBKCode = 'T13'");
-            Execute("INSERT INTO VS4TSOBook (TSBKCode, TSBKName, TSBKDocCode) VALUES ('T13', 'Test book', 'TB')");
+            WebApi.Execute("DELETE FROM VS4TEmployee WHERE TEmpCode = 'SOB1'");
+            WebApi.Execute("INSERT INTO VS4TEmployee (TEmpCode, TEmpFullName, TEmpTBraCode) VALUES ('SOB1', 'Sales Api', '00')");
+            WebApi.MakeUser("sob1", "pw-sob1", "SOB1");
+            WebApi.Execute("DELETE FROM VS4TSOBook WHERE TSBKCode = 'T13'");
+            WebApi.Execute("INSERT INTO VS4TSOBook (TSBKCode, TSBKName, TSBKDocCode) VALUES ('T13', 'Test book', 'TB')");
             foreach (var no in new[] { "QT3107-%", "QT-T13-%" }) {
-                Execute("DELETE FROM VS4TQuotationMB WHERE TQuBTQuoNo LIKE @p0", no);
-                Execute("DELETE FROM VS4TQuotation WHERE TQuoNo LIKE @p0", no);
+                WebApi.Execute("DELETE FROM VS4TQuotationMB WHERE TQuBTQuoNo LIKE @p0", no);
+                WebApi.Execute("DELETE FROM VS4TQuotation WHERE TQuoNo LIKE @p0", no);
             }
             foreach (var no in new[] { "TB3107-%", "SO-T13-%" }) {
-                Execute("DELETE FROM VS4TSODelivery WHERE TMDSTSOBTSODNo LIKE @p0", no);
-                Execute("DELETE FROM VS4TSOMB WHERE TSOBTSODNo LIKE @p0", no);
-                Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE @p0", no);
+                WebApi.Execute("DELETE FROM VS4TSODelivery WHERE TMDSTSOBTSODNo LIKE @p0", no);
+                WebApi.Execute("DELETE FROM VS4TSOMB WHERE TSOBTSODNo LIKE @p0", no);
+                WebApi.Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE @p0", no);
             }
-            var body = new JObject { ["UserName"] = "sob1", ["Password"] = "pw-sob1" };
-            var login = JObject.Parse(Api.PostAsync("api/System/Login", new StringContent(body.ToString(), Encoding.UTF8, "application/json")).Result.Content.ReadAsStringAsync().Result);
-            Api.DefaultRequestHeaders.Add("token", "sob1#" + login["Token"]);
+            Token = WebApi.Token("sob1", "pw-sob1");
         }
 
-        static HttpResponseMessage Post(string path, JObject body)
-        {
-            return Api.PostAsync("api/" + path, new StringContent(body.ToString(), Encoding.UTF8, "application/json")).Result;
-        }
+        static HttpResponseMessage Post(string path, JObject body) { return WebApi.Post("api/" + path, body.ToString(), Token); }
 
-        static JToken Answer(string path, JObject body)
-        {
-            var response = Post(path, body);
-            string text = response.Content.ReadAsStringAsync().Result;
-            Assert.True(response.IsSuccessStatusCode, text);
-            return JToken.Parse(text);
-        }
+        static JToken Answer(string path, JObject body) { return WebApi.Answer("api/" + path, body.ToString(), Token); }
 
         static string GetCode(string controller, JObject document)
         {

@@ -1,13 +1,7 @@
-using System;
-using System.Data.SqlClient;
 using System.Linq;
 using System.Net;
 using System.Net.Http;
-using System.Reflection;
-using System.Text;
 using Newtonsoft.Json.Linq;
-using Syrono.DraneNix;
-using Syrono.Web.Controllers;
 using UglyToad.PdfPig;
 using Xunit;
 
@@ -21,45 +15,21 @@ namespace Syrono.Tests
     /// </summary>
     public class ReportApiTests
     {
-        static readonly HttpClient Api = new HttpClient { BaseAddress = new Uri("http://127.0.0.1:8081/") };
-
-        static void Execute(string sql, params object[] values)
-        {
-            using (var con = new SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=ERP;User ID=sa;Password=sa"))
-            {
-                con.Open();
-                var cmd = new SqlCommand(sql, con);
-                for (int i = 0; i < values.Length; i++) cmd.Parameters.AddWithValue("@p" + i, values[i]);
-                cmd.ExecuteNonQuery();
-            }
-        }
-
         static ReportApiTests()
         {
-            string key = (string)typeof(SystemController).GetField("SystemPassword", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(new SystemController());
-            var std = new StandardObject();
-            Execute("DELETE FROM VS4TUserEmployee WHERE TUsETUsrID IN (SELECT TUsrID FROM VS4TUser WHERE TUsrName = 'report15')");
-            Execute("DELETE FROM VS4TUser WHERE TUsrName = 'report15'");
-            Execute("INSERT INTO VS4TUser (TUsrName, TUsrPassword) VALUES ('report15', @p0)", std.CalculateMD5(std.EncryptBS("pw-report15", key)));
-            Execute("INSERT INTO VS4TUserEmployee (TUsETUsrID, TUsETEmpCode) SELECT TUsrID, 'ADMIN' FROM VS4TUser WHERE TUsrName = 'report15'");
-            Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE 'T15-%'");
-            Execute("INSERT INTO VS4TSO (TSODNo, TSODTSBkCode, TSODTRCACode, TSODTPrjCode, TSODTARNCode, TSODDeliveryTo) VALUES " +
+            WebApi.MakeUser("report15", "pw-report15", "ADMIN");
+            WebApi.Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE 'T15-%'");
+            WebApi.Execute("INSERT INTO VS4TSO (TSODNo, TSODTSBkCode, TSODTRCACode, TSODTPrjCode, TSODTARNCode, TSODDeliveryTo) VALUES " +
                 "('T15-0001', 'DM', '-', '-', 'T15CUS', 'Pier one'), ('T15-0002', 'DM', '-', '-', 'T15CUS', 'Pier two'), " +
                 "('T15-0003', 'DM', '-', '-', 'T15OTHER', 'Pier three'), ('T15-0004', 'DM', '-', '-', 'CUS001', 'Pier four')");
         }
 
         static HttpResponseMessage Post(string action, JObject body, string token = null)
         {
-            var request = new HttpRequestMessage(HttpMethod.Post, action) { Content = new StringContent(body.ToString(), Encoding.UTF8, "application/json") };
-            if (token != null) request.Headers.Add("token", token);
-            return Api.SendAsync(request).Result;
+            return WebApi.Post(action, body.ToString(), token);
         }
 
-        static string Token()
-        {
-            var login = JObject.Parse(Post("api/System/Login", new JObject { ["UserName"] = "report15", ["Password"] = "pw-report15" }).Content.ReadAsStringAsync().Result);
-            return "report15#" + login["Token"];
-        }
+        static string Token() { return WebApi.Token("report15", "pw-report15"); }
 
         /// <summary>The viewer's request for the report's data (GetDataSourceCredential), answered with the report model.</summary>
         static JObject Viewer(JObject request)
@@ -82,7 +52,7 @@ namespace Syrono.Tests
             Assert.EndsWith(".pdf", fileName);
             var request = new HttpRequestMessage(HttpMethod.Get, "api/RenderApi/GetPDFReport/" + fileName);
             request.Headers.Add("token", token);
-            using (var pdf = PdfDocument.Open(Api.SendAsync(request).Result.Content.ReadAsByteArrayAsync().Result))
+            using (var pdf = PdfDocument.Open(WebApi.Client.SendAsync(request).Result.Content.ReadAsByteArrayAsync().Result))
             {
                 string text = string.Concat(pdf.GetPages().Select(p => p.Text)).Replace(" ", "");
                 Assert.Equal("TSODNoTSODDeliveryToT15-0001PieroneT15-0002Piertwo", text);

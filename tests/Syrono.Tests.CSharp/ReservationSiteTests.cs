@@ -1,6 +1,5 @@
 using System;
 using System.Collections.Generic;
-using System.Data.SqlClient;
 using System.Linq;
 using System.Net;
 using System.Net.Http;
@@ -18,7 +17,6 @@ namespace Syrono.Tests
     /// </summary>
     public class ReservationSiteTests
     {
-        private const string Db = "Data Source=127.0.0.1,1433;Initial Catalog=COLOSSEUM;User ID=sa;Password=sa";
         private readonly HttpClient site = new HttpClient(new HttpClientHandler { CookieContainer = new CookieContainer() }) { BaseAddress = new Uri("http://127.0.0.1:8082/") };
 
         static ReservationSiteTests()
@@ -38,24 +36,7 @@ namespace Syrono.Tests
             Execute("INSERT INTO VS4TPricelistMB (TPPMTPPLNo, TPPMLn, TPPMTPOSCode, TPPMTUntCode, TPPMTARNCode, TPPMTAPNCode, TPPMStatus, TPPMPrice1) VALUES ('T6ALL', 1, 'T6VIP', '', '', '', 1, 1800), ('T6AGENT', 1, 'T6VIP', '', '', 'T6AG', 1, 1500)");
         }
 
-        private static List<object[]> Query(string sql, params object[] values)
-        {
-            using (var con = new SqlConnection(Db))
-            {
-                con.Open();
-                var cmd = new SqlCommand(sql, con);
-                for (int i = 0; i < values.Length; i++) cmd.Parameters.AddWithValue("@p" + i, values[i]);
-                var rows = new List<object[]>();
-                using (var reader = cmd.ExecuteReader())
-                    while (reader.Read())
-                    {
-                        var row = new object[reader.FieldCount];
-                        reader.GetValues(row);
-                        rows.Add(row);
-                    }
-                return rows;
-            }
-        }
+        private static List<object[]> Query(string sql, params object[] values) { return WebApi.Query("COLOSSEUM", sql, values); }
 
         private static void Execute(string sql) { Query(sql); }
 

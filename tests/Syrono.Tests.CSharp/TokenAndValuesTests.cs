@@ -15,7 +15,7 @@ namespace Syrono.Tests
     /// </summary>
     public class TokenAndValuesTests
     {
-        private readonly HttpClient api = new HttpClient(new HttpClientHandler { AllowAutoRedirect = false }) { BaseAddress = new Uri("http://127.0.0.1:8081/") };
+        private readonly HttpClient api = new HttpClient(new HttpClientHandler { AllowAutoRedirect = false }) { BaseAddress = WebApi.Address };
 
         HttpResponseMessage Token(string userName, string password)
         {

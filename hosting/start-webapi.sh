@@ -9,6 +9,11 @@ export WEBAPI_ROOT="$WEBAPI_RUN/site"
 conf="$root/hosting/webapi-apache.conf"
 if [ "${1:-}" = stop ]; then
     apache2 -f "$conf" -k stop 2>/dev/null || true
+    # Once it has served the API, its Mono server does not end with Apache (it spins in its
+    # shutdown): give it 10 s, then end it.
+    server="--filename $WEBAPI_RUN/mod_mono_server"
+    for _ in $(seq 10); do pgrep -f -- "$server" >/dev/null || exit 0; sleep 1; done
+    pkill -KILL -f -- "$server" || true
     exit 0
 fi
 "$root/stubs/SqlServer/start.sh"

@@ -6,7 +6,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build Syrono.sln
 stubs/SqlServer/start.sh --reset
-trap 'hosting/start-webapi.sh stop; hosting/start-mvc.sh stop; hosting/start-sales.sh stop; stubs/SqlServer/stop.sh >/dev/null' EXIT
+trap 'hosting/start-webapi.sh stop; hosting/start-mvc.sh stop; hosting/start-sales.sh stop; stubs/Smtp/stop.sh; stubs/SqlServer/stop.sh >/dev/null' EXIT
 hosting/start-sales.sh
 hosting/start-mvc.sh
 hosting/start-webapi.sh

@@ -5,15 +5,15 @@
 set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
 export SALES_RUN=${SALES_RUN:-/tmp/syrono-sales} SALES_PORT=${SALES_PORT:-8080}
-export SALES_ROOT="$SALES_RUN/site" SMTP_RUN="$SALES_RUN/smtp"
+export SALES_ROOT="$SALES_RUN/site"
 conf="$root/hosting/sales-apache.conf"
 if [ "${1:-}" = stop ]; then
     apache2 -f "$conf" -k stop 2>/dev/null || true
-    "$root/stubs/Smtp/stop.sh"
     exit 0
 fi
 "$root/stubs/SqlServer/start.sh"
-# The mail stand-in, its certificate trusted by Mono for the workers (HOME=$SALES_RUN).
+# The mail stand-in (started once for the machine), its certificate trusted by Mono for the
+# workers (HOME=$SALES_RUN).
 HOME="$SALES_RUN" "$root/stubs/Smtp/start.sh"
 dotnet build "$root/002_SaleOrder/src/SaleOrder.vbproj" -v q -nologo
 dotnet build "$root/011_SeldeLin/src/SeldeLin.vbproj" -v q -nologo

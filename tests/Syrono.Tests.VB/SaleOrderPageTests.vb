@@ -186,7 +186,7 @@ Public Class SaleOrderPageTests
 
     <Fact>
     Public Sub ConfirmAndApproveChangeTheStatusAndSendTheirMail()
-        Dim Mailbox As String = Path.Combine(If(Environment.GetEnvironmentVariable("SALES_RUN"), "/tmp/syrono-sales"), "smtp", "mail", "new")
+        Dim Mailbox As String = Path.Combine(If(Environment.GetEnvironmentVariable("SMTP_RUN"), "/tmp/syrono-smtp"), "mail", "new")
         Dim Before = Directory.GetFiles(Mailbox)
         Site.LogIn("admin", "admin")
         Site.Open("SaleOrder.aspx?SONo=SOE-2")

@@ -346,7 +346,7 @@ Partial Public Class SaleOrder
             Else
                 ' Pending cheques (status 0 or 1) count against credit, so their total is taken
                 ' off the available balance. This applies unless ARCREDITBALANCEIGNORECHEQUE is 1.
-                oAmount = vs4dbl.GETFieldValueSQL("TARNCreditAvaiBal", "SELECT TARNCreditAvaiBal FROM VS4TAR WHERE TARNCode='" & safeARCode & "'", Session("ConnString")) - vs4dbl.GETFieldValueSQL("TCHRTotalRate", "SELECT TCHRTotalRate  FROM Vs4TChequeRec WHERE (TCHRChqStatus=1 OR  TCHRChqStatus=0) AND TCHRTARNCode='" & safeARCode & "'", Session("ConnString"))
+                oAmount = vs4dbl.GETFieldValueSQL("TARNCreditAvaiBal", "SELECT TARNCreditAvaiBal FROM VS4TAR WHERE TARNCode='" & safeARCode & "'", Session("ConnString")) - vs4dbl.GETFieldValueSQL("TCHRTotalRate", "SELECT SUM(TCHRTotalRate) AS TCHRTotalRate FROM Vs4TChequeRec WHERE (TCHRChqStatus=1 OR  TCHRChqStatus=0) AND TCHRTARNCode='" & safeARCode & "'", Session("ConnString"))
             End If
 
             ' Only users at Level 0 are blocked, and a credit limit of 0 turns the check off. For

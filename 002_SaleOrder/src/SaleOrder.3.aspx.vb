@@ -175,7 +175,7 @@ Partial Public Class SaleOrder
                     lblDiscount.Text = bill.ValidDiscountTextList(lblDiscount.Text)
                     Dim sTmp As String
                     Dim nAmount As Double
-                    nAmount = bill.GetValueDiscountTextList(vs4std.StrVal("" & lblPrice.Text) * vs4std.StrVal("" & lblQTY.Text), lblDiscount.Text, vs4std.StrVal("" & lblQTY.Text))
+                    nAmount = bill.GetValueDiscountTextList(vs4std.StrVal("" & lblPrice.Text), lblDiscount.Text, vs4std.StrVal("" & lblQTY.Text))
 
                     strSQL = strSQL & "TSOBQuantity=" & vs4std.StrVal("" & lblQTY.Text)
                     strSQL = strSQL & ",TSOBQuantityCalc=" & vs4std.StrVal("" & lblQTY.Text)

@@ -166,6 +166,7 @@ Partial Public Class SaleOrder
                 Session("PriceChannel") = vs4std.StrInt("" & dt.Rows(0)("TSODPriceChannel"), -1)
                 txtARName.Text = "" & dt.Rows(0)("TSODCustomerName")
                 txtAddress.Text = "" & dt.Rows(0)("TSODCusAddress")
+                txtCredit.Text = "" & dt.Rows(0)("TSODConditionDay")
                 txtRefNo.Text = "" & dt.Rows(0)("TSODRefNo")
                 txtContactName.Text = "" & dt.Rows(0)("TSODTEmpCode") & " - " & dt.Rows(0)("TSODSaleName")
 

@@ -160,7 +160,7 @@ Partial Public Class _Default
 
     'Log out
     Protected Sub btnReaet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReset.Click
-        Session.RemoveAll()
+        Session.Abandon()
     End Sub
 
     'RegisterUser

@@ -204,13 +204,8 @@ Public Class Machine
 
         Else
 
-            ' bdate is not advanced in this loop, so every pass counts and CountCol becomes 31 on
-            ' postback.
-            For idx = 0 To 30
-                If DateDiff(DateInterval.Month, CDate1, bdate) < 2 Then
-                    CountCol = CountCol + 1
-                End If
-            Next
+            ' On postback the day columns are the ones after the six fixed item columns.
+            CountCol = GridPdt.Columns.Count - 6
         End If
         bdate = CDate1
         Dim SQLStr As String = " Select TPdtCode,TPdtName,TPdtTUntCode,TPdtMaxUsePerDay,TPOSPrice " _

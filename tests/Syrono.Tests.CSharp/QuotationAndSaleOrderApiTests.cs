@@ -128,9 +128,9 @@ namespace Syrono.Tests
         {
             Answer("SOB1/Post", Quotation("", "QT-T13-2", "PDT001", "PDT002"));
             var query = new JObject { ["programId"] = "SOB1", ["documentNo"] = "QT-T13-2" };
-            Assert.Equal(0, (int)Answer("SOB1/ApproveStatus", query)["Result"][0]["TQuoApproveStatus"]);
+            Assert.Equal(0, (int)Answer("SOB1/ApproveStatus", query)[0]["TQuoApproveStatus"]);
             Answer("SOB1/ProcessStatus", Process("approve", "VS4TQuotation", "QT-T13-2"));
-            var quotation = Answer("SOB1/ApproveStatus", query)["Result"][0];
+            var quotation = Answer("SOB1/ApproveStatus", query)[0];
             Assert.Equal("1|Sales Api", quotation["TQuoApproveStatus"] + "|" + quotation["TQuoApproveBy"]);
 
             Answer("SOB5/PostVS4TSOSKUC", SaleOrder("", "SO-T13-2", "PDT001", "PDT002"));

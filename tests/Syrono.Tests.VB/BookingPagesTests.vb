@@ -71,6 +71,9 @@ Public Class BookingPagesTests
         Site.Post("__EVENTTARGET", "GridPdt", "__EVENTARGUMENT", "Page$2")
         Assert.Equal({"BKP11"}, Site.Texts("lblPdtCode"))
         Assert.Equal({"11"}, Site.Texts("lblNo"))
+        Site.Post("txtPdt", "BKP", "txtDate", "1/2/2027", "Button2", "Show")
+        Site.Post("__EVENTTARGET", "GridPdt", "__EVENTARGUMENT", "Page$2")
+        Assert.Equal({"BKP11"}, Site.Texts("lblPdtCode"))
         Site.Open("images/Number/Number_1.png")
         Site.Open("images/KeyOpen2.png")
     End Sub

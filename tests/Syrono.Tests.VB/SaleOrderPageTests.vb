@@ -51,8 +51,8 @@ Public Class SaleOrderPageTests
 
     ''' <summary>
     ''' A salesperson sale7 (E7, level 0); customer SOC1 without and SOC2 with a credit limit (1,000,
-    ''' 500 available, a pending cheque of 100, E7's customer); products SOP1 and SOP2; orders of July
-    ''' 2024: SOE-1 and SOE-2 new, SOE-3 confirmed.
+    ''' 500 available, pending cheques of 100 and 50, E7's customer); products SOP1 and SOP2; orders of July
+    ''' 2024 with 45 credit days: SOE-1 and SOE-2 new, SOE-3 confirmed.
     ''' </summary>
     Private Shared Sub Seed()
         Execute("DELETE FROM VS4TUserEmployee WHERE TUsETEmpCode='E7'")
@@ -61,16 +61,16 @@ Public Class SaleOrderPageTests
         Execute("INSERT INTO VS4TUserEmployee (TUsETUsrID, TUsETEmpCode) SELECT TUsrID, 'E7' FROM VS4TUser WHERE TUsrName='sale7'")
         Execute("DELETE FROM VS4TAR WHERE TARNCode IN ('SOC1', 'SOC2')")
         Execute("DELETE FROM VS4TAR2 WHERE TAR2TARNCode IN ('SOC1', 'SOC2')")
-        Execute("DELETE FROM VS4TChequeRec WHERE TCHRNo='SOCHQ1'")
+        Execute("DELETE FROM VS4TChequeRec WHERE TCHRNo IN ('SOCHQ1', 'SOCHQ2')")
         Execute("INSERT INTO VS4TAR (TARNCode, TARNName, TARNAddressBill, TARNCreditDay, TARNPriceChannel, TARNCreditLimit, TARNCreditAvaiBal) VALUES ('SOC1', 'Shop One', '1 Main Road', 30, 0, 0, 0), ('SOC2', 'Shop Two', '2 Main Road', 15, 0, 1000, 500)")
         Execute("INSERT INTO VS4TAR2 (TAR2TARNCode, TAR2Ln, TAR2SaleCode) VALUES ('SOC2', 1, 'E7')")
-        Execute("INSERT INTO VS4TChequeRec (TCHRNo, TCHRTARNCode, TCHRChqStatus, TCHRTotalRate) VALUES ('SOCHQ1', 'SOC2', 0, 100)")
+        Execute("INSERT INTO VS4TChequeRec (TCHRNo, TCHRTARNCode, TCHRChqStatus, TCHRTotalRate) VALUES ('SOCHQ1', 'SOC2', 0, 100), ('SOCHQ2', 'SOC2', 1, 50)")
         Execute("DELETE FROM VS4TPOSLastPrice WHERE TPLPTPOSCode IN ('SOP1', 'SOP2')")
         Execute("INSERT INTO VS4TPOSLastPrice (TPLPTPOSCode, TPLPTARNCode, TPLPTUntCode, TPLPName, TPLPPrice1) VALUES ('SOP1', '', 'PCS', 'Pen', 100), ('SOP2', '', 'BOX', 'Paper', 250.5)")
         Execute("DELETE FROM VS4TSOMB WHERE TSOBTSODNo LIKE 'SOE-%'")
         Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE 'SOE-%'")
         For Each Order In {New Object() {"SOE-1", 0}, New Object() {"SOE-2", 0}, New Object() {"SOE-3", 1}}
-            Execute("INSERT INTO VS4TSO (TSODNo, TSODTARNCode, TSODCustomerName, TSODTEmpCode, TSODDate, TSODConfirmStatus, TSODApproveStatus, TSODCancelStatus, TSODVATType, TSODTSBkCode, TSODTRCACode, TSODTPrjCode) VALUES (?, 'SOC1', 'Shop One', 'ADMIN', '2024-07-01', ?, 0, 0, 1, 'DM', '-', '-')", Order)
+            Execute("INSERT INTO VS4TSO (TSODNo, TSODTARNCode, TSODCustomerName, TSODTEmpCode, TSODDate, TSODConfirmStatus, TSODApproveStatus, TSODCancelStatus, TSODVATType, TSODTSBkCode, TSODTRCACode, TSODTPrjCode, TSODConditionDay) VALUES (?, 'SOC1', 'Shop One', 'ADMIN', '2024-07-01', ?, 0, 0, 1, 'DM', '-', '-', 45)", Order)
             Execute("INSERT INTO VS4TSOMB (TSOBTSODNo, TSOBLn, TSOBTPOSCode, TSOBPOSName, TSOBQuantity, TSOBTUntCode, TSOBPrice) VALUES (?, 1, 'SOP1', 'Pen', 1, 'PCS', 100), (?, 2, 'SOP2', 'Paper', 1, 'BOX', 250.5)", Order(0), Order(0))
         Next
     End Sub
@@ -115,7 +115,7 @@ Public Class SaleOrderPageTests
         Dim No As String = Site.Value("txtSaleNo")
         Assert.Matches("^SO" & Date.Today.ToString("yyMM") & "-\d{4}$", No)
         Assert.Equal({"Shop One", "1 Main Road", "30"}, {Site.Value("txtARName"), Site.Value("txtAddress"), Site.Value("txtCredit")})
-        Site.Submit("GridSO$ctl02$lblQTY", "2", "GridSO$ctl02$lblDisc", "10", "__EVENTTARGET", "ctl00$MainContent$GridSO$ctl02$lblQTY")
+        Site.Submit("GridSO$ctl02$lblQTY", "2", "GridSO$ctl02$lblDisc", "5%", "__EVENTTARGET", "ctl00$MainContent$GridSO$ctl02$lblQTY")
         Assert.Equal({"190.00", "250.50"}, Site.Texts("lblTotal"))
         Assert.Equal({"440.50", "10.00", "30.84", "471.34"}, Totals())
         Change("ddlVATType", "0")
@@ -138,7 +138,7 @@ Public Class SaleOrderPageTests
         Change("GridSO$ctl02$lblQTY", "4")
         Assert.Equal("428.00", Site.Value("TextBox7"))
         Site.Submit("btnUpdate", "Save")
-        Assert.Equal({"วงเงินเครดิตคงเหลือ [400.00] ต่ำกว่ายอดรวมสุทธิ ไม่สามารถบันทึกได้"}, Site.Texts("lblMessage"))
+        Assert.Equal({"วงเงินเครดิตคงเหลือ [350.00] ต่ำกว่ายอดรวมสุทธิ ไม่สามารถบันทึกได้"}, Site.Texts("lblMessage"))
         Assert.Null(Row("SELECT TSODNo FROM VS4TSO WHERE TSODNo=?", No))
         Change("GridSO$ctl02$lblQTY", "3")
         Site.Submit("btnUpdate", "Save")
@@ -175,7 +175,9 @@ Public Class SaleOrderPageTests
         Site.Submit("btnUpdate", "Save")
         Assert.Equal({"บันทึกเรียบร้อยแล้ว"}, Site.Texts("lblMessage"))
         Assert.Equal("1 SOP1 100 | 2 SOP2 501", Lines("SOE-1"))
-        Assert.Equal(601 * 1.07, CDbl(Row("SELECT TSODGrandTotal FROM VS4TSO WHERE TSODNo='SOE-1'")(0)), 2)
+        Dim Order = Row("SELECT TSODGrandTotal, TSODConditionDay, TSODDueDate FROM VS4TSO WHERE TSODNo='SOE-1'")
+        Assert.Equal(601 * 1.07, CDbl(Order(0)), 2)
+        Assert.Equal({"45", "2024-08-15"}, {Order(1).ToString(), CDate(Order(2)).ToString("yyyy-MM-dd")})
     End Sub
 
     ''' <summary>The subject of a message that the mail stand-in kept, its encoded words decoded.</summary>

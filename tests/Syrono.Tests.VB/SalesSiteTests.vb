@@ -106,6 +106,8 @@ Public Class SalesSiteTests
 
     <Fact>
     Public Sub LoginRefusesAWrongPasswordThenOpensTheMenu()
+        Site.Open("default.aspx")
+        Site.Post("btnReset", "Reset")
         Site.LogIn("sale0", "wrong")
         Assert.Contains("ชื่อผู้ใช้หรือรหัสไม่ถูกต้อง", Site.Html)
         Site.LogIn("sale0", "pwsale0")

@@ -56,7 +56,7 @@ namespace Syrono.Web.Controllers.SO
                             d.TQuoCancelNote,
                             d.TQuoCancelNo
                         };
-            return Ok(model.ToListAsync());
+            return Ok(model.ToList());
         }
     }
 }

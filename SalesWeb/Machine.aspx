@@ -4,6 +4,7 @@
 <head runat="server">
     <meta http-equiv="Content-Type" content="text/html; charset=utf-8" />
     <title>Booking</title>
+    <script type="text/javascript" src="thickbox.js"></script>
 </head>
 <body>
     <form id="FromMain" runat="server">

@@ -19,6 +19,7 @@ dotnet build "$root/002_SaleOrder/src/SaleOrder.vbproj" -v q -nologo
 dotnet build "$root/011_SeldeLin/src/SeldeLin.vbproj" -v q -nologo
 # Apache's workers run as www-data: they serve a copy of the site that they can read.
 mkdir -p "$SALES_RUN" && rm -rf "$SALES_ROOT" && cp -r "$root/SalesWeb" "$SALES_ROOT"
+cp "$root/stubs/ThickBox/thickbox.js" "$SALES_ROOT"   # the ThickBox stand-in that the booking pages load
 [ -z "${SALES_ADD:-}" ] || cp -r $SALES_ADD "$SALES_ROOT"   # folders that join the site (start-mvc.sh)
 chown -R www-data:www-data "$SALES_RUN"
 apache2 -f "$conf" -k start

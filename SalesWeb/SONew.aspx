@@ -4,6 +4,7 @@
 <head id="Head1" runat="server">
     <meta http-equiv="Content-Type" content="text/html; charset=utf-8" />
     <title>New booking</title>
+    <script type="text/javascript" src="thickbox.js"></script>
     <style type="text/css">
         #DAll div { display: inline-block; width: 2em; margin: 1px; text-align: center; border: 1px solid #999; cursor: pointer; }
         #DAll div.SelectD { background: #274F7D; color: #fff; }
@@ -16,6 +17,20 @@
             day.className = i < 0 ? 'SelectD' : '';
             field.value = days.join(',');
         }
+        // The customer frame closes through tb_remove(): the customer chosen in ARList (its
+        // HlblSelectCode / HlblSelectName), or else the one NewCus saved (its cookies CusCode /
+        // CusName, used once), becomes the booking's customer.
+        var closeFrame = tb_remove;
+        tb_remove = function () {
+            var frame = document.getElementById('TB_iframeContent'), doc = frame && frame.contentDocument;
+            var chosen = doc && doc.getElementById('HlblSelectCode'), cookie = function (name) {
+                return (document.cookie.match('(?:^|; )' + name + '=([^;]*)') || ['', ''])[1];
+            };
+            var code = chosen ? chosen.value : cookie('CusCode'), name = chosen ? doc.getElementById('HlblSelectName').value : cookie('CusName');
+            if (!chosen) document.cookie = 'CusCode=; path=/; max-age=0';
+            if (code) { document.getElementById('txtARCode').value = code; document.getElementById('txtARName').value = name; }
+            return closeFrame();
+        };
     </script>
 </head>
 <body>

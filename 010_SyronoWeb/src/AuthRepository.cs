@@ -13,6 +13,8 @@ namespace Syrono.Web
     {
         private readonly ILog logger = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType);
         ERPEntities db = new ERPEntities();
+        // The tokens that getToken has handed out, each with its user name.
+        private static readonly System.Collections.Concurrent.ConcurrentDictionary<string, string> savedTokens = new System.Collections.Concurrent.ConcurrentDictionary<string, string>();
         public bool GetPermission(string CommandAlias,string UserName, string Token)
         {
             bool result = true;
@@ -24,7 +26,7 @@ namespace Syrono.Web
             }
             else
             {
-                result = true;
+                result = false;
             }
             return result;
 
@@ -36,7 +38,7 @@ namespace Syrono.Web
                 string UserName = subs[0];
                 string Token = subs[1];
 
-            return "";
+            return savedTokens.TryGetValue(Token, out string savedUserName) && savedUserName == UserName ? "" : "Invalid token";
            
         }
 
@@ -50,6 +52,7 @@ namespace Syrono.Web
         {
             try
             {
+                savedTokens[Token] = UserName;
                 return Token;
             }
             catch (Exception ex)

@@ -1,4 +1,5 @@
 using System;
+using System.Net;
 using Newtonsoft.Json.Linq;
 using Xunit;
 
@@ -45,6 +46,14 @@ namespace Syrono.Tests
             var result = WebApi.Login("webapi2", "pw-webapi2");
             Assert.Equal("9|WA2|||", Fields(result, "Type", "EmpCode", "EmpName", "BranchCode", "BranchName"));
             Assert.NotEqual("", (string)result["Token"]);
+        }
+
+        [Fact]
+        public void OnlyATokenThatLoginGaveOpensTheSignedInActions()
+        {
+            string json = "{\"customerID\":\"CUS001\",\"formData\":{\"atDate\":\"2024-02-15\"}}";
+            Assert.Equal(HttpStatusCode.OK, WebApi.Post("api/Customer/GetCustomer", json, WebApi.Token("webapi1", "pw-webapi1")).StatusCode);
+            Assert.Equal(HttpStatusCode.Unauthorized, WebApi.Post("api/Customer/GetCustomer", json, "webapi1#" + Guid.NewGuid()).StatusCode);
         }
     }
 }

@@ -419,7 +419,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TProject
--- No entity class. Columns from SOB1Controller.2.cs / SOB5Controller.2.cs (lookup of
+-- No entity class. Columns from SOB1Controller.GetCode.cs / SOB5Controller.GetCode.cs (lookup of
 -- TPrjDocCode by TPrjCode).
 CREATE TABLE VS4TProject (
     TPrjCode    nvarchar(30) NOT NULL,
@@ -661,7 +661,7 @@ GO
 -- ---------------------------------------------------------------------------------------------
 -- VS4TAR2
 -- No entity class. Columns from NewCus.aspx.vb (INSERT INTO VS4TAR2) and the customer lists
--- (SaleOrder.4, ARList: join on TAR2TARNCode, filter on TAR2SaleCode).
+-- (SaleOrder.RecalculateAndCustomers.aspx.vb, ARList: join on TAR2TARNCode, filter on TAR2SaleCode).
 CREATE TABLE VS4TAR2 (
     TAR2TARNCode nvarchar(30) NOT NULL,
     TAR2Ln       int          NOT NULL,
@@ -784,7 +784,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TFreeCode
--- No entity class. Columns from Sale_Order_Main_Detail.aspx.vb / SaleOrder.4 (GridFreeCode
+-- No entity class. Columns from Sale_Order_Main_Detail.aspx.vb / SaleOrder.RecalculateAndCustomers.aspx.vb (GridFreeCode
 -- reads TFreCode, TFreName).
 CREATE TABLE VS4TFreeCode (
     TFreCode nvarchar(30)  NOT NULL,
@@ -1289,7 +1289,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPOSLastPrice
--- No entity class. Columns from SaleOrder.5/.6 (product picker: TPLPTPOSCode, TPLPTARNCode,
+-- No entity class. Columns from SaleOrder.ProductSearch.aspx.vb and SaleOrder.ProductsAndMail.aspx.vb (product picker: TPLPTPOSCode, TPLPTARNCode,
 -- TPLPName, TPLPTUntCode, TPLPBarCode, TPLPPrice1..TPLPPrice10 by price channel). A row with no
 -- customer has TPLPTARNCode = ''.
 CREATE TABLE VS4TPOSLastPrice (
@@ -1666,7 +1666,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TQuotationMB
--- No entity class. Key from SOB1Controller.5.cs (Find(quotation no, line), DELETE ... WHERE
+-- No entity class. Key from SOB1Controller.Post.cs (Find(quotation no, line), DELETE ... WHERE
 -- TQuBTQuoNo); other columns from InventObject.vb via VS4VQuotation; types follow the matching
 -- TSOB* column of 006's VS4TSOMB mapping.
 CREATE TABLE VS4TQuotationMB (
@@ -2029,8 +2029,8 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSODelivery
--- No entity class. Columns from SaleOrder.3.aspx.vb (INSERT/UPDATE/DELETE VS4TSODelivery) and
--- SOB5Controller.5.cs (new VS4TSODelivery {...}): TMDSQuantity/TMDSTotalArrear take VS4TSOMB
+-- No entity class. Columns from SaleOrder.Update.aspx.vb (INSERT/UPDATE/DELETE VS4TSODelivery) and
+-- SOB5Controller.PostVS4TSOSKUC.cs (new VS4TSODelivery {...}): TMDSQuantity/TMDSTotalArrear take VS4TSOMB
 -- float values, TMDSMapUnitRatio a Convert.ToSingle, TMDSArrearBase a Convert.ToDecimal.
 CREATE TABLE VS4TSODelivery (
     TMDSTSOBTSODNo    nvarchar(30)  NOT NULL,
@@ -2060,7 +2060,7 @@ GO
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSOProgress
 -- from: 007_SyronoModels/src/VS4TSOProgress.cs
--- The code writes VS4TSOPROGRESS (SOB5Controller.5.cs: DELETE FROM VS4TSOPROGRESS WHERE
+-- The code writes VS4TSOPROGRESS (SOB5Controller.PostVS4TSOSKUC.cs: DELETE FROM VS4TSOPROGRESS WHERE
 -- TSOPTSODNo=@p0); SQL Server names are case-insensitive.
 CREATE TABLE VS4TSOProgress (
     TSOPID             int IDENTITY(1,1)  NOT NULL,
@@ -2101,7 +2101,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TTempSO
--- No entity class. SaleOrder.5.aspx.vb binds "Select * from VS4TTempSO" (on
+-- No entity class. SaleOrder.ProductSearch.aspx.vb binds "Select * from VS4TTempSO" (on
 -- Session("ConnString2")) to GridPdtSelect in ADD mode, the grid that otherwise shows the
 -- page's own selection table (TSOBLn, TSOBTPOSCode, ... TSOBFlag1,
 -- Sale_Order_Main_Detail.aspx.vb Page_Load); same columns, with VS4TSOMB types.

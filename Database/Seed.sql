@@ -70,9 +70,9 @@ GO
 --   DefaultSOVATType            Sale_Order_Main_Detail.aspx.vb: the VAT type a sale order opens
 --                               with (0 no VAT, 1 VAT added on top, 2 VAT included); 1 is the
 --                               page's own first choice, shown with its fixed 7% rate.
---   ARCREDITBALANCESKIPCHECK    SaleOrder.2.aspx.vb: 0 runs the customer credit check on save
+--   ARCREDITBALANCESKIPCHECK    SaleOrder.LinesAndCredit.aspx.vb: 0 runs the customer credit check on save
 --                               (it applies to level-0 users and customers with a credit limit).
---   ARCREDITBALANCEIGNORECHEQUE SaleOrder.2.aspx.vb: 0 counts pending cheques against the credit.
+--   ARCREDITBALANCEIGNORECHEQUE SaleOrder.LinesAndCredit.aspx.vb: 0 counts pending cheques against the credit.
 INSERT INTO VS4TSystem (TSysName, TSysValue) VALUES ('DefaultSOVATType', 1)
 GO
 INSERT INTO VS4TSystem (TSysName, TSysValue) VALUES ('ARCREDITBALANCESKIPCHECK', 0)

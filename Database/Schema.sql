@@ -1,24 +1,24 @@
 -- =============================================================================================
--- Database/Schema.sql - the database schema of the ERP parts (sales web site 002+011, Web API 010,
--- MVC web 006 and the libraries they use), in plain T-SQL for SQL Server; on this machine it is
+-- Database/Schema.sql - the database schema of the ERP parts (sales web site SaleOrder+SeldeLin, Web API SyronoWeb,
+-- MVC web Syrono and the libraries they use), in plain T-SQL for SQL Server; on this machine it is
 -- loaded through the SQL Server stand-in (stubs/SqlServer). Statements are separated by GO lines.
 --
 -- One CREATE TABLE per table the code reads or writes, one CREATE VIEW per view it selects from.
 -- Columns come from the code's own mappings and SQL:
---   * 006 LINQ to SQL classes ([Column] DbType, IsPrimaryKey) give exact types and keys;
---   * 007 (Syrono.Models) and 010 (Syrono.Web) entity classes give the remaining columns, CLR type
+--   * Syrono LINQ to SQL classes ([Column] DbType, IsPrimaryKey) give exact types and keys;
+--   * SyronoModels (Syrono.Models) and SyronoWeb (Syrono.Web) entity classes give the remaining columns, CLR type
 --     -> SQL type: string nvarchar(255), decimal decimal(18,4), DateTime datetime, short smallint,
 --     int int, double float, float real, byte tinyint; value types NOT NULL unless Nullable<>;
 --   * tables with no class take the columns the code's SQL names (each says which code).
--- Keys: 006 IsPrimaryKey, else inferred from how the code finds rows (noted per table).
+-- Keys: Syrono IsPrimaryKey, else inferred from how the code finds rows (noted per table).
 -- No foreign keys, no indexes beyond primary keys.
 -- =============================================================================================
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TUser
--- from: 010_SyronoWeb/src/VS4TUser.cs
+-- from: SyronoWeb/src/VS4TUser.cs
 -- Email: named by the login page (_Default.aspx.vb ForgotPW: "Select * from VS4TUser Where
--- Email = ?"); not in the 010 class.
+-- Email = ?"); not in the SyronoWeb class.
 CREATE TABLE VS4TUser (
     TUsrID           int IDENTITY(1,1)  NOT NULL,
     TUsrName         nvarchar(255)      NULL,
@@ -43,7 +43,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TUserEmployee
--- from: 010_SyronoWeb/src/VS4TUserEmployee.cs
+-- from: SyronoWeb/src/VS4TUserEmployee.cs
 CREATE TABLE VS4TUserEmployee (
     TUsETUsrID   int           NOT NULL,
     TUsETEmpCode nvarchar(255) NOT NULL,
@@ -56,7 +56,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- AspNetUsers, AspNetRoles, AspNetUserRoles, AspNetUserClaims, AspNetUserLogins
--- ASP.NET Identity 2's tables (010 ApplicationDbContext, an IdentityDbContext<ApplicationUser>,
+-- ASP.NET Identity 2's tables (SyronoWeb ApplicationDbContext, an IdentityDbContext<ApplicationUser>,
 -- connection DefaultConnection): the users the /Token endpoint signs in, with their roles, claims
 -- and outside logins, which the user store reads with each user.
 CREATE TABLE AspNetUsers (
@@ -105,7 +105,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TEmployee
--- from: 007_SyronoModels/src/VS4TEmployee.cs
+-- from: SyronoModels/src/VS4TEmployee.cs
 CREATE TABLE VS4TEmployee (
     TEmpCode           nvarchar(255) NOT NULL,
     TEmpNo             nvarchar(255) NULL,
@@ -215,7 +215,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TEmployee2
--- from: 007_SyronoModels/src/VS4TEmployee2.cs
+-- from: SyronoModels/src/VS4TEmployee2.cs
 CREATE TABLE VS4TEmployee2 (
     TEm2TEmpCode       nvarchar(255) NOT NULL,
     TEm2Ln             int           NOT NULL,
@@ -311,7 +311,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TEmpLeaveType
--- from: 007_SyronoModels/src/VS4TEmpLeaveType.cs; 010_SyronoWeb/src/VS4TEmpLeaveType.cs
+-- from: SyronoModels/src/VS4TEmpLeaveType.cs; SyronoWeb/src/VS4TEmpLeaveType.cs
 CREATE TABLE VS4TEmpLeaveType (
     TLvtCode           nvarchar(255) NOT NULL,
     TLvtName           nvarchar(255) NULL,
@@ -331,7 +331,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TBranch
--- from: 010_SyronoWeb/src/VS4TBranch.cs
+-- from: SyronoWeb/src/VS4TBranch.cs
 CREATE TABLE VS4TBranch (
     TBraCode           nvarchar(255) NOT NULL,
     TBraName           nvarchar(255) NULL,
@@ -394,7 +394,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TLocation
--- from: 007_SyronoModels/src/VS4TLocation.cs
+-- from: SyronoModels/src/VS4TLocation.cs
 CREATE TABLE VS4TLocation (
     TLctCode       nvarchar(255) NOT NULL,
     TLctName       nvarchar(255) NULL,
@@ -430,7 +430,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSystem
--- from: 007_SyronoModels/src/VS4TSystem.cs; 010_SyronoWeb/src/VS4TSystem.cs
+-- from: SyronoModels/src/VS4TSystem.cs; SyronoWeb/src/VS4TSystem.cs
 CREATE TABLE VS4TSystem (
     TSysID        int IDENTITY(1,1)  NOT NULL,
     TSysTSyGAlias nvarchar(255)      NULL,
@@ -450,7 +450,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSystemGroup
--- from: 007_SyronoModels/src/VS4TSystemGroup.cs; 010_SyronoWeb/src/VS4TSystemGroup.cs
+-- from: SyronoModels/src/VS4TSystemGroup.cs; SyronoWeb/src/VS4TSystemGroup.cs
 CREATE TABLE VS4TSystemGroup (
     TSyGAlias nvarchar(255) NOT NULL,
     TSyGName  nvarchar(255) NULL,
@@ -463,7 +463,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSystemBranch
--- from: 007_SyronoModels/src/VS4TSystemBranch.cs; 010_SyronoWeb/src/VS4TSystemBranch.cs
+-- from: SyronoModels/src/VS4TSystemBranch.cs; SyronoWeb/src/VS4TSystemBranch.cs
 CREATE TABLE VS4TSystemBranch (
     TSyBID       int IDENTITY(1,1)  NOT NULL,
     TSyBTBraCode nvarchar(255)      NULL,
@@ -483,7 +483,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSystemUser
--- from: 007_SyronoModels/src/VS4TSystemUser.cs; 010_SyronoWeb/src/VS4TSystemUser.cs
+-- from: SyronoModels/src/VS4TSystemUser.cs; SyronoWeb/src/VS4TSystemUser.cs
 CREATE TABLE VS4TSystemUser (
     TSyUID      int IDENTITY(1,1)  NOT NULL,
     TSyUUserID  int                NULL,
@@ -503,7 +503,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TDocumentStatus
--- from: 007_SyronoModels/src/VS4TDocumentStatus.cs; 010_SyronoWeb/src/VS4TDocumentStatus.cs
+-- from: SyronoModels/src/VS4TDocumentStatus.cs; SyronoWeb/src/VS4TDocumentStatus.cs
 CREATE TABLE VS4TDocumentStatus (
     TDStCode    nvarchar(255) NOT NULL,
     TDStName    nvarchar(255) NULL,
@@ -519,9 +519,9 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TCode
--- from: 007_SyronoModels/src/VS4TCode.cs
+-- from: SyronoModels/src/VS4TCode.cs
 -- Document numbering setup, one row per document type (TCodAlias, e.g. WSO, WQUOTATION). Read
--- by 004 Database2Object.isManualCode2 / GetCode16 (TCodSupportManual, TCodTable,
+-- by SyronoVS4Database2 Database2Object.isManualCode2 / GetCode16 (TCodSupportManual, TCodTable,
 -- TCodPrimaryKey, TCodFormat).
 CREATE TABLE VS4TCode (
     TCodAlias          nvarchar(255) NOT NULL,
@@ -570,7 +570,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TAR
--- from: 010_SyronoWeb/src/VS4TAR.cs
+-- from: SyronoWeb/src/VS4TAR.cs
 CREATE TABLE VS4TAR (
     TARNCode           nvarchar(255) NOT NULL,
     TARNTCmpCode       nvarchar(255) NULL,
@@ -701,7 +701,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TARCampaign
--- from: 010_SyronoWeb/src/VS4TARCampaign.cs
+-- from: SyronoWeb/src/VS4TARCampaign.cs
 CREATE TABLE VS4TARCampaign (
     TRCACode        nvarchar(255) NOT NULL,
     TRCAMode        smallint      NULL,
@@ -739,7 +739,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TARWelfare
--- from: 007_SyronoModels/src/Model.cs
+-- from: SyronoModels/src/Model.cs
 CREATE TABLE VS4TARWelfare (
     TARWCode    nvarchar(255) NOT NULL,
     TARWName    nvarchar(255) NULL,
@@ -755,7 +755,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TWelfare
--- from: 010_SyronoWeb/src/VS4TWelfare.cs
+-- from: SyronoWeb/src/VS4TWelfare.cs
 CREATE TABLE VS4TWelfare (
     TWelCode         nvarchar(255) NOT NULL,
     TWelName         nvarchar(255) NULL,
@@ -795,7 +795,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TChequeRec
--- from: 007_SyronoModels/src/VS4TChequeRec.cs
+-- from: SyronoModels/src/VS4TChequeRec.cs
 CREATE TABLE VS4TChequeRec (
     TCHRNo             nvarchar(255) NOT NULL,
     TCHRTBnkCode       nvarchar(255) NULL,
@@ -861,7 +861,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TAP
--- from: 006_Syrono/src/Cloud/dbContext/VS4TAP.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TAP.cs
 CREATE TABLE VS4TAP (
     TAPNCode           nvarchar(30)  NOT NULL,
     TAPNTCmpCode       nvarchar(30)  NULL,
@@ -939,7 +939,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TAPContract
--- from: 006_Syrono/src/Cloud/dbContext/VS4TAPContract.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TAPContract.cs
 CREATE TABLE VS4TAPContract (
     TCntNo             nvarchar(30)  NOT NULL,
     TCntDate           datetime      NULL,
@@ -1027,7 +1027,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TUnit
--- from: 010_SyronoWeb/src/VS4TUnit.cs
+-- from: SyronoWeb/src/VS4TUnit.cs
 CREATE TABLE VS4TUnit (
     TUntCode       nvarchar(255) NOT NULL,
     TUntTUnGAlias  nvarchar(255) NULL,
@@ -1056,7 +1056,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TProduct
--- from: 010_SyronoWeb/src/VS4TProduct.cs
+-- from: SyronoWeb/src/VS4TProduct.cs
 CREATE TABLE VS4TProduct (
     TPdtCode           nvarchar(255) NOT NULL,
     TPdtBarcode        nvarchar(255) NULL,
@@ -1174,7 +1174,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TProduct2
--- from: 010_SyronoWeb/src/VS4TProduct2.cs
+-- from: SyronoWeb/src/VS4TProduct2.cs
 CREATE TABLE VS4TProduct2 (
     TPd2TPdtCode       nvarchar(255) NOT NULL,
     TPd2Ln             int           NOT NULL,
@@ -1214,7 +1214,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TProduct3
--- from: 010_SyronoWeb/src/VS4TProduct3.cs
+-- from: SyronoWeb/src/VS4TProduct3.cs
 CREATE TABLE VS4TProduct3 (
     TPD3TPdtCode    nvarchar(255) NOT NULL,
     TPD3Ln          int           NOT NULL,
@@ -1259,7 +1259,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPOS
--- No entity class (010 names VS4TPOS as a navigation of VS4TPOSMB and VS4TPricelistMB). Columns
+-- No entity class (SyronoWeb names VS4TPOS as a navigation of VS4TPOSMB and VS4TPricelistMB). Columns
 -- from the code: TPOSCode (VS4TPOSMB.TPoMTPOSCode, VS4TSOMB.TSOBTPOSCode) and TPOSPrice
 -- (Machine.aspx.vb reads it from VS4VPOS).
 CREATE TABLE VS4TPOS (
@@ -1271,7 +1271,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPOSMB
--- from: 010_SyronoWeb/src/VS4TPOSMB.cs
+-- from: SyronoWeb/src/VS4TPOSMB.cs
 CREATE TABLE VS4TPOSMB (
     TPoMTPOSCode  nvarchar(255) NOT NULL,
     TPoMTPdtCode  nvarchar(255) NOT NULL,
@@ -1314,7 +1314,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TOtherIncome
--- from: 007_SyronoModels/src/VS4TOtherIncome.cs
+-- from: SyronoModels/src/VS4TOtherIncome.cs
 CREATE TABLE VS4TOtherIncome (
     TOInCode     nvarchar(255) NOT NULL,
     TOInName     nvarchar(255) NULL,
@@ -1330,7 +1330,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPricelist
--- from: 010_SyronoWeb/src/VS4TPricelist.cs
+-- from: SyronoWeb/src/VS4TPricelist.cs
 CREATE TABLE VS4TPricelist (
     TPPLNo            nvarchar(255) NOT NULL,
     TPPLDate          datetime      NULL,
@@ -1367,7 +1367,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPricelistMB
--- from: 010_SyronoWeb/src/VS4TPricelistMB.cs
+-- from: SyronoWeb/src/VS4TPricelistMB.cs
 CREATE TABLE VS4TPricelistMB (
     TPPMTPPLNo         nvarchar(255) NOT NULL,
     TPPMLn             int           NOT NULL,
@@ -1418,7 +1418,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPromotion
--- from: 010_SyronoWeb/src/VS4TPromotion.cs
+-- from: SyronoWeb/src/VS4TPromotion.cs
 CREATE TABLE VS4TPromotion (
     TProNo            nvarchar(255) NOT NULL,
     TProCode          nvarchar(255) NULL,
@@ -1460,7 +1460,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPromotionMB
--- from: 010_SyronoWeb/src/VS4TPromotionMB.cs
+-- from: SyronoWeb/src/VS4TPromotionMB.cs
 CREATE TABLE VS4TPromotionMB (
     TPMMTProNo         nvarchar(255) NOT NULL,
     TPMMLn             int           NOT NULL,
@@ -1557,7 +1557,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPromotionSet
--- from: 010_SyronoWeb/src/VS4TPromotionSet.cs
+-- from: SyronoWeb/src/VS4TPromotionSet.cs
 CREATE TABLE VS4TPromotionSet (
     TPrSCode  nvarchar(255) NOT NULL,
     TPrSName  nvarchar(255) NULL,
@@ -1571,7 +1571,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPromotionSetMB
--- from: 010_SyronoWeb/src/VS4TPromotionSetMB.cs
+-- from: SyronoWeb/src/VS4TPromotionSetMB.cs
 CREATE TABLE VS4TPromotionSetMB (
     TPsBTPrSCode nvarchar(255) NOT NULL,
     TPsBTPOSCode nvarchar(255) NOT NULL,
@@ -1604,7 +1604,7 @@ GO
 -- VS4TQuotation
 -- No entity class. Columns: every TQuo* field the code names (SOB1Controller.*.cs,
 -- Quotation_Main.aspx.vb, InventObject.vb via VS4VQuotation); types follow the matching TSOD*
--- column of 006's VS4TSO mapping.
+-- column of Syrono's VS4TSO mapping.
 CREATE TABLE VS4TQuotation (
     TQuoNo            nvarchar(30)   NOT NULL,
     TQuoTQBkCode      nvarchar(30)   NULL,
@@ -1668,7 +1668,7 @@ GO
 -- VS4TQuotationMB
 -- No entity class. Key from SOB1Controller.Post.cs (Find(quotation no, line), DELETE ... WHERE
 -- TQuBTQuoNo); other columns from InventObject.vb via VS4VQuotation; types follow the matching
--- TSOB* column of 006's VS4TSOMB mapping.
+-- TSOB* column of Syrono's VS4TSOMB mapping.
 CREATE TABLE VS4TQuotationMB (
     TQuBTQuoNo    nvarchar(30) NOT NULL,
     TQuBLn        int          NOT NULL,
@@ -1684,7 +1684,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSOBook
--- from: 010_SyronoWeb/src/VS4TSOBook.cs
+-- from: SyronoWeb/src/VS4TSOBook.cs
 CREATE TABLE VS4TSOBook (
     TSBKCode    nvarchar(255) NOT NULL,
     TSBKName    nvarchar(255) NULL,
@@ -1699,7 +1699,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSO
--- from: 006_Syrono/src/Cloud/dbContext/VS4TSO.designer.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TSO.designer.cs
 CREATE TABLE VS4TSO (
     TSODNo             nvarchar(30)   NOT NULL,
     TSODTSBkCode       nvarchar(30)   NOT NULL,
@@ -1835,7 +1835,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSO2
--- from: 006_Syrono/src/Cloud/dbContext/VS4TSO2.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TSO2.cs
 CREATE TABLE VS4TSO2 (
     TSO2TSODNo       nvarchar(30)  NOT NULL,
     TSO2Ln           smallint      NOT NULL,
@@ -1863,7 +1863,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSO3
--- from: 010_SyronoWeb/src/VS4TSO3.cs
+-- from: SyronoWeb/src/VS4TSO3.cs
 CREATE TABLE VS4TSO3 (
     TSO3TSODNo         nvarchar(255) NOT NULL,
     TSO3Ln             smallint      NOT NULL,
@@ -1925,7 +1925,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSOMB
--- from: 006_Syrono/src/Cloud/dbContext/VS4TSOMB.cs; 007_SyronoModels/src/VS4TSOMB.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TSOMB.cs; SyronoModels/src/VS4TSOMB.cs
 CREATE TABLE VS4TSOMB (
     TSOBTSODNo         nvarchar(30)   NOT NULL,
     TSOBLn             int            NOT NULL,
@@ -2059,7 +2059,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TSOProgress
--- from: 007_SyronoModels/src/VS4TSOProgress.cs
+-- from: SyronoModels/src/VS4TSOProgress.cs
 -- The code writes VS4TSOPROGRESS (SOB5Controller.PostVS4TSOSKUC.cs: DELETE FROM VS4TSOPROGRESS WHERE
 -- TSOPTSODNo=@p0); SQL Server names are case-insensitive.
 CREATE TABLE VS4TSOProgress (
@@ -2127,7 +2127,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TARInvoice
--- from: 006_Syrono/src/Cloud/dbContext/VS4TARInvoice.cs; 007_SyronoModels/src/VS4TARInvoice.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TARInvoice.cs; SyronoModels/src/VS4TARInvoice.cs
 CREATE TABLE VS4TARInvoice (
     TIvoNo             nvarchar(30)   NOT NULL,
     TIvoBalanceFlag    tinyint        NULL,
@@ -2292,7 +2292,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TARInvoice2
--- from: 006_Syrono/src/Cloud/dbContext/ipaTrackingModel.tts.cs; 007_SyronoModels/src/VS4TARInvoice2.cs
+-- from: Syrono/src/Cloud/dbContext/ipaTrackingModel.tts.cs; SyronoModels/src/VS4TARInvoice2.cs
 CREATE TABLE VS4TARInvoice2 (
     TIv2TIvoNo       nvarchar(30)  NOT NULL,
     TIv2Ln           int           NOT NULL,
@@ -2321,7 +2321,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TARInvoiceMB
--- from: 006_Syrono/src/Cloud/dbContext/VS4TARInvoiceMB.designer.cs; 007_SyronoModels/src/VS4TARInvoiceMB.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TARInvoiceMB.designer.cs; SyronoModels/src/VS4TARInvoiceMB.cs
 CREATE TABLE VS4TARInvoiceMB (
     TIoMTIvoNo         nvarchar(30)   NOT NULL,
     TIoMLn             int            NOT NULL,
@@ -2403,7 +2403,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPointBook
--- No entity class and no SQL name these columns (010 ERPEntities names only the set); they are
+-- No entity class and no SQL name these columns (SyronoWeb ERPEntities names only the set); they are
 -- inferred, following the code base's Book / Trans / TransMB layouts. Point document book, laid
 -- out like VS4TSOBook.
 CREATE TABLE VS4TPointBook (
@@ -2420,9 +2420,9 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPoint
--- No entity class and no SQL name these columns (010 ERPEntities names only the set); they are
+-- No entity class and no SQL name these columns (SyronoWeb ERPEntities names only the set); they are
 -- inferred, following the code base's Book / Trans / TransMB layouts. A customer's point
--- account (member card); VS4TAR (010) holds a collection of VS4TPoint, so each row names its
+-- account (member card); VS4TAR (SyronoWeb) holds a collection of VS4TPoint, so each row names its
 -- customer in TPntTARNCode.
 CREATE TABLE VS4TPoint (
     TPntCode       nvarchar(30)  NOT NULL,
@@ -2441,7 +2441,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPointTrans
--- No entity class and no SQL name these columns (010 ERPEntities names only the set); they are
+-- No entity class and no SQL name these columns (SyronoWeb ERPEntities names only the set); they are
 -- inferred, following the code base's Book / Trans / TransMB layouts. Point transaction header.
 -- TPTrType: 1 add (earn), 2 cut (use), 3 transfer to TPTrToTARNCode (PointController AddPoint /
 -- CutPoint / TransferPoint).
@@ -2480,7 +2480,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TPointTransMB
--- No entity class and no SQL name these columns (010 ERPEntities names only the set); they are
+-- No entity class and no SQL name these columns (SyronoWeb ERPEntities names only the set); they are
 -- inferred, following the code base's Book / Trans / TransMB layouts. Point transaction lines.
 -- TPTMPoint is signed: positive points earned, negative points used; TPTMExpireDate is when
 -- earned points lapse.
@@ -2507,13 +2507,13 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VSO
--- Sale order lines with their header: one row per VS4TSOMB line. Callers: SaleOrderReport (011,
--- and the older copy in 002 Default.aspx.vb: TSODNo, TSODDate, TSODTARNCode, TSODTEmpCode,
+-- Sale order lines with their header: one row per VS4TSOMB line. Callers: SaleOrderReport (SeldeLin,
+-- and the older copy in SaleOrder Default.aspx.vb: TSODNo, TSODDate, TSODTARNCode, TSODTEmpCode,
 -- TSODVATType, TSODVATRate, TSODApproveStatus, TSODCancelStatus, TSOBLn, TSOBTPOSCode,
 -- TSOBPOSName, TSOBQuantity, TSOBTUntCode, TSOBNetAmount, TPdtTPS2Code), Machine/SODetail/SONew
--- (011: TSOBTSODNo, TSOBPOSCode, TSOBUseDate, TSOBPrice, TARNName, TARNName2,
+-- (SeldeLin: TSOBTSODNo, TSOBPOSCode, TSOBUseDate, TSOBPrice, TARNName, TARNName2,
 -- TSODInvoiceStatus, TSODDeliveryStatus, TSODConfirmStatus, TSODCusAddress, TSODDescription,
--- TSODContactNote), InventObject.GETLASTPRICETR (009: TSOBIsPremium, TSOBUnitCalc). The
+-- TSODContactNote), InventObject.GETLASTPRICETR (SyronoVS4Invent: TSOBIsPremium, TSOBUnitCalc). The
 -- customer names come from VS4TAR; TPdtTPS2Code from the product of the line's POS item
 -- (VS4TPOSMB line 1, or the POS code itself when it is a product code, as in the booking
 -- pages).
@@ -2755,7 +2755,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VQuotation
--- Quotation lines with their header. Caller: InventObject.GETLASTPRICETR (009): TQuoDate,
+-- Quotation lines with their header. Caller: InventObject.GETLASTPRICETR (SyronoVS4Invent): TQuoDate,
 -- TQuoNo, TQuoTARNCode, TQuoApproveStatus, TQuoCancelStatus, TQuBTPOSCode, TQuBIsPremium,
 -- TQuBPrice, TQuBUnitCalc, TQuBQuantity.
 CREATE VIEW VS4VQuotation AS
@@ -2828,7 +2828,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VARInvoice
--- AR invoice lines with their header. Caller: InventObject.GETLASTPRICETR (009): TIvoDate,
+-- AR invoice lines with their header. Caller: InventObject.GETLASTPRICETR (SyronoVS4Invent): TIvoDate,
 -- TIvoNo, TIvoTARNCode, TIvoApproveStatus, TIvoCancelStatus, TIoMTPOSCode, TIoMIsPremium,
 -- TIoMPrice, TIoMUnitCalc, TIoMQuantity.
 CREATE VIEW VS4VARInvoice AS
@@ -3070,7 +3070,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPricelist
--- Price list lines with their header, every status. Caller: InventObject.GETLASTPRICETR (009),
+-- Price list lines with their header, every status. Caller: InventObject.GETLASTPRICETR (SyronoVS4Invent),
 -- which filters TPPLApproveStatus/TPPLCancelStatus itself and reads TPPLApproveDate,
 -- TPPMTARNCode, TPPMTPOSCode.
 CREATE VIEW VS4VPricelist AS
@@ -3154,7 +3154,7 @@ GO
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPriceListGET
 -- The price lists in force: lines of approved, not cancelled price lists. Caller:
--- InventObject.GETPRICE3TR (009), which filters only by TPPLActiveDate, customer, supplier, POS
+-- InventObject.GETPRICE3TR (SyronoVS4Invent), which filters only by TPPLActiveDate, customer, supplier, POS
 -- item, unit and quantity (TPPMTARNCode, TPPMTAPNCode, TPPMTPOSCode, TPPMTUntCode,
 -- TPPMFromQuantity) and reads TPPMStatus, TPPMPrice1..10, TPPMTCurCode1..10,
 -- TPPMDiscountText1..10; unlike the callers of VS4VPricelist it never checks approval or
@@ -3166,7 +3166,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPromotion
--- Promotion lines with their header. Caller: InventObject.GETPROMOTION3 (009):
+-- Promotion lines with their header. Caller: InventObject.GETPROMOTION3 (SyronoVS4Invent):
 -- TPROApproveStatus, TPROCancelStatus, TPROApproveDate, TPROFirstDate, TPROLastDate and the
 -- TPMM* line columns (TPMMTARNCode, TPMMTAPNCode, TPMMTPOSCode, TPMMTPDLCode, TPMMTPSECode,
 -- TPMMTPG1Code, TPMMTPrSCode, TPMMTUntCode, TPMMFromQuantity, TPMMStatus, TPMMPrice1..10,
@@ -3304,7 +3304,7 @@ GO
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPOS
 -- POS items with the product behind them (VS4TPOSMB line 1, the line InventObject.GETPROMOTION3
--- uses). Caller: Machine.aspx.vb (011): TPdtCode, TPdtName, TPdtTUntCode, TPdtMaxUsePerDay,
+-- uses). Caller: Machine.aspx.vb (SeldeLin): TPdtCode, TPdtName, TPdtTUntCode, TPdtMaxUsePerDay,
 -- TPOSPrice.
 CREATE VIEW VS4VPOS AS
 SELECT
@@ -3322,7 +3322,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPointTransH
--- Point transaction headers with the customer's name (010 ERPEntities).
+-- Point transaction headers with the customer's name (SyronoWeb ERPEntities).
 CREATE VIEW VS4VPointTransH AS
 SELECT
     VS4TPointTrans.TPTrNo,
@@ -3361,7 +3361,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPointTrans
--- Point transaction lines with their header and the customer's name (010 ERPEntities).
+-- Point transaction lines with their header and the customer's name (SyronoWeb ERPEntities).
 CREATE VIEW VS4VPointTrans AS
 SELECT VS4VPointTransH.*, VS4TPointTransMB.*
 FROM VS4VPointTransH
@@ -3370,7 +3370,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPointOnHandDT
--- Point lines that count towards a customer's balance: lines of transactions not cancelled (010
+-- Point lines that count towards a customer's balance: lines of transactions not cancelled (SyronoWeb
 -- ERPEntities). Points still on hand at a date are the rows with TPTrDate on or before it and
 -- TPTMExpireDate empty or after it.
 CREATE VIEW VS4VPointOnHandDT AS
@@ -3391,7 +3391,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPointOnHand
--- Each customer's point balance: the sum of TPTMPoint over transactions not cancelled (010
+-- Each customer's point balance: the sum of TPTMPoint over transactions not cancelled (SyronoWeb
 -- ERPEntities).
 CREATE VIEW VS4VPointOnHand AS
 SELECT
@@ -3406,7 +3406,7 @@ GO
 -- ---------------------------------------------------------------------------------------------
 -- VS4VPointTransSum
 -- Points per customer and transaction type (1 add, 2 cut, 3 transfer) over transactions not
--- cancelled (010 ERPEntities).
+-- cancelled (SyronoWeb ERPEntities).
 CREATE VIEW VS4VPointTransSum AS
 SELECT
     VS4TPointTrans.TPTrTARNCode,

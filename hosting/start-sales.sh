@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Starts the sales web site (SalesWeb: 002_SaleOrder + 011_SeldeLin) under Apache 2 and mod_mono
+# Starts the sales web site (SalesWeb: SaleOrder + SeldeLin) under Apache 2 and mod_mono
 # on http://127.0.0.1:${SALES_PORT:-8080}/, after the SQL Server stand-in it needs.
 # Stop it with: hosting/start-sales.sh stop
 set -euo pipefail
@@ -15,8 +15,8 @@ fi
 # The mail stand-in (started once for the machine), its certificate trusted by Mono for the
 # workers (HOME=$SALES_RUN).
 HOME="$SALES_RUN" "$root/stubs/Smtp/start.sh"
-dotnet build "$root/002_SaleOrder/src/SaleOrder.vbproj" -v q -nologo
-dotnet build "$root/011_SeldeLin/src/SeldeLin.vbproj" -v q -nologo
+dotnet build "$root/SaleOrder/src/SaleOrder.vbproj" -v q -nologo
+dotnet build "$root/SeldeLin/src/SeldeLin.vbproj" -v q -nologo
 # Apache's workers run as www-data: they serve a copy of the site that they can read.
 mkdir -p "$SALES_RUN" && rm -rf "$SALES_ROOT" && cp -r "$root/SalesWeb" "$SALES_ROOT"
 cp "$root/stubs/ThickBox/thickbox.js" "$SALES_ROOT"   # the ThickBox stand-in that the booking pages load

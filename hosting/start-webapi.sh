@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Starts the Web API (010_SyronoWeb) under Apache 2 and mod_mono on
+# Starts the Web API (SyronoWeb) under Apache 2 and mod_mono on
 # http://127.0.0.1:${WEBAPI_PORT:-8081}/, after the SQL Server stand-in it needs.
 # Stop it with: hosting/start-webapi.sh stop
 set -euo pipefail
@@ -17,10 +17,10 @@ if [ "${1:-}" = stop ]; then
     exit 0
 fi
 "$root/stubs/SqlServer/start.sh"
-dotnet build "$root/010_SyronoWeb/src/SyronoWeb.csproj" -v q -nologo
-# Apache's workers run as www-data: they serve a copy of the site (010_SyronoWeb/src: Global.asax,
+dotnet build "$root/SyronoWeb/src/SyronoWeb.csproj" -v q -nologo
+# Apache's workers run as www-data: they serve a copy of the site (SyronoWeb/src: Global.asax,
 # Web.config, bin) that they can read, and write its log under App_Data.
-mkdir -p "$WEBAPI_RUN" && rm -rf "$WEBAPI_ROOT" && cp -r "$root/010_SyronoWeb/src" "$WEBAPI_ROOT"
+mkdir -p "$WEBAPI_RUN" && rm -rf "$WEBAPI_ROOT" && cp -r "$root/SyronoWeb/src" "$WEBAPI_ROOT"
 rm -rf "$WEBAPI_ROOT/obj" && mkdir -p "$WEBAPI_ROOT/App_Data/Logs" "$WEBAPI_ROOT/App_Data/Temp"
 chown -R www-data:www-data "$WEBAPI_RUN"
 apache2 -f "$conf" -k start

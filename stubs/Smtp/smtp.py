@@ -1,5 +1,5 @@
 #!/usr/bin/python3
-# Stand-in for the mail server that the sale order page (002 SaleOrder.ProductsAndMail.aspx.vb sendMail) sends
+# Stand-in for the mail server that the sale order page (SaleOrder SaleOrder.ProductsAndMail.aspx.vb sendMail) sends
 # its confirm/approve mail through: smtp.gmail.com, port 587, STARTTLS, login. An SMTP server on
 # this machine (Debian's python3-aiosmtpd) that offers STARTTLS on the given certificate, takes a
 # login (user name and password not empty) only after STARTTLS and keeps each message it receives

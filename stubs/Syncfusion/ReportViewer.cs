@@ -1,6 +1,6 @@
 // Stand-in for Syncfusion's report viewer service (Syncfusion.EJ.ReportViewer with its report
 // parameter types and RDL DOM), a report renderer that can't be had here: the types and members
-// that 010's ReportApiController names. The RDL DOM reads a report definition (.rdl) with
+// that SyronoWeb's ReportApiController names. The RDL DOM reads a report definition (.rdl) with
 // XmlSerializer. ReportHelper, the renderer proper, loads the report through the controller and
 // answers its data rather than rendered pages.
 using System;

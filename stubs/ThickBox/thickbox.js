@@ -1,4 +1,4 @@
-// Stand-in for ThickBox, the jQuery plug-in that the booking pages' "thickbox" links rely on (011
+// Stand-in for ThickBox, the jQuery plug-in that the booking pages' "thickbox" links rely on (SeldeLin
 // Machine.aspx.vb, SONew.aspx.vb) and that no registry here serves. Only what those pages use: a
 // click on an a.thickbox, or on anything inside one, opens the link's page (its URL cut at "TB_")
 // in an iframe over the page, sized by the link's width and height and captioned by its title;

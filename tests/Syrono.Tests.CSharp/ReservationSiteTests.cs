@@ -10,7 +10,7 @@ using Xunit;
 namespace Syrono.Tests
 {
     /// <summary>
-    /// A user of the MVC web (006) that run-tests.sh starts (hosting/start-mvc.sh) inside the sales
+    /// A user of the MVC web (Syrono) that run-tests.sh starts (hosting/start-mvc.sh) inside the sales
     /// site's application: logs in on its login page, then calls the actions as its pages do.
     /// Its database is COLOSSEUM: program T6PRG, agency T6AG with a contract and its own price for
     /// seats of product T6VIP; each test books on a day of its own in June 2031.

@@ -3,8 +3,8 @@ Imports System.Text.RegularExpressions
 Imports Xunit
 
 ''' <summary>
-''' The account pages of the sales site (011: Login, Register, ChangePassword, ChangePasswordSuccess;
-''' 002: WebForm3) over HTTP, signing in through the membership stand-in (stubs/Membership).
+''' The account pages of the sales site (SeldeLin: Login, Register, ChangePassword, ChangePasswordSuccess;
+''' SaleOrder: WebForm3) over HTTP, signing in through the membership stand-in (stubs/Membership).
 ''' </summary>
 Public Class AccountPagesTests
     Private Site As New SiteBrowser

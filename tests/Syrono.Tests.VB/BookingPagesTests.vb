@@ -4,7 +4,7 @@ Imports Syrono.VS4Database
 Imports Xunit
 
 ''' <summary>
-''' The booking pages of the sales site (011 Machine, SODetail, SONew, ARList, NewCus) over HTTP,
+''' The booking pages of the sales site (SeldeLin Machine, SODetail, SONew, ARList, NewCus) over HTTP,
 ''' as a user of the site that run-tests.sh starts.
 ''' </summary>
 Public Class BookingPagesTests

@@ -17,7 +17,7 @@ Public Class DatabaseEnvironmentTests
         Assert.Equal(0, env.Execute("INSERT INTO NoSuchTable VALUES (1)"))
         Assert.Equal(New Date(2024, 3, 5), New DatabaseObject().GETFieldDateSQL("TSysFlag3", "SELECT TSysFlag3 FROM VS4TSystem WHERE TSysName='EnvTest'", ConnectionString))
 
-        Dim trans As Object = Nothing ' the OleDbTransaction of 004's own OleDb stand-in
+        Dim trans As Object = Nothing ' the OleDbTransaction of SyronoVS4Database2's own OleDb stand-in
         Assert.Equal(0, env.CommitTrans(trans))
         Assert.Equal(1, env.BeginTrans(trans))
         Assert.Equal(0, env.BeginTrans(trans))

@@ -166,11 +166,10 @@ Public Class StandardObject
     End Function
     Public Function CTDATE(ByVal iText As String) As Date
         Dim DateArray() As Integer
-        Dim DateNumber As Integer
         Dim tTotal As Long
         Dim iStr As String
-        Dim iStartStr As String
-        Dim iStart, iEqual As Integer
+        Dim iMonthStr As String
+        Dim iStart, iSlash As Integer
         Dim tArrayMonth() As String
         tArrayMonth = Me.GETMonthTextArray(False, False)
         Dim iFormat As Integer
@@ -184,28 +183,27 @@ Public Class StandardObject
         DateArray(1) = 0
         Do While (Len(iStr) > 0 And iStart <= Len(iStr))
             tTotal += 1
-            iEqual = InStr(iStart, iStr, "/")
-            If iEqual = 0 Then iEqual = Len(iStr) + 1
+            iSlash = InStr(iStart, iStr, "/")
+            If iSlash = 0 Then iSlash = Len(iStr) + 1
             ReDim Preserve DateArray(tTotal)
-            DateArray(tTotal - 1) = Val("" & Mid(iStr, iStart, iEqual - iStart))
-            iStart = iEqual + 1
+            DateArray(tTotal - 1) = Val("" & Mid(iStr, iStart, iSlash - iStart))
+            iStart = iSlash + 1
         Loop
-        DateNumber = tTotal
-        If DateNumber > 0 Then
-            If iFormat = 2 Or iFormat = 4 Then
+        If tTotal > 0 Then
+            If iFormat = CTDateType.VS4DMYYYY Or iFormat = CTDateType.VS4DMBBBB Then
                 If CInt(Val("0" & DateArray(1))) >= 1 And CInt(Val("0" & DateArray(1))) <= 12 Then
-                    iStartStr = tArrayMonth(CInt(Val("0" & DateArray(1))))
+                    iMonthStr = tArrayMonth(CInt(Val("0" & DateArray(1))))
                 Else
-                    iStartStr = "0"
+                    iMonthStr = "0"
                 End If
-                Return CDate(iStartStr & "/" & DateArray(0) & "/" & DateArray(2))
+                Return CDate(iMonthStr & "/" & DateArray(0) & "/" & DateArray(2))
             Else
                 If CInt(Val("0" & DateArray(0))) >= 1 And CInt(Val("0" & DateArray(0))) <= 12 Then
-                    iStartStr = tArrayMonth(CInt(Val("0" & DateArray(0))))
+                    iMonthStr = tArrayMonth(CInt(Val("0" & DateArray(0))))
                 Else
-                    iStartStr = "0"
+                    iMonthStr = "0"
                 End If
-                Return CDate(iStartStr & "/" & DateArray(1) & "/" & DateArray(2))
+                Return CDate(iMonthStr & "/" & DateArray(1) & "/" & DateArray(2))
             End If
         Else
             Return GETBlankDate()
@@ -386,15 +384,15 @@ Public Class StandardObject
     Public Function GetDateFormat() As Integer
         If (Month("1/2/9999")) = 1 Then
             If GetEraDif() = 0 Then
-                Return 1
+                Return CTDateType.VS4MDYYYY
             Else
-                Return 3
+                Return CTDateType.VS4MDBBBB
             End If
         Else
             If GetEraDif() = 0 Then
-                Return 2
+                Return CTDateType.VS4DMYYYY
             Else
-                Return 4
+                Return CTDateType.VS4DMBBBB
             End If
         End If
     End Function

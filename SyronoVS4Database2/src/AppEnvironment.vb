@@ -14,7 +14,7 @@ Imports Artinsoft.VB6.DB
 Public Class AppEnvironment
     Private std As New StandardObject
     Private dbl As New DatabaseObject
-    Private DoFirstRefresh As Boolean = False
+    Private FirstRefreshDone As Boolean = False
 
     Private mvarSOCaption As String
     Private mvarProductCaption As String
@@ -497,10 +497,10 @@ Public Class AppEnvironment
         Dim Obj As New Object
 
         ' If VS4StopAppRefresh.ini sits next to the executable, only the first refresh runs and
-        ' later calls return 0 without opening a connection. DoFirstRefresh is set only at the
+        ' later calls return 0 without opening a connection. FirstRefreshDone is set only at the
         ' end, so a call that fails partway is tried again next time.
         If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\VS4StopAppRefresh.ini") Then
-            If DoFirstRefresh Then
+            If FirstRefreshDone Then
                 Return 0
             End If
         End If
@@ -612,7 +612,7 @@ Public Class AppEnvironment
 
         TransactionManager.DeEnlist(ConDB)
         ConDB.Close()
-        DoFirstRefresh = True
+        FirstRefreshDone = True
         Return 1
     End Function
     Private Function RemoveQ(ByVal iString As String) As String

@@ -112,8 +112,8 @@ Public Class BillFooterObject2
 ContinueLoop1:
             Next
 
-            Dim i2 As Double
-            i2 = Fix(iTotalDisc)
+            Dim iTotalDiscWhole As Double
+            iTotalDiscWhole = Fix(iTotalDisc)
 
             ' A rounding code only counts as the last item, because ValidDiscountText keeps codes
             ' only in that position.
@@ -121,22 +121,22 @@ ContinueLoop1:
             Select Case iEndDiscount
                 ' Any fraction is dropped, so a total discount of 12.30 becomes 12.
                 Case "AU", "DN"
-                    If iTotalDisc > i2 Then iTotalDisc = i2
+                    If iTotalDisc > iTotalDiscWhole Then iTotalDisc = iTotalDiscWhole
                 ' Any fraction rounds up, so a total discount of 12.30 becomes 13.
                 Case "AN", "DU"
-                    If iTotalDisc > i2 Then iTotalDisc = i2 + 1
+                    If iTotalDisc > iTotalDiscWhole Then iTotalDisc = iTotalDiscWhole + 1
                 Case "A54"
-                    Dim iusingnumber As Double = iUnitPrice - iTotalDisc
-                    Dim i2p3 As Double = std.Round(iusingnumber, 2)
-                    Dim i2p As Double = Fix(iusingnumber)
+                    Dim iNetPrice As Double = iUnitPrice - iTotalDisc
+                    Dim iNetPrice2 As Double = std.Round(iNetPrice, 2)
+                    Dim iNetPriceWhole As Double = Fix(iNetPrice)
 
                     ' This rounds the net price, not the discount. For price 100 and discount
                     ' 12.50, the net is 87.50, which is above 87.44, so the net becomes 88 and the
                     ' discount 12.
-                    If i2p3 > i2p + 0.44 Then
-                        iTotalDisc = iUnitPrice - (i2p + 1)
+                    If iNetPrice2 > iNetPriceWhole + 0.44 Then
+                        iTotalDisc = iUnitPrice - (iNetPriceWhole + 1)
                     Else
-                        iTotalDisc = iUnitPrice - std.Round(i2p3, 0)
+                        iTotalDisc = iUnitPrice - std.Round(iNetPrice2, 0)
                     End If
             End Select
         End If

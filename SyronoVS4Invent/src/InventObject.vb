@@ -245,7 +245,7 @@ Public Class InventObject
             Dim FinalSQLCon As String
             Dim Quantity_ConText As String
             Dim Flds As String, Fld_CurCode As String, Fld_PriceText As String, Fld_FreeTPOSCode As String, Fld_FreeTUntCode As String, Fld_FreeQuantity As String
-            Dim QuantityType As Double
+            Dim FreeQuantity As Double
             Dim qDA As New OleDb.OleDbDataAdapter, SQL As String
             Dim GETPROMOTION As String
             Dim tb As New DataTable, tb_admin As New DataTable
@@ -328,14 +328,14 @@ Public Class InventObject
                         ' TPMMFromQuantity bought. Free 1 per 10 with Quantity 25 gives 1 * (25 \
                         ' 10) = 2. The > 0 check avoids dividing by zero. Other types return the
                         ' free quantity unchanged.
-                        QuantityType = std.StrVal("" & tb.Rows(0).Item(Fld_FreeQuantity))
+                        FreeQuantity = std.StrVal("" & tb.Rows(0).Item(Fld_FreeQuantity))
                         If std.StrVal("" & tb.Rows(0).Item("TPMMQuantityType")) = 0 Then
                             If tb.Rows(0).Item("TPMMFromQuantity") > 0 Then
-                                QuantityType = QuantityType * (Quantity \ tb.Rows(0).Item("TPMMFromQuantity"))
+                                FreeQuantity = FreeQuantity * (Quantity \ tb.Rows(0).Item("TPMMFromQuantity"))
                             End If
                         End If
                         Fld_FreeTUntCode = "TPMMFreeTUntCode" & PriceChannel + 1
-                        GETPROMOTION = "" & tb.Rows(0).Item(Flds) & ";" & "" & ";" & tb.Rows(0).Item(Fld_CurCode) & ";" & tb.Rows(0).Item(Fld_PriceText) & ";" & tb.Rows(0).Item(Fld_FreeTPOSCode) & ";" & QuantityType & ";" & tb.Rows(0).Item(Fld_FreeTUntCode) & ";" & tb.Rows(0).Item("TPMMType") & ";" & tb.Rows(0).Item("TPMMFullMerge")
+                        GETPROMOTION = "" & tb.Rows(0).Item(Flds) & ";" & "" & ";" & tb.Rows(0).Item(Fld_CurCode) & ";" & tb.Rows(0).Item(Fld_PriceText) & ";" & tb.Rows(0).Item(Fld_FreeTPOSCode) & ";" & FreeQuantity & ";" & tb.Rows(0).Item(Fld_FreeTUntCode) & ";" & tb.Rows(0).Item("TPMMType") & ";" & tb.Rows(0).Item("TPMMFullMerge")
                     End If
                 End If
             End If
@@ -356,14 +356,14 @@ Public Class InventObject
                         Fld_PriceText = "TPMMDiscountText" & PriceChannel + 1
                         Fld_FreeTPOSCode = "TPMMFreeTPOSCode" & PriceChannel + 1
                         Fld_FreeQuantity = "TPMMFreeQuantity" & PriceChannel + 1
-                        QuantityType = std.StrVal("" & tb.Rows(0).Item(Fld_FreeQuantity))
+                        FreeQuantity = std.StrVal("" & tb.Rows(0).Item(Fld_FreeQuantity))
                         If std.StrVal("" & tb.Rows(0).Item("TPMMQuantityType")) = 0 Then
                             If tb.Rows(0).Item("TPMMFromQuantity") > 0 Then
-                                QuantityType = QuantityType * (Quantity \ tb.Rows(0).Item("TPMMFromQuantity"))
+                                FreeQuantity = FreeQuantity * (Quantity \ tb.Rows(0).Item("TPMMFromQuantity"))
                             End If
                         End If
                         Fld_FreeTUntCode = "TPMMFreeTUntCode" & PriceChannel + 1
-                        GETPROMOTION = "" & tb.Rows(0).Item(Flds) & ";" & "" & ";" & tb.Rows(0).Item(Fld_CurCode) & ";" & tb.Rows(0).Item(Fld_PriceText) & ";" & tb.Rows(0).Item(Fld_FreeTPOSCode) & ";" & QuantityType & ";" & tb.Rows(0).Item(Fld_FreeTUntCode) & ";" & tb.Rows(0).Item("TPMMType") & ";" & tb.Rows(0).Item("TPMMFullMerge")
+                        GETPROMOTION = "" & tb.Rows(0).Item(Flds) & ";" & "" & ";" & tb.Rows(0).Item(Fld_CurCode) & ";" & tb.Rows(0).Item(Fld_PriceText) & ";" & tb.Rows(0).Item(Fld_FreeTPOSCode) & ";" & FreeQuantity & ";" & tb.Rows(0).Item(Fld_FreeTUntCode) & ";" & tb.Rows(0).Item("TPMMType") & ";" & tb.Rows(0).Item("TPMMFullMerge")
                     End If
                 Else : GETPROMOTION = "0;0;;;;0;;0;0"
                 End If
@@ -391,7 +391,7 @@ Public Class InventObject
     ''' comes from the documents. An empty TPOSCode skips all lookups and returns price 0.
     ''' </summary>
     Function GETLASTPRICETR(ByVal DataObj As DatabaseEnvironment, ByVal iDate As Date, ByVal ARCode As String, ByVal TPOSCode As String, ByVal UnitCode As String, Optional ByVal Quantity As Double = 0, Optional ByVal PriceChannel As Integer = 0, Optional ByVal IncludePromotion As Boolean = True) As String
-        Dim xPOSCode As String = TPOSCode, Minute_No As Decimal, GETPRICE As String
+        Dim xPOSCode As String = TPOSCode, LastPrice As Decimal, GETPRICE As String
         Dim CurCode As String
         Dim LastQuotationDate As Date, LastQuotationTime As String, LastVSODate As Date, LastIoMDate As Date
         Dim TotalUnit As Double
@@ -417,30 +417,30 @@ Public Class InventObject
                 Select Case DocType
                     Case 0
                         ' In every document type only lines with IsPremium=0 supply the price.
-                        Minute_No = dbl.GETFieldValueSQL("TQuBPrice", "SELECT TQuBPrice FROM VS4VQuotation WHERE TQuoTARNCode='" & SqlStr(ARCode) & "' AND  TQuBIsPremium=0 AND TQuoApproveStatus=1 and TQuoCancelStatus<>1 AND TQuBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TQuoDate,TQuoNo DESC", DataObj.ConnectionString)
+                        LastPrice = dbl.GETFieldValueSQL("TQuBPrice", "SELECT TQuBPrice FROM VS4VQuotation WHERE TQuoTARNCode='" & SqlStr(ARCode) & "' AND  TQuBIsPremium=0 AND TQuoApproveStatus=1 and TQuoCancelStatus<>1 AND TQuBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TQuoDate,TQuoNo DESC", DataObj.ConnectionString)
                         Unit_No = dbl.GETFieldValueSQL("TQuBUnitCalc", "SELECT TQuBUnitCalc FROM VS4VQuotation WHERE TQuoTARNCode='" & SqlStr(ARCode) & "' AND  TQuBIsPremium=0 AND  TQuoApproveStatus=1 and TQuoCancelStatus<>1 AND TQuBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TQuoDate,TQuoNo DESC", DataObj.ConnectionString)
                         TotalUnit = dbl.GETFieldValueSQL("TQuBQuantity", "SELECT TQuBQuantity FROM VS4VQuotation WHERE TQuoTARNCode='" & SqlStr(ARCode) & "' AND  TQuBIsPremium=0 AND  TQuoApproveStatus=1 and TQuoCancelStatus<>1 AND TQuBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TQuoDate,TQuoNo DESC", DataObj.ConnectionString)
                     Case 1
-                        Minute_No = dbl.GETFieldValueSQL("TSOBPrice", "SELECT TSOBPrice FROM VS4VSO WHERE TSODTARNCode='" & SqlStr(ARCode) & "' AND TSOBIsPremium=0 AND TSODApproveStatus=1 and TSODCancelStatus<>1 AND TSOBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TSODDate,TSODNo DESC", DataObj.ConnectionString)
+                        LastPrice = dbl.GETFieldValueSQL("TSOBPrice", "SELECT TSOBPrice FROM VS4VSO WHERE TSODTARNCode='" & SqlStr(ARCode) & "' AND TSOBIsPremium=0 AND TSODApproveStatus=1 and TSODCancelStatus<>1 AND TSOBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TSODDate,TSODNo DESC", DataObj.ConnectionString)
                         Unit_No = dbl.GETFieldValueSQL("TSOBUnitCalc", "SELECT TSOBUnitCalc FROM VS4VSO WHERE TSODTARNCode='" & SqlStr(ARCode) & "' AND TSOBIsPremium=0 AND TSODApproveStatus=1 and TSODCancelStatus<>1 AND TSOBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TSODDate,TSODNo DESC", DataObj.ConnectionString)
                         TotalUnit = dbl.GETFieldValueSQL("TSOBQuantity", "SELECT TSOBQuantity FROM VS4VSO WHERE TSODTARNCode='" & SqlStr(ARCode) & "' AND TSOBIsPremium=0 AND TSODApproveStatus=1 and TSODCancelStatus<>1 AND TSOBTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TSODDate,TSODNo DESC", DataObj.ConnectionString)
                     Case 2
-                        Minute_No = dbl.GETFieldValueSQL("TIoMPrice", "SELECT TIoMPrice FROM VS4VARInvoice WHERE TIvoTARNCode='" & SqlStr(ARCode) & "' AND  TIoMIsPremium=0  AND  TIvoApproveStatus=1 and TIvoCancelStatus<>1 AND TIoMTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TIvoDate,TIvoNo DESC", DataObj.ConnectionString)
+                        LastPrice = dbl.GETFieldValueSQL("TIoMPrice", "SELECT TIoMPrice FROM VS4VARInvoice WHERE TIvoTARNCode='" & SqlStr(ARCode) & "' AND  TIoMIsPremium=0  AND  TIvoApproveStatus=1 and TIvoCancelStatus<>1 AND TIoMTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TIvoDate,TIvoNo DESC", DataObj.ConnectionString)
                         Unit_No = dbl.GETFieldValueSQL("TIoMUnitCalc", "SELECT TIoMUnitCalc FROM VS4VARInvoice WHERE TIvoTARNCode='" & SqlStr(ARCode) & "' AND  TIoMIsPremium=0  AND  TIvoApproveStatus=1 and TIvoCancelStatus<>1 AND TIoMTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TIvoDate,TIvoNo DESC", DataObj.ConnectionString)
                         TotalUnit = dbl.GETFieldValueSQL("TIoMQuantity", "SELECT TIoMQuantity FROM VS4VARInvoice WHERE TIvoTARNCode='" & SqlStr(ARCode) & "' AND  TIoMIsPremium=0  AND  TIvoApproveStatus=1 and TIvoCancelStatus<>1 AND TIoMTPOSCode='" & SqlStr(xPOSCode) & "' ORDER BY TIvoDate,TIvoNo DESC", DataObj.ConnectionString)
                     Case Else
                         Dim lArr As String()
                         GETPRICE = GETPRICE3(DataObj, iDate, ARCode, xPOSCode, UnitCode, Quantity, PriceChannel, True, "")
                         lArr = Split(GETPRICE, ";")
-                        Minute_No = std.StrVal("" & lArr.GetValue(0))
+                        LastPrice = std.StrVal("" & lArr.GetValue(0))
                         Unit_No = 0
                         TotalUnit = Quantity
                 End Select
             End If
-            GETLASTPRICETR = "" & Minute_No & ";;" & CurCode & ";" & LastQuotationTime & ";;0;"
+            GETLASTPRICETR = "" & LastPrice & ";;" & CurCode & ";" & LastQuotationTime & ";;0;"
         Catch ex As Exception
             ' On failure, the price read so far, or 0, is still returned in the same layout.
-            GETLASTPRICETR = "" & Minute_No & ";;" & CurCode & ";" & LastQuotationTime & ";;0;"
+            GETLASTPRICETR = "" & LastPrice & ";;" & CurCode & ";" & LastQuotationTime & ";;0;"
         End Try
     End Function
 

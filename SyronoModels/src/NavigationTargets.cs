@@ -1,6 +1,6 @@
 namespace Syrono.Models
 {
-    // Entity classes that no part of the first commit holds, named only as the element type of a
+    // Entity classes that no other file holds, named only as the element type of a
     // navigation property by the classes that SyronoWeb's ERPEntities model needs (VS4TEmployee,
     // VS4TEmployee2, VS4TLocation, VS4TOtherIncome) and by the classes those name in turn. Nothing
     // reads or writes a member of them, and no model maps them.

@@ -1,4 +1,4 @@
-// Namespaces that the code imports and uses nothing from; they hold no type of the first commit.
+// Namespaces that the code imports and uses nothing from; no other file declares a type in them.
 namespace Syrono.Web.Models.DAO { }
 namespace Syrono.Web.Converter { }
 namespace Syrono.Web.Responses { }

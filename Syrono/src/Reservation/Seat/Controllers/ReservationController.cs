@@ -219,9 +219,7 @@ namespace Syrono.Reservation.Seat.Controllers
                 string[] Arr1 = Seat.mSeat.Split(',');
                 //ใช้ Linq แทน
 
-                Object Count = Db.VS4TSOMBs.Where(c => c.TSOBTSODNo.Equals(Sono)).Select(c => c.TSOBLn).ToList().DefaultIfEmpty(0).Max();
-
-                int ln = Convert.ToInt32(Count);
+                int ln = Db.VS4TSOMBs.Where(c => c.TSOBTSODNo.Equals(Sono)).Select(c => c.TSOBLn).ToList().DefaultIfEmpty(0).Max();
 
                 InvoiceController IC = new InvoiceController();
                 for (int i = 0; i < Arr1.Length; i++)
@@ -282,9 +280,9 @@ namespace Syrono.Reservation.Seat.Controllers
             Db.SubmitChanges();
             //แก้ไข Status เป็น 1
             var TSOMB = Db.VS4TSOMBs.Where(p => p.TSOBTSODNo.Equals(Seat.mSONo)).ToList();
-            foreach (VS4TSOMB all in TSOMB)
+            foreach (VS4TSOMB line in TSOMB)
             {
-                all.TSOBStatus = 1;
+                line.TSOBStatus = 1;
             }
             Db.SubmitChanges();
             return Json("", JsonRequestBehavior.AllowGet);

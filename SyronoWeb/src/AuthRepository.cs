@@ -18,9 +18,8 @@ namespace Syrono.Web
         public bool GetPermission(string CommandAlias,string UserName, string Token)
         {
             bool result = true;
-            string tempToken = "";
 
-            if (Token == getToken(UserName, tempToken))
+            if (Token == getToken(UserName, ""))
             {
                 result = true;
             }

@@ -11,8 +11,7 @@ namespace Syrono.Web.Controllers
     {
         public ActionResult Index()
         {
-            string appUrl = "/App";
-            return Redirect(appUrl);
+            return Redirect("/App");
         }
 
         public ActionResult About()

@@ -45,12 +45,12 @@ namespace Syrono.Web.Controllers
 
             ReportApiController _reportapi = new ReportApiController();
 
-            string s = _reportapi.GetValue(path, "ReportPath");
-            string fileName = _reportapi.GetValue(s, "filename") + "-" + DateTime.Now.ToString("yyyyMMddHHmmss") + "-" + GetRandomString() + ".pdf";
+            string reportPath = _reportapi.GetValue(path, "ReportPath");
+            string fileName = _reportapi.GetValue(reportPath, "filename") + "-" + DateTime.Now.ToString("yyyyMMddHHmmss") + "-" + GetRandomString() + ".pdf";
             string full_path = HttpContext.Current.Server.MapPath("~/App_Data/Temp/" + fileName);
-            string _fullpath = _reportapi.GetValue(s, "fullpath");
+            string reportDir = _reportapi.GetValue(reportPath, "fullpath");
 
-            await ReportGenerator.GeneratePDF(sql, full_path, s, conditions, _fullpath);
+            await ReportGenerator.GeneratePDF(sql, full_path, reportPath, conditions, reportDir);
 
             return Ok(fileName);
         }

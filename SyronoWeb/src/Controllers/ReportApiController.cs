@@ -45,7 +45,7 @@ namespace Syrono.Web.Controllers
                 System.Web.HttpContext.Current.Items.Add("conditions", jsonResult["conditions"]);
 
             }
-            return ReportHelper.ProcessReport((Dictionary<string, object>)jsonResult, this);
+            return ReportHelper.ProcessReport(jsonResult, this);
         }
 
         [ActionName("GetResource")]
@@ -80,7 +80,7 @@ namespace Syrono.Web.Controllers
                     {
                         Name = "conditions",
                         Labels = new List<string> { "conditions" },
-                        Values = new List<string> { conditions.ToString() }
+                        Values = new List<string> { conditions }
                     });
 
                     char[] delimiters = ";".ToCharArray();
@@ -89,12 +89,12 @@ namespace Syrono.Web.Controllers
                     foreach (string text in conditions.Split(delimiters))
                     {
                         char[] delimiters2 = "=".ToCharArray();
-                        string[] indi = text.Split(delimiters2);
+                        string[] pair = text.Split(delimiters2);
                         Paralist.Add(new Syncfusion.Reports.EJ.ReportParameter
                         {
-                            Name = indi[0],
-                            Labels = new List<string> { indi[0] },
-                            Values = new List<string> { indi[1].ToString() }
+                            Name = pair[0],
+                            Labels = new List<string> { pair[0] },
+                            Values = new List<string> { pair[1] }
                         });
                     }
                 }
@@ -131,9 +131,9 @@ namespace Syrono.Web.Controllers
 
                     string sql = Dset.First().Query.CommandText;
 
-                    string DS = DataSourceChannel(report.DataSources, Dset.First().Query.DataSourceName);
+                    string connectionString = DataSourceChannel(report.DataSources, Dset.First().Query.DataSourceName);
 
-                    table = GetDataTable(sql, DS, param, reportOption.ReportModel.Parameters);
+                    table = GetDataTable(sql, connectionString, param, reportOption.ReportModel.Parameters);
 
                     ((List<Syncfusion.Reports.EJ.ReportDataSource>)reportOption.SubReportModel.DataSources).Clear();
                     ((List<Syncfusion.Reports.EJ.ReportDataSource>)reportOption.SubReportModel.DataSources).Add(new Syncfusion.Reports.EJ.ReportDataSource()
@@ -167,9 +167,9 @@ namespace Syrono.Web.Controllers
                     }
                     
 
-                    string DS = DataSourceChannel(report.DataSources, Dset.First().Query.DataSourceName);
+                    string connectionString = DataSourceChannel(report.DataSources, Dset.First().Query.DataSourceName);
 
-                    table = GetDataTable(sql, DS, param, reportOption.ReportModel.Parameters);
+                    table = GetDataTable(sql, connectionString, param, reportOption.ReportModel.Parameters);
 
                     ((List<Syncfusion.Reports.EJ.ReportDataSource>)reportOption.ReportModel.DataSources).Add(new Syncfusion.Reports.EJ.ReportDataSource()
                     {
@@ -193,14 +193,11 @@ namespace Syrono.Web.Controllers
         }
         public DataTable GetDataTable(string querystr, string connection, ReportParameters _params, IEnumerable<Syncfusion.Reports.EJ.ReportParameter> _reparams)
         {
-
-
-            string sql = querystr;
             DataTable table = new DataTable();
             try {
                 using (SqlConnection conc = new SqlConnection(connection))
                 {
-                    using (SqlCommand cmd = new SqlCommand(string.Format(sql), conc))
+                    using (SqlCommand cmd = new SqlCommand(string.Format(querystr), conc))
                     {
                         conc.Open();
                         if (_reparams != null && _reparams.Count() > 0)
@@ -237,13 +234,13 @@ namespace Syrono.Web.Controllers
             ReportDefinition report = new ReportDefinition();
             FileInfo fileInfo = new FileInfo(path);
             FileStream sourceStream = new FileStream(fileInfo.FullName, FileMode.Open, FileAccess.Read, FileShare.Read);
-            XElement element = XElement.Load(XmlReader.Create((Stream)sourceStream));
-            string s = ((IEnumerable<XAttribute>)element.Attributes()).Where((attribute => attribute.Name.LocalName == "xmlns")).Select((attribute => attribute.Value)).FirstOrDefault<string>();
+            XElement element = XElement.Load(XmlReader.Create(sourceStream));
+            string s = element.Attributes().Where((attribute => attribute.Name.LocalName == "xmlns")).Select((attribute => attribute.Value)).FirstOrDefault<string>();
 
             XmlSerializer serializer = new XmlSerializer(typeof(ReportDefinition), s);
             using (StringReader stringReader = new StringReader(element.ToString()))
             {
-                report = (ReportDefinition)serializer.Deserialize((TextReader)stringReader);
+                report = (ReportDefinition)serializer.Deserialize(stringReader);
             }
 
                 sourceStream.Close();

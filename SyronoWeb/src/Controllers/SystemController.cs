@@ -37,19 +37,19 @@ namespace Syrono.Web.Controllers
 
             result.UserName = data.UserName;
 
-            var temp1 = from d in db.VS4TUser
+            var userQuery = from d in db.VS4TUser
                         where d.TUsrName == data.UserName
                         select d;
 
-            VS4TUser temp2 = temp1.FirstOrDefault();
-            if (temp2 != null)
+            VS4TUser user = userQuery.FirstOrDefault();
+            if (user != null)
             {
                 string strPass;
 
                 strPass = vs4std.CalculateMD5(vs4std.EncryptBS(data.Password, SystemPassword));
-                if (temp2.TUsrPassword == strPass)
+                if (user.TUsrPassword == strPass)
                 {
-                    var temp3 = from d in db.VS4TUser
+                    var userEmployeeQuery = from d in db.VS4TUser
                                 where d.TUsrName.Equals(data.UserName)
                                 join ue in db.VS4TUserEmployee on d.TUsrID equals ue.TUsETUsrID
                                 select new
@@ -64,10 +64,10 @@ namespace Syrono.Web.Controllers
                                 };
 
 
-                    var temp4 = temp3.FirstOrDefault();
+                    var userEmployee = userEmployeeQuery.FirstOrDefault();
 
-                    var temp5 = from d in db.VS4TEmployee
-                                where d.TEmpCode.Equals(temp4.TUsETEmpCode)
+                    var employeeQuery = from d in db.VS4TEmployee
+                                where d.TEmpCode.Equals(userEmployee.TUsETEmpCode)
                                 join b in db.VS4TBranch on d.TEmpTBraCode equals b.TBraCode 
                                 select new
                                 {
@@ -79,18 +79,18 @@ namespace Syrono.Web.Controllers
                                     b.TBraName,
                                     b.TBraName2
                                 };
-                    var temp6 = temp5.FirstOrDefault();
+                    var employee = employeeQuery.FirstOrDefault();
 
-                    result.UserID = temp4.TUsrID;
+                    result.UserID = userEmployee.TUsrID;
                     result.Type = 9;
-                    result.EmpCode = temp4.TUsETEmpCode;
+                    result.EmpCode = userEmployee.TUsETEmpCode;
                     result.DivCode = "";
                     result.DivName = "";
-                    if (temp6 != null)
+                    if (employee != null)
                     {
-                        result.EmpName = temp6.TEmpFullName;
-                        result.BranchCode = temp6.TEmpTBraCode;
-                        result.BranchName = temp6.TBraName;
+                        result.EmpName = employee.TEmpFullName;
+                        result.BranchCode = employee.TEmpTBraCode;
+                        result.BranchName = employee.TBraName;
                     }
                     else
                     {

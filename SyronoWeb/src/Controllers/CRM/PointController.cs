@@ -73,19 +73,18 @@ namespace Syrono.Web.Controllers.CRM
             var fromDate = Convert.ToDateTime(data.formData.fromDate);
             var toDate = Convert.ToDateTime(data.formData.toDate);
 
-            dynamic rs = vs4dbl2.GetCustomerPointTransaction(vs4dbl2, new Syrono.VS4Database2.DatabaseEnvironment
+            string sql = vs4dbl2.GetCustomerPointTransaction(vs4dbl2, new Syrono.VS4Database2.DatabaseEnvironment
             {
                 ConnectionString = conStr
             }, customerId, fromDate, toDate, false);
 
-            var t = new DataApiController();
-            string sql = rs;
+            var dataApi = new DataApiController();
             string datasourceName = data.datasourceName;
             if (sql == "" || sql == null) { sql = "SELECT 1 WHERE 1=2"; }
             if (datasourceName != "AppEntities") { datasourceName = "ERPEntities"; }//get ERPEntities ตามเอาอันนี้
-            var dx = t.GetDataTable(sql, t.GetConnectionString(datasourceName));
-            if (dx == null) { sql = "SELECT 1 WHERE 1=2"; dx = t.GetDataTable(sql, t.GetConnectionString(datasourceName)); }
-            return Ok(dx);
+            var table = dataApi.GetDataTable(sql, dataApi.GetConnectionString(datasourceName));
+            if (table == null) { sql = "SELECT 1 WHERE 1=2"; table = dataApi.GetDataTable(sql, dataApi.GetConnectionString(datasourceName)); }
+            return Ok(table);
         }
 
         [HttpPost]

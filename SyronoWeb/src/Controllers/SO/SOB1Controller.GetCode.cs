@@ -56,7 +56,7 @@ namespace Syrono.Web.Controllers.SO
 
             string TPrjCode = formData.VS4TQuotation.TQuoTPrjCode;
             
-            string sDocNo = "";
+            string sPrjDocCode = "";
             var c_project = (from d in db.VS4TProject
                              where d.TPrjCode.Equals(TPrjCode)
                              select new {
@@ -65,7 +65,7 @@ namespace Syrono.Web.Controllers.SO
             // An unknown project leaves the document code as an empty string.
             if (c_project != null)
             {
-                sDocNo = c_project.TPrjDocCode;
+                sPrjDocCode = c_project.TPrjDocCode;
             }
 
             short nIsEdited = 0;
@@ -87,7 +87,7 @@ namespace Syrono.Web.Controllers.SO
                 // Only the branch code, dates, book, account and project values vary here; the
                 // blank strings and false flags are passed in the order GetCode16 expects, so a
                 // shift in position changes which argument is which.
-                code = vs4dbl2.GetCode16("WQUOTATION", conStr, conStr, TQuoDocDate, c_branch.TBraCode, false, false, 0L, false, TQuoTQBkCode, TQuoTARNCode, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", TPrjCode, TQuoTARNCode, sDocNo, false, nIsEdited);
+                code = vs4dbl2.GetCode16("WQUOTATION", conStr, conStr, TQuoDocDate, c_branch.TBraCode, false, false, 0L, false, TQuoTQBkCode, TQuoTARNCode, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", TPrjCode, TQuoTARNCode, sPrjDocCode, false, nIsEdited);
             }
 
 

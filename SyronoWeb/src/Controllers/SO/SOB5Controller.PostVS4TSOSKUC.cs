@@ -41,8 +41,8 @@ namespace Syrono.Web.Controllers.SO
                 var brac = (from d in db.VS4TBranch where d.TBraTBrTAlias.Equals("HEADOFFICE") select new { d.TBraCode }).FirstOrDefault(); 
                 data.VS4TSO.TSODTBraCode = brac.TBraCode ?? ""; 
             }
-            var c = data.VS4TSO.ToObject<VS4TSO>();
-            var d2 = data.VS4TSOMB.ToObject<List<VS4TSOMB>>();
+            var head = data.VS4TSO.ToObject<VS4TSO>();
+            var detailData = data.VS4TSOMB.ToObject<List<VS4TSOMB>>();
             // Nothing is saved unless the order number is non-empty; otherwise the model state is
             // returned as a bad request.
             if (data.VS4TSO.TSODNo != "")
@@ -56,7 +56,7 @@ namespace Syrono.Web.Controllers.SO
                         // When item lines are sent, every stored delivery, item and progress row
                         // for the original number is removed first so the lines can be rebuilt.
                         // Deliveries are deleted before the items they belong to.
-                        if (d2 != null)
+                        if (detailData != null)
                         {
                             string sql = "DELETE FROM VS4TSODelivery WHERE TMDSTSOBTSODNo=@p0";
                             db.Database.ExecuteSqlCommand(sql, id);
@@ -72,60 +72,60 @@ namespace Syrono.Web.Controllers.SO
                         {
                             // When creating, a number that already exists is rejected with 409
                             // rather than overwritten.
-                            VS4TSO exist = await db.VS4TSO.FindAsync(c.TSODNo);
+                            VS4TSO exist = await db.VS4TSO.FindAsync(head.TSODNo);
                             if (exist != null)
                             {
                                 return Conflict();
                             }
                             // New orders start with cancel, confirm and approve statuses all at 0.
-                            c.TSODCancelStatus = 0;
-                            c.TSODConfirmStatus = 0;
-                            c.TSODApproveStatus = 0;
-                            c.TSODFlag1 = 1;
-                            c.TSODType = 0;
-                            c.TSODFlag3 = DateTime.Now;
-                            c.TSODCreateBy = HttpContext.Current.Items["UserID"].ToString();
-                            c.TSODCreateDate = DateTime.Now;
-                            c.TSODEditCode = HttpContext.Current.Items["UserID"].ToString();
-                            c.TSODEditBy = HttpContext.Current.Items["UserID"].ToString();
-                            c.TSODEditDate = DateTime.Now;
+                            head.TSODCancelStatus = 0;
+                            head.TSODConfirmStatus = 0;
+                            head.TSODApproveStatus = 0;
+                            head.TSODFlag1 = 1;
+                            head.TSODType = 0;
+                            head.TSODFlag3 = DateTime.Now;
+                            head.TSODCreateBy = HttpContext.Current.Items["UserID"].ToString();
+                            head.TSODCreateDate = DateTime.Now;
+                            head.TSODEditCode = HttpContext.Current.Items["UserID"].ToString();
+                            head.TSODEditBy = HttpContext.Current.Items["UserID"].ToString();
+                            head.TSODEditDate = DateTime.Now;
                             data.PROG_ID = programid;
-                            db.VS4TSO.Add(c);
+                            db.VS4TSO.Add(head);
                         }
                         else
                         {
-                            tso.TSODNo = c.TSODNo;
-                            tso.TSODTPrjCode = c.TSODTPrjCode;
-                            tso.TSODTRCACode = c.TSODTRCACode;
-                            tso.TSODDate = c.TSODDate;
-                            tso.TSODTARNCode = c.TSODTARNCode;
-                            tso.TSODCustomerName = c.TSODCustomerName;
-                            tso.TSODTARDCode = c.TSODTARDCode;
-                            tso.TSODTEmpCode = c.TSODTEmpCode;
-                            tso.TSODRefNo = c.TSODRefNo;
-                            tso.TSODRefNo2 = c.TSODRefNo2;
-                            tso.TSODPriceChannel = c.TSODPriceChannel;
-                            tso.TSODDeliveryDate = c.TSODDeliveryDate;
-                            tso.TSODDescription = c.TSODDescription;
-                            tso.TSODCondition1 = c.TSODCondition1;
-                            tso.TSODConditionDay1 = c.TSODConditionDay1;
-                            tso.TSODConditionDay = c.TSODConditionDay;
-                            tso.TSODDepositText = c.TSODDepositText;
-                            tso.TSODDeposit = c.TSODDeposit;
-                            tso.TSODDiscountList = c.TSODDiscountList;
-                            tso.TSODDiscountText = c.TSODDiscountText;
-                            tso.TSODDiscountTotal = c.TSODDiscountTotal;
-                            tso.TSODTotal = c.TSODTotal;
-                            tso.TSODNetTotal = c.TSODNetTotal;
-                            tso.TSODTotalInRate = c.TSODTotalInRate;
-                            tso.TSODExchangeRate = c.TSODExchangeRate;
+                            tso.TSODNo = head.TSODNo;
+                            tso.TSODTPrjCode = head.TSODTPrjCode;
+                            tso.TSODTRCACode = head.TSODTRCACode;
+                            tso.TSODDate = head.TSODDate;
+                            tso.TSODTARNCode = head.TSODTARNCode;
+                            tso.TSODCustomerName = head.TSODCustomerName;
+                            tso.TSODTARDCode = head.TSODTARDCode;
+                            tso.TSODTEmpCode = head.TSODTEmpCode;
+                            tso.TSODRefNo = head.TSODRefNo;
+                            tso.TSODRefNo2 = head.TSODRefNo2;
+                            tso.TSODPriceChannel = head.TSODPriceChannel;
+                            tso.TSODDeliveryDate = head.TSODDeliveryDate;
+                            tso.TSODDescription = head.TSODDescription;
+                            tso.TSODCondition1 = head.TSODCondition1;
+                            tso.TSODConditionDay1 = head.TSODConditionDay1;
+                            tso.TSODConditionDay = head.TSODConditionDay;
+                            tso.TSODDepositText = head.TSODDepositText;
+                            tso.TSODDeposit = head.TSODDeposit;
+                            tso.TSODDiscountList = head.TSODDiscountList;
+                            tso.TSODDiscountText = head.TSODDiscountText;
+                            tso.TSODDiscountTotal = head.TSODDiscountTotal;
+                            tso.TSODTotal = head.TSODTotal;
+                            tso.TSODNetTotal = head.TSODNetTotal;
+                            tso.TSODTotalInRate = head.TSODTotalInRate;
+                            tso.TSODExchangeRate = head.TSODExchangeRate;
                             // An exchange rate of 0 is stored as 1, so amounts converted by this
                             // rate are never zeroed.
                             if (tso.TSODExchangeRate == 0) tso.TSODExchangeRate = 1;
-                            tso.TSODVATRate = c.TSODVATRate;
-                            tso.TSODVATTotal = c.TSODVATTotal;
-                            tso.TSODGrandTotal = c.TSODGrandTotal;
-                            tso.TSODTaxBase = c.TSODTaxBase;
+                            tso.TSODVATRate = head.TSODVATRate;
+                            tso.TSODVATTotal = head.TSODVATTotal;
+                            tso.TSODGrandTotal = head.TSODGrandTotal;
+                            tso.TSODTaxBase = head.TSODTaxBase;
                             tso.TSODEditCode = HttpContext.Current.Items["UserID"].ToString();
                             tso.TSODEditDate = DateTime.Now;
                             // When the user changed the order number, the key itself is renamed
@@ -138,9 +138,9 @@ namespace Syrono.Web.Controllers.SO
                         // Lines are renumbered 1, 2, 3… in the order received, whatever numbers
                         // the client sent.
                         int ln = 0;
-                        if (d2 != null)
+                        if (detailData != null)
                         {
-                            foreach (VS4TSOMB item in d2)
+                            foreach (VS4TSOMB item in detailData)
                             {
                                 ln++;
                                 item.TSOBTSODNo = data.VS4TSO.TSODNo;
@@ -193,7 +193,7 @@ namespace Syrono.Web.Controllers.SO
                         throw ex;
                     }
                     // The saved order number is returned, which is the new one if it was renamed.
-                    return Ok(c.TSODNo);
+                    return Ok(head.TSODNo);
                 }
             }
             return BadRequest(ModelState);

@@ -32,7 +32,7 @@ namespace Syrono.Web.Controllers.SO
             string programId = formData.programId;
             string empName = formData.empName;
 
-            string k = formData.formData.VS4TSO.TSODNo;
+            string TSODNo = formData.formData.VS4TSO.TSODNo;
             short TSODRevision = 0;
             if (formData.formData.VS4TSO.TSODRevision != null)
             {
@@ -44,14 +44,14 @@ namespace Syrono.Web.Controllers.SO
             }
             else
             {
-                if (k != "")
+                if (TSODNo != "")
                 {
                     using (var dbTran = db.Database.BeginTransaction())
                     {
                         try
                         {
                             string empCode = HttpContext.Current.Items["UserID"].ToString();
-                            VS4TSO tso = await db.VS4TSO.FindAsync(k);
+                            VS4TSO tso = await db.VS4TSO.FindAsync(TSODNo);
                             if (tso != null)
                             {
                                 switch (processAction)

@@ -70,8 +70,7 @@ Partial Class ARList
             da.SelectCommand.Parameters.AddWithValue("?", p)
         Next
         da.Fill(ds, "VS4TAR")
-        Dim dv As DataView = ds.Tables("VS4TAR").DefaultView
-        GridView1.DataSource = dv
+        GridView1.DataSource = ds.Tables("VS4TAR").DefaultView
         GridView1.DataBind()
 
 

@@ -158,10 +158,9 @@ Public Class Machine
         Dim objConn As New OleDbConnection
         Dim objCmd As New OleDbCommand
         Dim objCmd2 As New OleDbCommand
-        Dim mDataTxt As String = txtDate.Text
         ' txtDate must hold day/month/year split by "/". Fewer than three parts throws when the
         ' parts are read below.
-        Dim DataSplit() As String = mDataTxt.Split(Convert.ToChar("/"))
+        Dim DataSplit() As String = txtDate.Text.Split(Convert.ToChar("/"))
         Dim bdate As DateTime
         Dim CDate1 As DateTime
         CDate1 = vs4std.CTDATE(DataSplit(0) & "/" & DataSplit(1) & "/" & DataSplit(2))
@@ -170,7 +169,7 @@ Public Class Machine
         ' that date's day number. 15/3/2024 gives 15/4/2024, minus 15 days is 31/3/2024. Starting
         ' 31/1/2024 gives 29/2/2024, minus 29 days is 31/1/2024.
         lastDay = EndDate.AddDays(-EndDate.Day)
-        Dim VastDay As Integer = lastDay.Day
+        Dim LastDayOfMonth As Integer = lastDay.Day
         ' Counts days from the start date to the end of its month, inclusive. 15/3 gives 17. The
         ' header uses this to split the month titles.
         CountDate = DateDiff(DateInterval.Day, CDate1, lastDay) + 1
@@ -237,8 +236,7 @@ Public Class Machine
 
         objDa = New OleDbDataAdapter(SQLStr, objConn)
         objDa.Fill(objDs, "VS4VSO")
-        Dim objView As DataView = objDs.Tables("VS4TProduct").DefaultView
-        GridPdt.DataSource = objView
+        GridPdt.DataSource = objDs.Tables("VS4TProduct").DefaultView
         GridPdt.DataBind()
         Dim bdate2 As DateTime
         Dim closeday As Boolean = False
@@ -283,13 +281,13 @@ Public Class Machine
                     Dim OutOfSO As Integer = Val(lblAmount.Text)
                     FoundLink.ID = AssId(index)
                     If Not IsNothing(FoundLink) Then
-                        Dim SODate As Integer = 0
+                        Dim BookedCount As Integer = 0
                         Dim OrderDate As Date
                         OrderDate = DrView.Item("TSOBUseDate")
                         ' One database round trip per booked cell, each on its own connection.
                         ' Large grids cost one query per booked day.
-                        SODate = chkStock(lblPdtCode.Text, OrderDate)
-                        OutOfSO = OutOfSO - SODate
+                        BookedCount = chkStock(lblPdtCode.Text, OrderDate)
+                        OutOfSO = OutOfSO - BookedCount
                         FoundLink.Text = ""
                         Dim stock As New ImageButton()
                         ' Only Number_0 to Number_99 images are looked up. Counts above 99 show
@@ -306,7 +304,7 @@ Public Class Machine
                         Url += "&StartDay=" & DataSplit(0)
                         Url += "&StartMonth=" & DataSplit(1)
                         Url += "&StartYear=" & DataSplit(2)
-                        Url += "&EndDay=" & VastDay
+                        Url += "&EndDay=" & LastDayOfMonth
                         Url += "&Year=" & bdate2.Year
                         Url += "&Month=" & bdate2.Month
                         Url += "&Day=" & bdate2.Day
@@ -352,7 +350,7 @@ Public Class Machine
                         Url += "&StartDay=" & DataSplit(0)
                         Url += "&StartMonth=" & DataSplit(1)
                         Url += "&StartYear=" & DataSplit(2)
-                        Url += "&EndDay=" & VastDay
+                        Url += "&EndDay=" & LastDayOfMonth
                         Url += "&Year=" & bdate2.Year
                         Url += "&Month=" & bdate2.Month
                         Url += "&Day=" & bdate2.Day
@@ -425,9 +423,9 @@ Public Class Machine
     ''' Maps a grid cell index to a day id: 6 gives "D1" and 36 gives "D31". Any other value gives
     ''' an empty string.
     ''' </summary>
-    Private Function AssId(ByVal bb As String) As String
+    Private Function AssId(ByVal cellIndex As String) As String
         Dim a As String = ""
-        Select Case bb
+        Select Case cellIndex
             Case 5 + 1
                 a = "D1"
             Case 5 + 2

@@ -28,23 +28,23 @@ Public Class NewCus
     Protected Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim SQLCmd, SQLCmd2 As OleDb.OleDbCommand
-        Dim ObjConnString As New OleDb.OleDbConnection
+        Dim objConn As New OleDb.OleDbConnection
 
         SQLCmd = New OleDbCommand
         SQLCmd2 = New OleDbCommand
 
         'เปิดทรานแอ็ค 
 
-        ObjConnString.ConnectionString = Session("ConnString")
+        objConn.ConnectionString = Session("ConnString")
 
-        ObjConnString.Open()
+        objConn.Open()
         Dim objTrans As OleDb.OleDbTransaction
-        objTrans = ObjConnString.BeginTransaction(IsolationLevel.ReadCommitted)
+        objTrans = objConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
         Try
 
             With SQLCmd
-                .Connection = ObjConnString
+                .Connection = objConn
                 .Transaction = objTrans
                 .CommandType = CommandType.Text
             End With
@@ -166,8 +166,8 @@ Public Class NewCus
             lblMessage.Text = "ไม่สามารถบันทึกได้ขณะนี้ - " & ex.Message
         End Try
 
-        ObjConnString.Close()
-        ObjConnString = Nothing
+        objConn.Close()
+        objConn = Nothing
 
         '------------------  Set Cookie -----------------------------------
 

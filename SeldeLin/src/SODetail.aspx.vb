@@ -43,7 +43,7 @@ Public Class SODetail
     Private Function CYear(ByVal bYear As String) As String
         Dim iYear As Integer = CInt(bYear)
         Dim iYear2 As Integer
-        iYear2 = Now.Year - CInt(iYear)
+        iYear2 = Now.Year - iYear
         If iYear2 = 0 Then
             CYear = CStr(iYear + 543)
         Else
@@ -350,8 +350,7 @@ Public Class SODetail
         System.Web.UI.ScriptManager.RegisterStartupScript(Me, GetType(System.Web.UI.Page), Me.UniqueID, "", True)
         Me.ttDetail.Visible = False
         UpdateConfirm()
-        Dim q As String = Request.Url.Query
-        Server.Transfer("SODetail.aspx" & q)
+        Server.Transfer("SODetail.aspx" & Request.Url.Query)
     End Sub
 
     Protected Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -364,8 +363,7 @@ Public Class SODetail
         Dim cookie2 As New HttpCookie("iRow")
         cookie2.Value = Request.QueryString("IndexRow")
         Response.Cookies.Add(cookie2)
-        Dim q As String = Request.Url.Query
-        Server.Transfer("SODetail.aspx" & q)
+        Server.Transfer("SODetail.aspx" & Request.Url.Query)
     End Sub
 
     Protected Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
@@ -374,8 +372,7 @@ Public Class SODetail
 
         UpdateAppove()
 
-        Dim q As String = Request.Url.Query
-        Server.Transfer("SODetail.aspx" & q)
+        Server.Transfer("SODetail.aspx" & Request.Url.Query)
     End Sub
 
     Protected Sub GV_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles GV.SelectedIndexChanged

@@ -107,127 +107,127 @@ Public Class SONew
             Select Case m
                 Case 1
                     D1.InnerText = dStart
-                    D1.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D1.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 2
                     D2.InnerHtml = dStart
-                    D2.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D2.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 3
                     D3.InnerHtml = dStart
-                    D3.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D3.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 4
                     D4.InnerHtml = dStart
-                    D4.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D4.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 5
                     D5.InnerHtml = dStart
-                    D5.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D5.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 6
                     D6.InnerHtml = dStart
-                    D6.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D6.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 7
                     D7.InnerHtml = dStart
-                    D7.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D7.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 8
                     D8.InnerHtml = dStart
-                    D8.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D8.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 9
                     D9.InnerHtml = dStart
-                    D9.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D9.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 10
                     D10.InnerHtml = dStart
-                    D10.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D10.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 11
                     D11.InnerHtml = dStart
-                    D11.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D11.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 12
                     D12.InnerHtml = dStart
-                    D12.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D12.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 13
                     D13.InnerHtml = dStart
-                    D13.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D13.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 14
                     D14.InnerHtml = dStart
-                    D14.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D14.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 15
                     D15.InnerHtml = dStart
-                    D15.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D15.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 16
                     D16.InnerHtml = dStart
-                    D16.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D16.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 17
                     D17.InnerHtml = dStart
-                    D17.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D17.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 18
                     D18.InnerHtml = dStart
-                    D18.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D18.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 19
                     D19.InnerHtml = dStart
-                    D19.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D19.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 20
                     D20.InnerHtml = dStart
-                    D20.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D20.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 21
                     D21.InnerHtml = dStart
-                    D21.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D21.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 22
                     D22.InnerHtml = dStart
-                    D22.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D22.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 23
                     D23.InnerHtml = dStart
-                    D23.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D23.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 24
                     D24.InnerHtml = dStart
-                    D24.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D24.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 25
                     D25.InnerHtml = dStart
-                    D25.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D25.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 26
                     D26.InnerHtml = dStart
-                    D26.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D26.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 27
                     D27.InnerHtml = dStart
-                    D27.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D27.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 28
                     D28.InnerHtml = dStart
-                    D28.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D28.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 29
                     D29.InnerHtml = dStart
-                    D29.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D29.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 30
                     D30.InnerHtml = dStart
-                    D30.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D30.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
                 Case 31
                     D31.InnerHtml = dStart
-                    D31.Attributes("title") = GGetMonth(dStart, CInt(Request.QueryString("StartDay")))
+                    D31.Attributes("title") = GetDateOfDay(dStart, CInt(Request.QueryString("StartDay")))
                     dStart = dStart + 1
             End Select
         Next
@@ -308,9 +308,9 @@ Public Class SONew
                                                 False, False, 0, False, DefaultBook, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", DefaultProject, "", "", False, 0)
         End If
     End Sub
-    Private Function GGetMonth(ByVal aa As String, ByVal StartDate As Integer) As String
+    Private Function GetDateOfDay(ByVal dayText As String, ByVal StartDate As Integer) As String
         Dim bDay As Integer
-        bDay = CInt(aa)
+        bDay = CInt(dayText)
         Dim ddate As String = ""
         If bDay >= StartDate Then
             ddate = bDay & "/" & lastDay.Month & "/" & lastDay.Year
@@ -447,7 +447,7 @@ Public Class SONew
                 MyCmd.ExecuteNonQuery()
                 '\chkมียอดขายของที่ยังไม่ ลบ, คันจำนวนของวัน นั้น
 
-                Dim MaxTban As Integer = 0
+                Dim MaxUsePerDay As Integer = 0
                 sql = "Select Sum(TPdtMaxUsePerDay) from VS4TProduct where TPdtCode=?"
                 With MyCmd
                     .CommandText = sql
@@ -455,9 +455,9 @@ Public Class SONew
                     .Parameters.AddWithValue("TPdtCode", If(bPdtCode, ""))
                 End With
                 If Not IsDBNull(MyCmd.ExecuteScalar) Then
-                    MaxTban = MyCmd.ExecuteScalar
+                    MaxUsePerDay = MyCmd.ExecuteScalar
                 Else
-                    MaxTban = 0
+                    MaxUsePerDay = 0
                 End If
                 sql = "Select count(TSOBLn) from VS4VSO where TSOBPOSCode=? and TSOBUseDate='" & tDate.Year & "-" & tDate.Month & "-" & tDate.Day & "' And TSODCancelStatus=0"
                 With MyCmd
@@ -467,9 +467,9 @@ Public Class SONew
                 End With
                 If Not IsDBNull(MyCmd.ExecuteScalar) Then
                     If CDbl(bStock) <> 0 Then
-                        bStock &= "," & (MaxTban - MyCmd.ExecuteScalar)
+                        bStock &= "," & (MaxUsePerDay - MyCmd.ExecuteScalar)
                     Else
-                        bStock = (MaxTban - MyCmd.ExecuteScalar)
+                        bStock = (MaxUsePerDay - MyCmd.ExecuteScalar)
                     End If
                 Else
                     bStock = CStr(0)
@@ -495,15 +495,15 @@ Public Class SONew
         MyConn.Close()
         MyConn = Nothing
     End Sub
-    Private Function chkYear(ByVal bb As String) As Integer
-        Dim aa As Integer
-        aa = Val(bb)
-        If aa < 1900 Then
-            aa += 543
-        ElseIf aa > 2500 Then
-            aa -= 543
+    Private Function chkYear(ByVal yearText As String) As Integer
+        Dim iYear As Integer
+        iYear = Val(yearText)
+        If iYear < 1900 Then
+            iYear += 543
+        ElseIf iYear > 2500 Then
+            iYear -= 543
         End If
-        Return aa
+        Return iYear
     End Function
     Public Function chkStock(ByVal bPdtCode As String, ByVal bDate As DateTime) As Integer
         Dim MyConn As New OleDbConnection

@@ -11,8 +11,8 @@ Partial Class SaleOrderReport
     Dim i As Integer
     Dim bFound As Boolean
     Dim strWhere As String
-    Dim A As Double, B As Integer
-    Dim C As Double
+    Dim dblTotalSale As Double, B As Integer
+    Dim dblTotalQty As Double
     Dim vs4std As New Syrono.DraneNix.StandardObject
     Dim vs4dbl As New Syrono.VS4Database.DatabaseObject
     Dim SystemPassword As String = "<system-password>"
@@ -48,7 +48,7 @@ Partial Class SaleOrderReport
     ''' Concatenating with "" turns Nothing into an empty string.
     ''' </summary>
     Private Function SqlText(ByVal value As Object) As String
-        Dim text As String = CStr("" & value)
+        Dim text As String = "" & value
         Return text.Replace("'", "''")
     End Function
 
@@ -155,8 +155,8 @@ Partial Class SaleOrderReport
 
         ' The totals are read only after DataBind, because RowDataBound adds to them while the
         ' grid binds. A new page instance is made for each request, so both start at zero.
-        txtTotalBill.Text = FormatNumber(C, 0, TriState.True)
-        txtTotalSale.Text = FormatNumber(A, 2, TriState.True)
+        txtTotalBill.Text = FormatNumber(dblTotalQty, 0, TriState.True)
+        txtTotalSale.Text = FormatNumber(dblTotalSale, 2, TriState.True)
 
     End Sub
 
@@ -229,7 +229,7 @@ Partial Class SaleOrderReport
             If Not IsDBNull(e.Row.DataItem("TSOBQuantity")) Then
                 lblTSOBQuantity.Text = "" & e.Row.DataItem("TSOBQuantity")
                 ' Quantity is counted only for rows whose quantity label exists and holds a value.
-                C = C + e.Row.DataItem("TSOBQuantity")
+                dblTotalQty = dblTotalQty + e.Row.DataItem("TSOBQuantity")
             End If
         End If
 
@@ -269,7 +269,7 @@ Partial Class SaleOrderReport
                 lblTSOBNetAmount.Text = FormatNumber(strVat, 2)
                 ' The net sales total adds the amount shown in the row, excluding VAT, not the raw
                 ' stored amount.
-                A = A + strVat
+                dblTotalSale = dblTotalSale + strVat
 
             End If
         End If

@@ -30,12 +30,12 @@ Partial Public Class SaleOrder
 
         ' The item code is held in the checkbox text, and chkUpdate treats an empty text there as
         ' an incomplete line.
-        Dim InitData As CheckBox = CType(e.Row.FindControl("lblItemNumber"), CheckBox)
-        If Not (IsNothing(InitData)) Then
+        Dim lblItemNumber As CheckBox = CType(e.Row.FindControl("lblItemNumber"), CheckBox)
+        If Not (IsNothing(lblItemNumber)) Then
             If Not IsDBNull(e.Row.DataItem("TSOBTPOSCode")) Then
-                InitData.Text = e.Row.DataItem("TSOBTPOSCode")
+                lblItemNumber.Text = e.Row.DataItem("TSOBTPOSCode")
             End If
-            InitData.Checked = True
+            lblItemNumber.Checked = True
         End If
 
         Dim lblDescription As TextBox = CType(e.Row.FindControl("lblDescription"), TextBox)
@@ -318,11 +318,11 @@ Partial Public Class SaleOrder
 
         If Session("ErrorMsg") = "" Then
             Dim i As Integer
-            Dim lblDescription As CheckBox
+            Dim lblItemNumber As CheckBox
 
             For i = 0 To GridSO.Rows.Count - 1
-                lblDescription = CType(GridSO.Rows(i).FindControl("lblItemNumber"), CheckBox)
-                If lblDescription.Text = "" Then
+                lblItemNumber = CType(GridSO.Rows(i).FindControl("lblItemNumber"), CheckBox)
+                If lblItemNumber.Text = "" Then
                     Session("ErrorMsg") = "กรุณาระบุ รายละเอียดให้ครบ"
                     Exit For
                 End If

@@ -17,7 +17,7 @@ Partial Public Class SaleOrder
             Dim i As Integer
             Dim strAndOr As String
             Dim strTemp As String
-            Dim string_Renamed As String
+            Dim strTermClause As String
             Dim string_Item As String
             Dim strAnd As String
             Dim strTerm As String
@@ -42,22 +42,22 @@ Partial Public Class SaleOrder
             i = UBound(aryItemCode)
             strTemp = ""
             For i = 0 To UBound(aryItemCode)
-                string_Renamed = ""
+                strTermClause = ""
                 If Trim(aryItemCode(i)) <> "" Then
                     ' The trailing "%" makes each term a prefix match on code, name or unit.
                     strTerm = Trim(aryItemCode(i)) & "%"
-                    string_Renamed = string_Renamed + " OR TPLPTPOSCode LIKE ?"
-                    string_Renamed = string_Renamed + " OR TPLPName LIKE ?"
-                    string_Renamed = string_Renamed + " OR TPLPTUntCode LIKE ?"
+                    strTermClause = strTermClause + " OR TPLPTPOSCode LIKE ?"
+                    strTermClause = strTermClause + " OR TPLPName LIKE ?"
+                    strTermClause = strTermClause + " OR TPLPTUntCode LIKE ?"
                     lstValues.InsertRange(0, New String() {strTerm, strTerm, strTerm})
                 End If
-                If Left(string_Renamed, 4) = " OR " Then
-                    string_Renamed = " (" & Right(string_Renamed, Len(string_Renamed) - 4) & " ) "
+                If Left(strTermClause, 4) = " OR " Then
+                    strTermClause = " (" & Right(strTermClause, Len(strTermClause) - 4) & " ) "
                 End If
-                If string_Renamed <> "" Then
+                If strTermClause <> "" Then
                     ' Example with "ab cd" and AND: the text becomes " AND (cd…)  AND (ab…) " and
                     ' the values become cd,cd,cd,ab,ab,ab.
-                    strTemp = strAndOr & string_Renamed & strTemp
+                    strTemp = strAndOr & strTermClause & strTemp
                 End If
             Next
             ' "  OR " is padded to five characters like " AND ", so one check finds the leading
@@ -92,12 +92,12 @@ Partial Public Class SaleOrder
             TextBox3.Text = ""
             TextBox4.Text = ""
             For i As Integer = 0 To GridSO.Rows.Count - 1
-                Dim Lastprice As CheckBox = CType(GridSO.Rows(i).FindControl("lblItemNumber"), CheckBox)
+                Dim lblItemNumber As CheckBox = CType(GridSO.Rows(i).FindControl("lblItemNumber"), CheckBox)
                 txtDisc = CType(GridSO.Rows(i).FindControl("lblDisc"), TextBox)
-                If Not IsNothing(Lastprice) Then
+                If Not IsNothing(lblItemNumber) Then
                     ' Only rows whose lblItemNumber checkbox has text take the customer's
                     ' discount.
-                    If Lastprice.Text <> "" Then
+                    If lblItemNumber.Text <> "" Then
                         txtDisc.Text = txtgetDisc.Text
                     End If
                 End If

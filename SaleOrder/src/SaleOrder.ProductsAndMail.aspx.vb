@@ -328,21 +328,15 @@ Partial Public Class SaleOrder
     End Sub
 
     Public Sub sendMail(ByVal MFr As String, ByVal MTo As String, ByVal Msubj As String, ByVal MBody As String, ByVal MAtt As String, ByVal MSmtp As String, ByVal MPw As String)
-        ' The local names are crossed, but MailMessage takes the sender first, so the message goes
-        ' from MFr to MTo. MFr is also the SMTP login name.
-        Dim Fromaddr As New System.Net.Mail.MailAddress(MTo)
-        Dim toaddr As New System.Net.Mail.MailAddress(MFr)
-        Dim message As New System.Net.Mail.MailMessage(toaddr, Fromaddr)
+        ' The message goes from MFr to MTo. MFr is also the SMTP login name.
+        Dim toAddress As New System.Net.Mail.MailAddress(MTo)
+        Dim fromAddress As New System.Net.Mail.MailAddress(MFr)
+        Dim message As New System.Net.Mail.MailMessage(fromAddress, toAddress)
 
         message.Subject = Msubj
         message.Body = MBody
         message.IsBodyHtml = True
         message.BodyEncoding = System.Text.Encoding.UTF8
-
-
-        Dim sSmtp As String = MSmtp
-        Dim sLogin As String = MFr
-        Dim sPwd As String = MPw
 
         Dim smtp As New System.Net.Mail.SmtpClient
 
@@ -351,8 +345,8 @@ Partial Public Class SaleOrder
         smtp.Port = 587
         smtp.EnableSsl = True
         smtp.UseDefaultCredentials = False
-        smtp.Credentials = New System.Net.NetworkCredential(sLogin, sPwd)
-        smtp.Host = sSmtp
+        smtp.Credentials = New System.Net.NetworkCredential(MFr, MPw)
+        smtp.Host = MSmtp
 
         smtp.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.Network
 

@@ -9,7 +9,7 @@ Partial Public Class SaleOrder
     Protected Sub Recaclulate()
         Dim aa As Integer
         Dim lblCodeBuf1, lblCodeBuf2, lblPriceNumberBuf As Label
-        Dim lblPriceTotalBuf As Double = 0
+        Dim nPriceTotal As Double = 0
         lblCodeBuf1 = New Label
         lblCodeBuf2 = New Label
         lblPriceNumberBuf = New Label
@@ -58,26 +58,26 @@ Partial Public Class SaleOrder
 
             End If
 
-            Dim I_Index1 As Integer
-            I_Index1 = PayTypeDropDL.SelectedIndex
+            Dim iLineFactor As Integer
+            iLineFactor = PayTypeDropDL.SelectedIndex
 
             ' A pay type past the first entry gives a multiplier of 0, which zeroes this row's
             ' total and discount; the first entry gives 1 and keeps them.
-            If I_Index1 > 0 Then
-                I_Index1 = 0
+            If iLineFactor > 0 Then
+                iLineFactor = 0
             Else
-                I_Index1 = 1
+                iLineFactor = 1
             End If
 
             ' The "" & prefix turns an empty or Nothing text into a string before StrVal reads it.
-            total.Text = FormatNumber(vs4std.StrVal("" & Quantity.Text) * vs4std.StrVal("" & price.Text) * I_Index1, 2)
+            total.Text = FormatNumber(vs4std.StrVal("" & Quantity.Text) * vs4std.StrVal("" & price.Text) * iLineFactor, 2)
             Discount.Text = bill.ValidDiscountTextList(Discount.Text, 2)
 
 
-            DiscountNumber.Text = CDbl(bill.GetValueDiscountTextList(vs4std.StrVal("" & price.Text),
-              Discount.Text, vs4std.StrVal("" & Quantity.Text))) * I_Index1
+            DiscountNumber.Text = bill.GetValueDiscountTextList(vs4std.StrVal("" & price.Text),
+              Discount.Text, vs4std.StrVal("" & Quantity.Text)) * iLineFactor
             ' The row's discount amount is taken off the gross line total.
-            total.Text = FormatNumber((vs4std.StrVal("" & total.Text) - vs4std.StrVal("" & DiscountNumber.Text)) * I_Index1, 2)
+            total.Text = FormatNumber((vs4std.StrVal("" & total.Text) - vs4std.StrVal("" & DiscountNumber.Text)) * iLineFactor, 2)
 
             ' FormatNumber adds thousands separators and Val stops at the first comma, so commas
             ' are stripped first; Val("1,250.00") would give 1, not 1250.
@@ -88,8 +88,8 @@ Partial Public Class SaleOrder
         Next
 
         ' Sum of line totals before the header discount.
-        lblPriceTotalBuf = Val(Replace(TextBox3.Text, ",", ""))
-        TextBox3.Text = FormatNumber((lblPriceTotalBuf), 2)
+        nPriceTotal = Val(Replace(TextBox3.Text, ",", ""))
+        TextBox3.Text = FormatNumber((nPriceTotal), 2)
 
         TextBox4.Text = FormatNumber(Val(Replace(TextBox4.Text, ",", "")), 2)
         TextBox5.Text = bill.ValidDiscountTextList(TextBox5.Text, 2) '--------==ค่าใน 5
@@ -98,7 +98,7 @@ Partial Public Class SaleOrder
         Dim DiscountCash As Double = bill.GetValueDiscountTextList(
         vs4std.StrVal("" & TextBox3.Text),
           TextBox5.Text, 1) 'cal discout number
-        lblPriceTotalBuf = lblPriceTotalBuf - DiscountCash
+        nPriceTotal = nPriceTotal - DiscountCash
 
         Dim VatRate As Double = vs4std.StrVal("" & txtVATRate.Text)
         Select Case ddlVATType.SelectedIndex
@@ -106,17 +106,17 @@ Partial Public Class SaleOrder
 
                 ' Index 0 charges no VAT, so the total is the net after the header discount.
                 TextBox6.Text = "0.00"
-                TextBox7.Text = FormatNumber(lblPriceTotalBuf, 2)
+                TextBox7.Text = FormatNumber(nPriceTotal, 2)
             Case 1
 
                 ' Index 1 adds VAT on top: 1,000 at 7% gives 70.00 VAT and a total of 1,070.00.
-                TextBox6.Text = FormatNumber(lblPriceTotalBuf * (VatRate / 100), 2)
-                TextBox7.Text = FormatNumber(lblPriceTotalBuf + (lblPriceTotalBuf * (VatRate / 100)), 2)
+                TextBox6.Text = FormatNumber(nPriceTotal * (VatRate / 100), 2)
+                TextBox7.Text = FormatNumber(nPriceTotal + (nPriceTotal * (VatRate / 100)), 2)
             Case Else
                 ' Any other VAT type treats the net as VAT-inclusive and takes the tax out of it:
                 ' 1,070 at 7% gives 1070*7/107 = 70.00, and the grand total stays 1,070.00.
-                TextBox6.Text = FormatNumber(lblPriceTotalBuf * (VatRate / (100 + VatRate)), 2)
-                TextBox7.Text = FormatNumber(lblPriceTotalBuf, 2)
+                TextBox6.Text = FormatNumber(nPriceTotal * (VatRate / (100 + VatRate)), 2)
+                TextBox7.Text = FormatNumber(nPriceTotal, 2)
 
         End Select
     End Sub

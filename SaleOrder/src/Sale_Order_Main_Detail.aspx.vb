@@ -172,20 +172,20 @@ Partial Public Class SaleOrder
 
                 ' When there is no delivery date, the order date is shown in its place.
                 If Not IsDBNull(dt.Rows(0)("TSODDeliveryDate")) Then
-                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDeliveryDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDeliveryDate"), Date), Syrono.DraneNix.StandardObject.CTDateType.VS4Detect, False, False)
                 Else
-                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                    txtDeliveryDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDate"), Date), Syrono.DraneNix.StandardObject.CTDateType.VS4Detect, False, False)
                 End If
 
 
                 ' When there is no reference date, the picker keeps its current value.
                 If Not IsDBNull(dt.Rows(0)("TSODRefDate")) Then
-                    txtRefDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODRefDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                    txtRefDate.SelectedDate = vs4std.FormatTDate(CType(dt.Rows(0)("TSODRefDate"), Date), Syrono.DraneNix.StandardObject.CTDateType.VS4Detect, False, False)
                 End If
                 TextBox5.Text = "" & dt.Rows(0)("TSODDiscountText")
                 TextBox8.Text = "" & dt.Rows(0)("TSODDescription")
                 txtSaleNo.Text = "" & dt.Rows(0)("TSODNo")
-                txtSaleDate.Text = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDate"), Date), CType(0, Syrono.DraneNix.StandardObject.CTDateType), False, False)
+                txtSaleDate.Text = vs4std.FormatTDate(CType(dt.Rows(0)("TSODDate"), Date), Syrono.DraneNix.StandardObject.CTDateType.VS4Detect, False, False)
                 ddlVATType.SelectedIndex = vs4std.StrInt("" & dt.Rows(0)("TSODVATType"), -1) 'V.1.0.1 
 
                 ' BindDataSO filters on txtSaleNo.Text, so it must run after that box is filled

@@ -33,8 +33,7 @@ Partial Public Class _Default
 
         If Not Page.IsPostBack Then
             If IsNothing(GetUName) = False And IsNothing(GetRem) = False Then
-                Dim GVal As String = Request.Cookies("V4remember").Value
-                If GVal = "1" Then
+                If Request.Cookies("V4remember").Value = "1" Then
                     ChkRem.Checked = True
                     txtLUserName.Text = GetUName.Value
                     txtLpassword.Focus()

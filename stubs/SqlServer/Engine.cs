@@ -372,22 +372,22 @@ sealed class Session : IDisposable
                 Ignore(); return;
             case "ALTER":
                 // only ALTER TABLE t ADD column type; constraints and the rest are not kept
-                var c2 = Translator.Clean(st);
-                int add = c2.FindIndex(z => z.Is("ADD"));
-                if (w1 == "TABLE" && add > 0 && add + 1 < c2.Count && !(c2[add + 1].U is "CONSTRAINT" or "PRIMARY" or "FOREIGN" or "UNIQUE" or "CHECK" or "DEFAULT"))
+                var alterToks = Translator.Clean(st);
+                int add = alterToks.FindIndex(z => z.Is("ADD"));
+                if (w1 == "TABLE" && add > 0 && add + 1 < alterToks.Count && !(alterToks[add + 1].U is "CONSTRAINT" or "PRIMARY" or "FOREIGN" or "UNIQUE" or "CHECK" or "DEFAULT"))
                 {
-                    var colDef = c2.GetRange(add + 1, c2.Count - add - 1);
+                    var colDef = alterToks.GetRange(add + 1, alterToks.Count - add - 1);
                     var fake = Translator.Tokenize("CREATE TABLE x (" + Translator.Render(colDef) + ")");
                     var def = Translator.CreateTable(fake)[0]; def = def[(def.IndexOf('(') + 1)..^1];
-                    Exec($"ALTER TABLE {c2[2]} ADD COLUMN {def}", null, ps, items, false); SchemaChanged(); Done(); return;
+                    Exec($"ALTER TABLE {alterToks[2]} ADD COLUMN {def}", null, ps, items, false); SchemaChanged(); Done(); return;
                 }
                 Ignore(); return;
             case "DROP":
-                var c3 = Translator.Clean(st);
+                var dropToks = Translator.Clean(st);
                 if (w1 is "TABLE" or "VIEW" or "INDEX" or "TRIGGER")
                 {
-                    int nameAt = c3.Count > 3 && c3[2].Is("IF") ? 4 : 2;
-                    Exec($"DROP {w1} IF EXISTS {c3[nameAt]}", null, ps, items, false); SchemaChanged(); Done(); return;
+                    int nameAt = dropToks.Count > 3 && dropToks[2].Is("IF") ? 4 : 2;
+                    Exec($"DROP {w1} IF EXISTS {dropToks[nameAt]}", null, ps, items, false); SchemaChanged(); Done(); return;
                 }
                 Ignore(); return;
         }
@@ -486,7 +486,7 @@ sealed class Session : IDisposable
         if (vals.All(v => v is long)) return new Col { Name = name, T = SqlT.Int };
         if (vals.All(v => v is long or double))
         {
-            int scale = vals.Select(v => v is double d ? (int)(((decimal.GetBits((decimal)d)[3]) >> 16) & 0xFF) : 0).Max();
+            int scale = vals.Select(v => v is double d ? (decimal.GetBits((decimal)d)[3] >> 16) & 0xFF : 0).Max();
             return new Col { Name = name, T = SqlT.Decimal, Scale = (byte)Math.Min(scale, 10) };
         }
         if (vals.All(v => v is byte[])) return new Col { Name = name, T = SqlT.VarBinary, Len = -1 };

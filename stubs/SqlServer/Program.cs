@@ -123,8 +123,7 @@ static class Program
             foreach (var b in Translator.SplitGo(File.ReadAllText(f)))
             {
                 batches++;
-                var items = s.Execute(b, null, true);
-                errors += items.Count(i => i is ErrItem);
+                errors += s.Execute(b, null, true).Count(i => i is ErrItem);
                 if (s.TranCount == 0) s.Begin();
             }
             Log($"loaded {f} into {s.Database}: {batches} batches, {errors} errors");

@@ -189,8 +189,7 @@ static class Translator
     {
         var toks = Clean(stmt);
         var r = new Translated();
-        var outp = Tr(toks, 0, toks.Count, ctx);
-        r.Sql = Render(outp);
+        r.Sql = Render(Tr(toks, 0, toks.Count, ctx));
         Hints(toks, r, ctx);
         return r;
     }

@@ -10,18 +10,18 @@ namespace Syrono.Tests
     /// <summary>
     /// The report APIs of the Web API that run-tests.sh starts, over the report SO/SOR01
     /// (App_Data/Reports/SO/SOR01.rdl: sale orders of the customer @TSODTARNCode, by default
-    /// CUS001). Orders T15-0001 and T15-0002 are customer T15CUS's, T15-0003 T15OTHER's, T15-0004
-    /// CUS001's; RenderApi's user is report15.
+    /// CUS001). Orders RPT-0001 and RPT-0002 are customer RPTCUS's, RPT-0003 RPTOTHER's, RPT-0004
+    /// CUS001's; RenderApi's user is reporter.
     /// </summary>
     public class ReportApiTests
     {
         static ReportApiTests()
         {
-            WebApi.MakeUser("report15", "pw-report15", "ADMIN");
-            WebApi.Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE 'T15-%'");
+            WebApi.MakeUser("reporter", "pw-reporter", "ADMIN");
+            WebApi.Execute("DELETE FROM VS4TSO WHERE TSODNo LIKE 'RPT-%'");
             WebApi.Execute("INSERT INTO VS4TSO (TSODNo, TSODTSBkCode, TSODTRCACode, TSODTPrjCode, TSODTARNCode, TSODDeliveryTo) VALUES " +
-                "('T15-0001', 'DM', '-', '-', 'T15CUS', 'Pier one'), ('T15-0002', 'DM', '-', '-', 'T15CUS', 'Pier two'), " +
-                "('T15-0003', 'DM', '-', '-', 'T15OTHER', 'Pier three'), ('T15-0004', 'DM', '-', '-', 'CUS001', 'Pier four')");
+                "('RPT-0001', 'DM', '-', '-', 'RPTCUS', 'Pier one'), ('RPT-0002', 'DM', '-', '-', 'RPTCUS', 'Pier two'), " +
+                "('RPT-0003', 'DM', '-', '-', 'RPTOTHER', 'Pier three'), ('RPT-0004', 'DM', '-', '-', 'CUS001', 'Pier four')");
         }
 
         static HttpResponseMessage Post(string action, JObject body, string token = null)
@@ -29,7 +29,7 @@ namespace Syrono.Tests
             return WebApi.Post(action, body.ToString(), token);
         }
 
-        static string Token() { return WebApi.Token("report15", "pw-report15"); }
+        static string Token() { return WebApi.Token("reporter", "pw-reporter"); }
 
         /// <summary>The viewer's request for the report's data (GetDataSourceCredential), answered with the report model.</summary>
         static JObject Viewer(JObject request)
@@ -45,7 +45,7 @@ namespace Syrono.Tests
             string token = Token();
             var render = Post("api/RenderApi/renderPDFReport", new JObject
             {
-                ["itemPath"] = "SO/SOR01", ["programId"] = "SOR01", ["conditions"] = "customer=T15CUS",
+                ["itemPath"] = "SO/SOR01", ["programId"] = "SOR01", ["conditions"] = "customer=RPTCUS",
                 ["sqlMain"] = "SELECT TSODNo, TSODDeliveryTo FROM VS4TSO WHERE TSODTARNCode = @customer ORDER BY TSODNo"
             }, token);
             string fileName = (string)JToken.Parse(render.Content.ReadAsStringAsync().Result);
@@ -55,7 +55,7 @@ namespace Syrono.Tests
             using (var pdf = PdfDocument.Open(WebApi.Client.SendAsync(request).Result.Content.ReadAsByteArrayAsync().Result))
             {
                 string text = string.Concat(pdf.GetPages().Select(p => p.Text)).Replace(" ", "");
-                Assert.Equal("TSODNoTSODDeliveryToT15-0001PieroneT15-0002Piertwo", text);
+                Assert.Equal("TSODNoTSODDeliveryToRPT-0001PieroneRPT-0002Piertwo", text);
             }
         }
 
@@ -69,17 +69,17 @@ namespace Syrono.Tests
         [Fact]
         public void ViewerAnswersTheRowsOfTheQueryWithTheConditionsAsParameters()
         {
-            var model = Viewer(new JObject { ["conditions"] = "customer=T15CUS", ["sqlMain"] = "SELECT TSODNo FROM VS4TSO WHERE TSODTARNCode = @customer ORDER BY TSODNo" });
-            Assert.Equal("conditions=customer=T15CUS|customer=T15CUS", string.Join("|", model["Parameters"].Select(p => p["Name"] + "=" + p["Values"][0])));
+            var model = Viewer(new JObject { ["conditions"] = "customer=RPTCUS", ["sqlMain"] = "SELECT TSODNo FROM VS4TSO WHERE TSODTARNCode = @customer ORDER BY TSODNo" });
+            Assert.Equal("conditions=customer=RPTCUS|customer=RPTCUS", string.Join("|", model["Parameters"].Select(p => p["Name"] + "=" + p["Values"][0])));
             Assert.Equal("SaleOrders", (string)model["DataSources"][0]["Name"]);
-            Assert.Equal("T15-0001|T15-0002", string.Join("|", model["DataSources"][0]["Value"].Select(r => (string)r["TSODNo"])));
+            Assert.Equal("RPT-0001|RPT-0002", string.Join("|", model["DataSources"][0]["Value"].Select(r => (string)r["TSODNo"])));
         }
 
         [Fact]
         public void WithoutConditionsTheViewerRunsTheReportsOwnQueryWithItsDefaultValues()
         {
             var rows = Viewer(new JObject())["DataSources"][0]["Value"].Select(r => (string)r["TSODNo"] + "/" + r["TSODTARNCode"]).ToList();
-            Assert.Contains("T15-0004/CUS001", rows);
+            Assert.Contains("RPT-0004/CUS001", rows);
             Assert.All(rows, row => Assert.EndsWith("/CUS001", row));
         }
 

@@ -13,10 +13,10 @@ Public Class StandardObjectTests
     <Fact>
     Public Sub DateFormatAndCTDATEFollowTheCulture()
         UseCulture("en-US")
-        Assert.Equal(1, std.GetDateFormat())
+        Assert.Equal(CInt(StandardObject.CTDateType.VS4MDYYYY), std.GetDateFormat())
         Assert.Equal(New Date(2024, 3, 15), std.CTDATE("3/15/2024"))
         UseCulture("en-GB")
-        Assert.Equal(2, std.GetDateFormat())
+        Assert.Equal(CInt(StandardObject.CTDateType.VS4DMYYYY), std.GetDateFormat())
         Assert.Equal(New Date(2024, 3, 15), std.CTDATE("15/3/2024"))
         Assert.Equal(std.GETBlankDate(), std.CTDATE(""))
     End Sub

@@ -2292,7 +2292,7 @@ GO
 
 -- ---------------------------------------------------------------------------------------------
 -- VS4TARInvoice2
--- from: Syrono/src/Cloud/dbContext/ipaTrackingModel.tts.cs; SyronoModels/src/VS4TARInvoice2.cs
+-- from: Syrono/src/Cloud/dbContext/VS4TARInvoice2.cs; SyronoModels/src/VS4TARInvoice2.cs
 CREATE TABLE VS4TARInvoice2 (
     TIv2TIvoNo       nvarchar(30)  NOT NULL,
     TIv2Ln           int           NOT NULL,

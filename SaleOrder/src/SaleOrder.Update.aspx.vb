@@ -139,12 +139,12 @@ Partial Public Class SaleOrder
                     Dim lblQTY As TextBox = GridSO.Rows(I).FindControl("lblQTY")
                     Dim lblUM As Label = GridSO.Rows(I).FindControl("lblUM")
                     Dim lblPayType As DropDownList = GridSO.Rows(I).FindControl("lblPayTypeDP")
-                    Dim chkFree As DropDownList = GridSO.Rows(I).FindControl("lblCodeDP")
+                    Dim bFreeCode As DropDownList = GridSO.Rows(I).FindControl("lblCodeDP")
                     Dim lblPrice As TextBox = GridSO.Rows(I).FindControl("lblPriceShow")
                     Dim lblDiscount As TextBox = GridSO.Rows(I).FindControl("lblDisc")
                     Dim bPlan As Label = GridSO.Rows(I).FindControl("lblTotal")
-                    Dim bWork As DropDownList = GridSO.Rows(I).FindControl("TSOBTARWCodeDP")
-                    Dim bBook As DropDownList = GridSO.Rows(I).FindControl("TSOBTRCACodeDP")
+                    Dim bWelfareCode As DropDownList = GridSO.Rows(I).FindControl("TSOBTARWCodeDP")
+                    Dim bCampaignCode As DropDownList = GridSO.Rows(I).FindControl("TSOBTRCACodeDP")
                     Dim bWelFare As TextBox = GridSO.Rows(I).FindControl("TSOBWelfareRate")
                     Dim bStockFlag As CheckBox = GridSO.Rows(I).FindControl("TSOBStockFlag")
                     Dim bFlag1 As CheckBox = GridSO.Rows(I).FindControl("TSOBFlag1")
@@ -183,9 +183,9 @@ Partial Public Class SaleOrder
                     strSQL = strSQL & ",TSOBTotalDelivery=" & 0
                     strSQL = strSQL & ",TSOBPrice=" & vs4std.StrVal("" & lblPrice.Text)
                     strSQL = strSQL & ",TSOBDiscountText='" & lblDiscount.Text.Replace("'", "''") & "'"
-                    strSQL = strSQL & ",TSOBFreeCode='" & Trim(GetPrimary(chkFree.SelectedItem.Text)).Replace("'", "''") & "'"
-                    strSQL = strSQL & ",TSOBTARWCode='" & Trim(bWork.SelectedItem.Text).Replace("'", "''") & "'"
-                    strSQL = strSQL & ",TSOBTRCACode='" & Trim(bBook.SelectedItem.Text).Replace("'", "''") & "'"
+                    strSQL = strSQL & ",TSOBFreeCode='" & Trim(GetPrimary(bFreeCode.SelectedItem.Text)).Replace("'", "''") & "'"
+                    strSQL = strSQL & ",TSOBTARWCode='" & Trim(bWelfareCode.SelectedItem.Text).Replace("'", "''") & "'"
+                    strSQL = strSQL & ",TSOBTRCACode='" & Trim(bCampaignCode.SelectedItem.Text).Replace("'", "''") & "'"
                     strSQL = strSQL & ",TSOBWelfareRate='" & bWelFare.Text.Replace("'", "''") & "'"
                     If bStockFlag.Checked = True Then
                         sTmp = 1

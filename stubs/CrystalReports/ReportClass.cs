@@ -29,6 +29,8 @@ namespace CrystalDecisions.CrystalReports.Engine
         public void Load() { File.ReadAllBytes(FileName); }
         public void SetDatabaseLogon(string user, string password) { }
         public void SetDataSource(DataSet dataSet) { data = dataSet; }
+        public void Close() { data = new DataSet(); }
+        public void Dispose() { Close(); }
 
         public Stream ExportToStream(ExportFormatType format)
         {

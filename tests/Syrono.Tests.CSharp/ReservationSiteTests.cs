@@ -187,6 +187,7 @@ namespace Syrono.Tests
         public void ShowReportReturnsAPdfOfTheOrdersAndTheirLines()
         {
             LogIn();
+            string other = Book(12, "K1");
             string order = Book(11, "J1", "J2");
             var response = site.GetAsync("ShowReport/showReport?SONo=" + order).Result;
             Assert.Equal("application/pdf", response.Content.Headers.ContentType.MediaType);
@@ -197,6 +198,7 @@ namespace Syrono.Tests
                 // number, date, price, TSOBPOSCode (InsertSeat fills TSOBTPOSCode, not it), seat
                 Assert.Contains(order + "11/06/203100:00:001500J1", text.Replace(" ", ""));
                 Assert.Contains(order + "11/06/203100:00:001500J2", text.Replace(" ", ""));
+                Assert.DoesNotContain(other, text);
             }
         }
     }

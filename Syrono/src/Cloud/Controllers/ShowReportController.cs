@@ -25,7 +25,7 @@ namespace Syrono.Cloud.Controllers {
         } 
 
         /// <summary>
-        /// SONo is never read, so the report always holds every order with a non-empty number
+        /// The report holds the order whose number is SONo
         /// joined to its lines.
         /// </summary>
         public ActionResult showReport(string SONo) 
@@ -41,7 +41,7 @@ namespace Syrono.Cloud.Controllers {
                 var query =
                     from c in dbContext.VS4TSOs
                     join d in dbContext.VS4TSOMBs on c.TSODNo equals d.TSOBTSODNo
-                    where c.TSODNo != ""
+                    where c.TSODNo != "" && c.TSODNo == SONo
                     select new
                     {
                         TSODNo = c.TSODNo,
@@ -93,6 +93,11 @@ namespace Syrono.Cloud.Controllers {
             { 
                 return Json(new { Result = "ERROR", Message = ex.Message }); 
             } 
+            finally
+            {
+                rpt.Close();
+                rpt.Dispose();
+            }
         } 
     } 
 }

@@ -45,9 +45,9 @@ namespace Syrono.Reservation.Seat.Controllers
                         c.TSODCustom5,
                         c.TSODInvoiceStatus
                     };
-                // The query is deferred, so the SQL runs while the result is serialized after this
-                // method returns, and errors raised then are not caught by this try block.
-                return Json(new { Result = "OK", Records = Query });
+                // The query is run here, before the result is serialized, so errors raised by the SQL
+                // are caught by this try block.
+                return Json(new { Result = "OK", Records = Query.ToList() });
             } 
             catch (Exception ex) 
             { 

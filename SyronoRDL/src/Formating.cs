@@ -12,7 +12,7 @@ namespace Syrono.RDL
 
             // Rounds to two decimals, so Stang always has two digits. A value under one baht has
             // no leading digits, which leaves Baht empty.
-            strAmount = amount.ToString("####.00");
+            strAmount = Math.Abs(amount).ToString("####.00");
 
             var strNumber = new string[] { "ศูนย์", "หนึ่ง", "สอง", "สาม", "สี่", "ห้า", "หก", "เจ็ด", "แปด", "เก้า", "สิบ" };
             var strPosition = new string[] { "", "สิบ", "ร้อย", "พัน", "หมื่น", "แสน", "ล้าน" };
@@ -75,6 +75,9 @@ namespace Syrono.RDL
                     BahtText += "สตางค์";
                 }
             }
+            // A negative amount, such as a refund, is read as its size after ลบ (minus).
+            if (amount < 0)
+                BahtText = "ลบ" + BahtText;
             return BahtText;
         }
     }

@@ -12,6 +12,7 @@ namespace Syrono.Tests
         [InlineData("125", "หนึ่งร้อยยี่สิบห้าบาทถ้วน")]
         [InlineData("0.01", "บาทหนึ่งสตางค์")]
         [InlineData("0.21", "บาทยี่สิบเอ็ดสตางค์")]
+        [InlineData("-21.50", "ลบยี่สิบเอ็ดบาทห้าสิบสตางค์")]
         [InlineData("1234567.89", "หนึ่งล้านสองแสนสามหมื่นสี่พันห้าร้อยหกสิบเจ็ดบาทแปดสิบเก้าสตางค์")]
         public void ThaiBahtTextReadsBahtAndStang(string amount, string expected)
         {

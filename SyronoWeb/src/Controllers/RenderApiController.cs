@@ -59,7 +59,7 @@ namespace Syrono.Web.Controllers
         [ValidateSubscriber]
         public HttpResponseMessage GetPDFReport(string id)
         {
-            string filePath = HttpContext.Current.Server.MapPath("~/App_Data/Temp/" + id);
+            string filePath = HttpContext.Current.Server.MapPath("~/App_Data/Temp/" + Path.GetFileName(id));
 
             HttpResponseMessage result = null;
 

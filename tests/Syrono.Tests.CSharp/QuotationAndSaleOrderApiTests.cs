@@ -106,6 +106,9 @@ namespace Syrono.Tests
             Assert.Equal("QT-TSB-1", (string)Answer("SOB1/Post", edited));
             Assert.Equal("PO-1", Rows("SELECT TQuoRefNo FROM VS4TQuotation WHERE TQuoNo = 'QT-TSB-1'"));
             Assert.Equal("1|PDT002;2|PDT001;3|PDT002", Rows("SELECT TQuBLn, TQuBTPOSCode FROM VS4TQuotationMB WHERE TQuBTQuoNo = 'QT-TSB-1' ORDER BY TQuBLn"));
+
+            Assert.Equal("QT-TSB-1R", (string)Answer("SOB1/Post", Quotation("QT-TSB-1", "QT-TSB-1R", "PDT001")));
+            Assert.Equal("QT-TSB-1R|1|PDT001", Rows("SELECT TQuoNo, TQuBLn, TQuBTPOSCode FROM VS4TQuotation JOIN VS4TQuotationMB ON TQuBTQuoNo = TQuoNo WHERE TQuoNo LIKE 'QT-TSB-1%'"));
         }
 
         [Fact]

@@ -143,7 +143,7 @@ namespace Syrono.Web.Controllers.SO
                         }
                         else
                         {
-                            quotation.TQuoNo = head.TQuoNo;
+                            string newTQuoNo = head.TQuoNo;
                             quotation.TQuoTPrjCode = head.TQuoTPrjCode;
                             quotation.TQuoTRCACode = head.TQuoTRCACode;
                             quotation.TQuoTDStCode = head.TQuoTDStCode;
@@ -182,11 +182,14 @@ namespace Syrono.Web.Controllers.SO
 
                             quotation.TQuoEditCode = HttpContext.Current.Items["UserID"].ToString();
                             quotation.TQuoEditDate = DateTime.Now;
-                            if (quotation.TQuoNo != oldTQuoNo)
+                            if (newTQuoNo != oldTQuoNo)
                             {
                                 // The key change is written with raw SQL inside the same
                                 // transaction, so a failed save rolls the rename back too.
-                                db.Database.ExecuteSqlCommand("UPDATE VS4TQuotation SET TQuoNo=@p0 WHERE TQuoNo=@p1", quotation.TQuoNo ?? "", oldTQuoNo ?? "");
+                                db.Database.ExecuteSqlCommand("UPDATE VS4TQuotation SET TQuoNo=@p0 WHERE TQuoNo=@p1", newTQuoNo ?? "", oldTQuoNo ?? "");
+                                db.Entry(quotation).State = EntityState.Detached;
+                                quotation.TQuoNo = newTQuoNo;
+                                db.Entry(quotation).State = EntityState.Modified;
                             }
                         }
 

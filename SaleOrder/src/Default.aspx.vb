@@ -66,7 +66,7 @@ Public Class SaleOrderReport
             ' salesperson code narrows only the second part.
             Case 1
                 strSQL = "Select VS4VSO.*, VS4TARHolder.TARHParent" & _
-                            " FROM VS4TSO LEFT JOIN VS4TARHolder ON VS4TSO.TSODTEmpCode = VS4TARHolder.TARHCode" & _
+                            " FROM VS4VSO LEFT JOIN VS4TARHolder ON VS4VSO.TSODTEmpCode = VS4TARHolder.TARHCode" & _
                             " WHERE (  ((TSODTEmpCode)='" & SqlText(CStr(Session("EmpCode"))) & "') OR ("
                 If txtSale.Text.Trim <> "" Then strSQL &= " (TSODTEmpCode)='" & SqlText(txtSale.Text.Trim) & "' AND "
                 strSQL &= "(VS4TARHolder.TARHParent)='" & SqlText(CStr(Session("EmpCode"))) & "') )"

@@ -122,7 +122,7 @@ Partial Public Class SaleOrder
     End Sub
 
     Protected Sub btnUpdate5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdate5.Click
-        UpdateConfirm(1)
+        If Not UpdateConfirm(1) Then Exit Sub
         Setbuttons()
         mailSubj = "ยืนยัน SO เลขที่ : " + txtSaleNo.Text
         Mailbody = "เอกสารได้รับการยืนยันแล้ว <br>"
@@ -132,7 +132,7 @@ Partial Public Class SaleOrder
     End Sub
 
     Protected Sub btnUpdate7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdate7.Click
-        UpdateConfirm(2)
+        If Not UpdateConfirm(2) Then Exit Sub
         Setbuttons()
         mailSubj = "อนุมัติ SO เลขที่ : " + txtSaleNo.Text
         Mailbody = "เอกสารได้รับการอนุมัติแล้ว <br>"
@@ -180,7 +180,7 @@ Partial Public Class SaleOrder
     End Sub
 
     Protected Sub btnUpdate8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdate8.Click
-        UpdateConfirm(3)
+        If Not UpdateConfirm(3) Then Exit Sub
         Setbuttons()
         lblMessage.Text = "ยกเลิกเอกสารเรียบร้อยแล้ว"
     End Sub

@@ -278,7 +278,7 @@ Partial Public Class SaleOrder
     ' PrintCurrentPage renders GridSO on its own, outside the page's form.
     Public Overrides Sub VerifyRenderingInServerForm(ByVal control As Control)
     End Sub
-    Protected Sub UpdateConfirm(ByVal bChoice As Byte)
+    Protected Function UpdateConfirm(ByVal bChoice As Byte) As Boolean
         Image2.Visible = True
         objConn2.ConnectionString = Session("ConnString")
         objConn2.Open()
@@ -318,13 +318,15 @@ Partial Public Class SaleOrder
             End With
             objCmd2.ExecuteNonQuery()
             Trans.Commit()
+            UpdateConfirm = True
         Catch ex As Exception
             Trans.Rollback()
+            lblMessage.Text = "ไม่สามารถบันทึกได้ขณะนี้ - " & ex.Message
         End Try
         objConn2.Close()
         objConn2 = Nothing
         Image2.Visible = False
-    End Sub
+    End Function
     Protected Sub btnSOMain_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSOMain.Click
         Session("RUNMODE") = ""
         Session("SelectPdt") = Nothing

@@ -209,7 +209,7 @@ Partial Public Class SaleOrder
     'Change First pgae First Hide
     Sub ShowPageCommandGridPdt(ByVal s As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
         GridPdt.PageIndex = e.NewPageIndex
-        BindDataPdt()
+        SearchPdt()
     End Sub
     ' สี Grid สลับสี
     Private Sub GridPdtselect_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles GridPdtSelect.RowDataBound

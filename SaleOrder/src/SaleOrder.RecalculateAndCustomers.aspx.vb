@@ -245,9 +245,10 @@ Partial Public Class SaleOrder
 
     Public Sub ShowPageCommand(ByVal s As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
         ' The grid keeps no data across postbacks, so each page change runs the query again;
-        ' strSQLWhereAR is a page field and starts empty on each request.
+        ' strSQLWhereAR is a page field and starts empty on each request, so the filter is
+        ' built again from the search boxes.
         GridAR.PageIndex = e.NewPageIndex
-        BindDataAR()
+        SearchAR()
     End Sub
 
     Private Sub GridAR_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles GridAR.RowDataBound

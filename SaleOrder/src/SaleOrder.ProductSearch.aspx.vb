@@ -87,8 +87,8 @@ Partial Public Class SaleOrder
     'Change ARname
     Sub ChangeARname()
         Dim txtDisc As TextBox
-        ' Discounts are copied only when the order grid has more than one row.
-        If GridSO.Rows.Count > 1 Then
+        ' Discounts are copied only when the order grid has at least one row.
+        If GridSO.Rows.Count > 0 Then
             TextBox3.Text = ""
             TextBox4.Text = ""
             For i As Integer = 0 To GridSO.Rows.Count - 1

@@ -175,7 +175,10 @@ Partial Public Class SaleOrder
         End If
     End Sub
 
+    Private Shared ReadOnly RunSOLock As New Object
+
     Public Sub RunID(ByVal bGetorSent As Byte)
+        SyncLock RunSOLock
         Dim strReader As StreamReader
         strReader = File.OpenText(Server.MapPath("RunSO.txt"))
 
@@ -200,6 +203,7 @@ Partial Public Class SaleOrder
             MyFile2.Close()
             Session("ARRunID") = Run
         End If
+        End SyncLock
 
     End Sub
 

@@ -15,7 +15,7 @@ Public Class SaleOrderReport
     Dim strWhere As String
     Dim vs4std As New Syrono.DraneNix.StandardObject
     Dim vs4dbl As New Syrono.VS4Database.DatabaseObject
-    Dim SystemPassword As String = "YOUR_SYSTEM_PASSWORD"
+    Dim SystemPassword As String = WebConfigurationManager.AppSettings("SystemPassword")
 #End Region
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -43,7 +43,7 @@ Partial Class SaleOrder : Inherits System.Web.UI.Page
 
     Dim dt As New DataTable
     Dim MailFrom As String = "sales.system@mail.example"
-    Dim mailPW As String = "<mail-password>"
+    Dim mailPW As String = WebConfigurationManager.AppSettings("MailPassword")
     Dim MailSMTP As String = "smtp.gmail.com"
     Dim mailAttachment As String = ""
     Dim MailTO As String = "orders@mail.example"
@@ -61,6 +61,6 @@ Partial Class SaleOrder : Inherits System.Web.UI.Page
     Dim vs4dbl2 As New Database2Object
     Dim bill As New BillFooterObject2
 
-    Dim SystemPassword As String = "<system-password>"
+    Dim SystemPassword As String = WebConfigurationManager.AppSettings("SystemPassword")
 
 End Class

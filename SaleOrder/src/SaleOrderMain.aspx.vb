@@ -19,7 +19,7 @@ Public Class SaleOrderMain
 
     Dim vs4std As New StandardObject
     Dim vs4dbl As New DatabaseObject
-    Dim SystemPassword As String = "SYSTEM_PASSWORD_PLACEHOLDER"
+    Dim SystemPassword As String = WebConfigurationManager.AppSettings("SystemPassword")
 
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 

@@ -11,7 +11,7 @@ Partial Public Class _Default
     Dim FoundRecd As Boolean
     Dim vs4std As New Syrono.DraneNix.StandardObject
     Dim vs4dbl As New Syrono.VS4Database.DatabaseObject
-    Dim SystemPassword As String = "<SYSTEM_PASSWORD>"
+    Dim SystemPassword As String = WebConfigurationManager.AppSettings("SystemPassword")
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim GetRem As HttpCookie = Request.Cookies("V4Remember")

@@ -21,7 +21,7 @@ Public Class MainMenu
     Dim vs4std As New StandardObject
     Dim vs4dbl As New DatabaseObject
 
-    Dim SystemPassword As String = "<system-password>"
+    Dim SystemPassword As String = WebConfigurationManager.AppSettings("SystemPassword")
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 

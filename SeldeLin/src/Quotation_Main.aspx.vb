@@ -15,7 +15,7 @@ Public Class QuotationMain
     Dim strWhere As String
     Private vs4std As New StandardObject 'DraneNix Object
     Private vs4dbl As New DatabaseObject 'VS4Database Object
-    Private SystemPassword As String = "CHANGE_ME"
+    Private SystemPassword As String = WebConfigurationManager.AppSettings("SystemPassword")
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' A missing Level session value compares equal to 0 under late binding, so that user is

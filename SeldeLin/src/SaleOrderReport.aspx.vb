@@ -15,7 +15,7 @@ Partial Class SaleOrderReport
     Dim dblTotalQty As Double
     Dim vs4std As New Syrono.DraneNix.StandardObject
     Dim vs4dbl As New Syrono.VS4Database.DatabaseObject
-    Dim SystemPassword As String = "<system-password>"
+    Dim SystemPassword As String = WebConfigurationManager.AppSettings("SystemPassword")
 
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

@@ -61,7 +61,7 @@ Public Class SaleOrderReport
         Select Case Session("Level")
             Case 0
                 strSQL = "Select * from VS4VSO WHERE TSODNo<>''"
-                strSQL &= " AND TSODTEmpCode='" & SqlText(txtSale.Text.Trim) & "'"
+                strSQL &= " AND TSODTEmpCode='" & SqlText(CStr(Session("EmpCode"))) & "'"
             ' Level 1 sees its own orders plus orders of staff whose parent is this user. A typed
             ' salesperson code narrows only the second part.
             Case 1

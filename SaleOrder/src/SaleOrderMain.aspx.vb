@@ -24,8 +24,8 @@ Public Class SaleOrderMain
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
 
-        ' Level 0 users see only their own orders. The Level 0 query filters on txtSale, so on
-        ' first load the box is filled with the user's code and locked.
+        ' Level 0 users see only their own orders. The Level 0 query filters on the session
+        ' employee code; on first load the box is filled with the user's code and locked.
         If Session("Level") = 0 Then
             lblSale.Enabled = False
         Else
@@ -65,7 +65,7 @@ Public Class SaleOrderMain
                 ' with AND.
                 strSQL = "Select * from VS4TSO WHERE TSODNo<>''"
                 strSQL += " AND TSODTEmpCode=?"
-                objCmd.Parameters.AddWithValue("@TSODTEmpCode", txtSale.Text.Trim)
+                objCmd.Parameters.AddWithValue("@TSODTEmpCode", "" & Session("EmpCode"))
             Case 1
                 ' OLE DB binds "?" placeholders by position and ignores the parameter names, so
                 ' the AddWithValue calls must follow the placeholder order. This branch returns

@@ -54,12 +54,11 @@ Public Class QuotationMain
         ' OLE DB binds ? placeholders by position and ignores parameter names, so each
         ' AddWithValue below must run in the same order as its ? appears in strSQL.
         Select Case Session("Level")
-            ' A level-0 user only gets their own quotations, because txtSale holds their EmpCode
-            ' and is locked on first load.
+            ' A level-0 user only gets their own quotations, filtered on the session EmpCode.
             Case 0
                 strSQL = "Select * from VS4TQuotation WHERE TQuoNo<>''"
                 strSQL &= " AND TQuoTEmpCode=?"
-                objCmd.Parameters.AddWithValue("@TQuoTEmpCode", txtSale.Text.Trim)
+                objCmd.Parameters.AddWithValue("@TQuoTEmpCode", "" & Session("EmpCode"))
             Case 1
                 ' A level-1 user sees their own quotations, or those whose holder's TARHParent is
                 ' their EmpCode, optionally narrowed to the salesperson typed in txtSale.

@@ -37,8 +37,9 @@ Partial Public Class _Default
                     ChkRem.Checked = True
                     txtLUserName.Text = GetUName.Value
                     txtLpassword.Focus()
+                Else
+                    txtLUserName.Focus()
                 End If
-                txtLUserName.Focus()
             Else
                 txtLUserName.Focus()
             End If
@@ -91,6 +92,10 @@ Partial Public Class _Default
         DCon = Nothing
 
         If Session("Login") = 1 Then
+            GetUName.Value = txtLUserName.Text
+            GetRem.Value = If(ChkRem.Checked, "1", "0")
+            Response.Cookies.Add(GetUName)
+            Response.Cookies.Add(GetRem)
             Server.Transfer("MainMenu.aspx")
         Else
             lblErr.Text = "ชื่อผู้ใช้หรือรหัสไม่ถูกต้อง"

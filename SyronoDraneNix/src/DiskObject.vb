@@ -68,6 +68,7 @@ Public Class DiskObject
         End If
         Dim cntBS As Long = 0
         Dim outPath As String = ""
+        If pathPart = "" Then Return fullPath
         ' Keeps everything before the second separator. "C:\d1\d2\f.txt" becomes
         ' "C:\d1\...\f.txt".
         For i As Long = incrPos To Len(pathPart)

@@ -409,7 +409,7 @@ Public Class StandardObject
             Return ArrayString("", "มกราคม", "กุมภาพันธ์", "มีนาคม", "เมษายน", "พฤษภาคม", "มิถุนายน", "กรกฏาคม", "สิงหาคม", "กันยายน", "ตุลาคม", "พฤศจิกายน", "ธันวาคม", _
                                             "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
         ElseIf FullText And Not (UseThai) Then
-            Return ArrayString("", "January", "Febuary", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+            Return ArrayString("", "January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
         ElseIf Not FullText And UseThai Then
             Return ArrayString("", "ม.ค.", "ก.พ.", "มี.ค.", "เม.ย.", "พ.ค.", "มิ.ย.", "ก.ค.", "ส.ค.", "ก.ย.", "ต.ค.", "พ.ย.", "ธ.ค.", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
         ElseIf Not FullText And Not UseThai Then
@@ -504,7 +504,7 @@ Public Class StandardObject
         iValue = ""
         For i = Len(InputString) To 1 Step -1 ' อ่านกลับค่าจากท้ายเพื่อสกัด ตัวเลขท้ายสุดของชุดอักขระออกมา
             If InStr(1, "01234567890", Mid(InputString, i, 1)) = 0 Then Exit For
-            If StrVal(Right(InputString, Len(InputString) - i + 1)) > 0 Then iValue = Right(InputString, Len(InputString) - i + 1)
+            If StrVal(Right(InputString, Len(InputString) - i + 1)) >= 0 Then iValue = Right(InputString, Len(InputString) - i + 1)
         Next i
         If iValue = "" Then
             Return InputString & AddStringNumber
@@ -584,12 +584,12 @@ L0:
         End If
     End Function
     Public Function GETVirtualStore(Optional ByVal iAppPath As String = "") As String
-        If Environ("LOCALAPPPATH") = "" Then
+        If Environ("LOCALAPPDATA") = "" Then
             Return iAppPath 'Ex. o\excel\csapp.vba
         ElseIf iAppPath <> "" Then
-            Return Environ("LOCALAPPPATH") & "\VirtualStore\" & iAppPath 'Ex. c:\appdata\virtualstore\o\excel\csapp.vba
+            Return Environ("LOCALAPPDATA") & "\VirtualStore\" & iAppPath 'Ex. c:\appdata\virtualstore\o\excel\csapp.vba
         Else
-            Return Environ("LOCALAPPPATH") & "\VirtualStore" 'Ex. c:\appdata\virtualstore
+            Return Environ("LOCALAPPDATA") & "\VirtualStore" 'Ex. c:\appdata\virtualstore
         End If
     End Function
 End Class

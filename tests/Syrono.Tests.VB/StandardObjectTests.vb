@@ -55,6 +55,7 @@ Public Class StandardObjectTests
         Assert.Equal("SO0010", std.IncreaseString("SO0009"))
         Assert.Equal("A100", std.IncreaseString("A99"))
         Assert.Equal("SO0014", std.IncreaseString("SO0009", "5"))
+        Assert.Equal("SO0001", std.IncreaseString("SO0000"))
         Assert.Equal("ABC", std.IncreaseString("ABC"))
     End Sub
 

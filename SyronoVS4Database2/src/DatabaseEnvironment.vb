@@ -41,6 +41,7 @@ Public Class DatabaseEnvironment
     ''' </summary>
     Private mvarConStatus As Integer = 0
     Private mvarTransActionStatus As Integer = 0
+    Private mvarTrans As OleDbTransaction
 
     Public mAppObj As AppEnvironment
     Public mClientObj As PrivateEnvironment3
@@ -68,7 +69,8 @@ Public Class DatabaseEnvironment
     ''' </summary>
     Public Function BeginTrans(ByRef Trans As OleDbTransaction) As Integer
         If mvarConStatus = 1 And mvarTransActionStatus = 0 Then
-            Trans = mvarConObj.BeginTransaction(IsolationLevel.ReadCommitted)
+            mvarTrans = mvarConObj.BeginTransaction(IsolationLevel.ReadCommitted)
+            Trans = mvarTrans
             mvarTransActionStatus = 1
             BeginTrans = 1
         Else
@@ -98,6 +100,7 @@ Public Class DatabaseEnvironment
         If mvarConStatus = 1 And mvarTransActionStatus = 1 Then
             Trans.Commit()
             mvarTransActionStatus = 0
+            mvarTrans = Nothing
             CommitTrans = 1
         Else
             CommitTrans = 0
@@ -174,6 +177,7 @@ Public Class DatabaseEnvironment
             SQLCommand.CommandTimeout = 0
             If mvarConStatus = 1 Then
                 SQLCommand.Connection = mvarConObj
+                If mvarTransActionStatus = 1 Then SQLCommand.Transaction = mvarTrans
                 If AutoFormatSQL = True Then
                     SQLCommand.CommandText = dbl.FormatSQL(SQLStatement, mvarDataType, False, False)
                     SQLCommand.ExecuteNonQuery()
@@ -216,6 +220,7 @@ Public Class DatabaseEnvironment
         If mvarConStatus = 1 And mvarTransActionStatus = 1 Then
             Trans.Rollback()
             mvarTransActionStatus = 0
+            mvarTrans = Nothing
             RollbackTrans = 1
         Else
             RollbackTrans = 0

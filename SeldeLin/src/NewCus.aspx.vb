@@ -164,6 +164,8 @@ Public Class NewCus
 
             objTrans.Rollback()
             lblMessage.Text = "ไม่สามารถบันทึกได้ขณะนี้ - " & ex.Message
+            objConn.Close()
+            Exit Sub
         End Try
 
         objConn.Close()

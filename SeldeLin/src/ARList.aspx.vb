@@ -190,11 +190,11 @@ Partial Class ARList
 
             Dim lblName As Label = CType(e.Row.FindControl("lblName"), Label)
             If Not IsNothing(lblName) Then
-                If Not IsDBNull(e.Row.DataItem("TARNName")) Then lblName.Text = e.Row.DataItem("TARNName")
+                If Not IsDBNull(e.Row.DataItem("TARNName")) Then lblName.Text = HttpUtility.HtmlEncode(CStr(e.Row.DataItem("TARNName")))
             End If
             Dim lblAddress As Label = CType(e.Row.FindControl("lblAddress"), Label)
             If Not IsNothing(lblAddress) Then
-                If Not IsDBNull(e.Row.DataItem("TARNAddress")) Then lblAddress.Text = e.Row.DataItem("TARNAddress")
+                If Not IsDBNull(e.Row.DataItem("TARNAddress")) Then lblAddress.Text = HttpUtility.HtmlEncode(CStr(e.Row.DataItem("TARNAddress")))
             End If
             Dim lblPhone As Label = CType(e.Row.FindControl("lblPhone"), Label)
             If Not IsNothing(lblPhone) Then

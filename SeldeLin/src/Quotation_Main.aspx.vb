@@ -171,7 +171,7 @@ Public Class QuotationMain
         Dim lblTQuoCustomerName As Label = CType(e.Row.FindControl("lblTQuoCustomerName"), Label)
         If Not IsNothing(lblTQuoCustomerName) Then
             If Not IsDBNull(e.Row.DataItem("TQuoCustomerName")) Then
-                lblTQuoCustomerName.Text = "" & e.Row.DataItem("TQuoCustomerName")
+                lblTQuoCustomerName.Text = Server.HtmlEncode("" & e.Row.DataItem("TQuoCustomerName"))
             End If
         End If
 
@@ -244,7 +244,7 @@ Public Class QuotationMain
         Dim lblDescription As Label = CType(e.Row.FindControl("TQuoDescription"), Label)
         If Not IsNothing(lblDescription) Then
             If Not IsDBNull(e.Row.DataItem("TQuoDescription")) Then
-                lblDescription.Text = e.Row.DataItem("TQuoDescription")
+                lblDescription.Text = Server.HtmlEncode("" & e.Row.DataItem("TQuoDescription"))
             End If
         End If
     End Sub

@@ -230,7 +230,7 @@ Public Class SODetail
             Dim lblARCode As System.Web.UI.WebControls.Label = CType(e.Row.FindControl("lblARCode"), System.Web.UI.WebControls.Label)
             If Not IsNothing(lblARCode) Then
                 If Not IsDBNull(e.Row.DataItem("TARNName2")) Then
-                    lblARCode.Text = e.Row.DataItem("TARNName2")
+                    lblARCode.Text = HttpUtility.HtmlEncode(CStr(e.Row.DataItem("TARNName2")))
                     lblARCode.Width = Unit.Pixel(150)
                     If Cancel Then
                         lblARCode.ForeColor = Color.Red
@@ -241,7 +241,7 @@ Public Class SODetail
             Dim lblARName As System.Web.UI.WebControls.Label = CType(e.Row.FindControl("lblARName"), System.Web.UI.WebControls.Label)
             If Not IsNothing(lblARName) Then
                 If Not IsDBNull(e.Row.DataItem("TARNName")) Then
-                    lblARName.Text = e.Row.DataItem("TARNName")
+                    lblARName.Text = HttpUtility.HtmlEncode(CStr(e.Row.DataItem("TARNName")))
                     lblARName.Width = Unit.Pixel(150)
                     If Cancel Then
                         lblARName.ForeColor = Color.Red

@@ -14,10 +14,17 @@ Public Partial Class Register
         FormsAuthentication.SetAuthCookie(RegisterUser.UserName, False) ' createPersistentCookie
 
         Dim continueUrl As String = RegisterUser.ContinueDestinationPageUrl
-        If String.IsNullOrEmpty(continueUrl) Then
+        If String.IsNullOrEmpty(continueUrl) OrElse Not IsLocalUrl(continueUrl) Then
             continueUrl = "~/"
         End If
         Response.Redirect(continueUrl)
     End Sub
+
+    Private Shared Function IsLocalUrl(ByVal url As String) As Boolean
+        If url.StartsWith("//", StringComparison.Ordinal) OrElse url.StartsWith("/\", StringComparison.Ordinal) OrElse url.StartsWith("\", StringComparison.Ordinal) Then
+            Return False
+        End If
+        Return Uri.IsWellFormedUriString(url, UriKind.Relative)
+    End Function
 
 End Class

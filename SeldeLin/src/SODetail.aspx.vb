@@ -25,7 +25,7 @@ Public Class SODetail
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Session("ConnString") = ConnStr
-        lSaleNo.Text = Request.QueryString("SOMID")
+        lSaleNo.Text = HttpUtility.HtmlEncode(Request.QueryString("SOMID"))
         lSaleNo.NavigateUrl = "SaleOrder.aspx?SONO=" & Request.QueryString("SOMID")
 
         bPdtCode = Request.QueryString("TSOBTPOSCode")
@@ -89,6 +89,7 @@ Public Class SODetail
             .Connection = acon
             .CommandType = Data.CommandType.Text
         End With
+        Try
         Dim bDate() As String = Me.lDate.Text.Split("/"c)
         Dim hDate As Date = vs4std.CTDATE(bDate(0) & "/" & bDate(1) & "/" & CYear(bDate(2)))
 
@@ -132,7 +133,9 @@ Public Class SODetail
         acmd.CommandText = tmp_str
         acmd.Parameters.AddWithValue("?", Me.HDSoNo.Value.Trim)
         acmd.ExecuteNonQuery()
-        acon.Close()
+        Finally
+            acon.Close()
+        End Try
         acon = Nothing
     End Sub
     Private Sub UpdateConfirm()
@@ -327,19 +330,19 @@ Public Class SODetail
             Dim lblAddress As System.Web.UI.WebControls.Label = CType(e.Row.FindControl("lblAddress"), System.Web.UI.WebControls.Label)
             If Not IsNothing(lblAddress) Then
                 If Not IsDBNull(e.Row.DataItem("TSODCusAddress")) Then
-                    lblAddress.Text = e.Row.DataItem("TSODCusAddress")
+                    lblAddress.Text = HttpUtility.HtmlEncode(CStr(e.Row.DataItem("TSODCusAddress")))
                 End If
             End If
             Dim lblDescription As System.Web.UI.WebControls.Label = CType(e.Row.FindControl("lblDescription"), System.Web.UI.WebControls.Label)
             If Not IsNothing(lblDescription) Then
                 If Not IsDBNull(e.Row.DataItem("TSODDescription")) Then
-                    lblDescription.Text = e.Row.DataItem("TSODDescription")
+                    lblDescription.Text = HttpUtility.HtmlEncode(CStr(e.Row.DataItem("TSODDescription")))
                 End If
             End If
             Dim lblTel As System.Web.UI.WebControls.Label = CType(e.Row.FindControl("lblTel"), System.Web.UI.WebControls.Label)
             If Not IsNothing(lblTel) Then
                 If Not IsDBNull(e.Row.DataItem("TSODContactNote")) Then
-                    lblTel.Text = e.Row.DataItem("TSODContactNote")
+                    lblTel.Text = HttpUtility.HtmlEncode(CStr(e.Row.DataItem("TSODContactNote")))
                 End If
             End If
 

@@ -36,9 +36,11 @@ Public Class SONew
         containerCookie.Value = bPrice
         Response.Cookies.Add(containerCookie)
 
-        txtPrice.Text = FormatNumber(bPrice, 2)
-        txtAmountDay.Text = "1"
-        txtGrandTotal.Text = txtPrice.Text
+        If Not Page.IsPostBack Then
+            txtPrice.Text = FormatNumber(bPrice, 2)
+            txtAmountDay.Text = "1"
+            txtGrandTotal.Text = txtPrice.Text
+        End If
         '\เช็คquery สินค้าหลัก
         txtNPdtCode.Text = Request.QueryString("PdtCode")
         txtNPdtName.Text = Request.QueryString("PdtName")
@@ -466,7 +468,7 @@ Public Class SONew
                     .Parameters.AddWithValue("TSOBPOSCode", If(bPdtCode, ""))
                 End With
                 If Not IsDBNull(MyCmd.ExecuteScalar) Then
-                    If CDbl(bStock) <> 0 Then
+                    If Count <> 0 Then
                         bStock &= "," & (MaxUsePerDay - MyCmd.ExecuteScalar)
                     Else
                         bStock = (MaxUsePerDay - MyCmd.ExecuteScalar)
@@ -489,6 +491,7 @@ Public Class SONew
         Catch ex As Exception
             MyTrans.Rollback()
             lblMessage.Text = "ไม่สามารถบันทึกได้ขณะนี้ - " & ex.Message
+            lblMessage.Visible = True
         End Try
 
         MyCmd = Nothing
@@ -531,6 +534,7 @@ Public Class SONew
         ScriptManager.RegisterStartupScript(Me, GetType(Page), Me.UniqueID, "", True)
 
         Call Update()
+        If lblMessage.Visible Then Exit Sub
 
         Dim myCookie As HttpCookie = New HttpCookie("chkReload")
         myCookie.Value = "1"

@@ -80,7 +80,7 @@ Public Class SaleOrderReport
         If IsDate(txtDateStart.SelectedValue) Then strSQL &= " AND TSODDate>=#$" & vs4std.FormatEnglish(txtDateStart.SelectedValue) & "#$"
         If IsDate(txtDateEnd.SelectedValue) Then strSQL &= " AND TSODDate<=#$" & vs4std.FormatEnglish(txtDateEnd.SelectedValue) & "#$"
 
-        If txtTPS2Code.Text <> "" Then strSQL &= " AND TPdtTPS2Code='" & SqlText(txtTPS2Code.Text.Trim) & "'"
+        If txtTPS2Code.Text.Trim <> "" Then strSQL &= " AND TPdtTPS2Code='" & SqlText(txtTPS2Code.Text.Trim) & "'"
         pdtsort = ""
         If txtPdtCode.Text.Trim <> "" Then
             ' Index 0 matches the product code, and any other index matches the name. Index 0

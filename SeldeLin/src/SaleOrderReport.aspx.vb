@@ -88,7 +88,7 @@ Partial Class SaleOrderReport
             strSQL = strSQL & " AND TSODDate<=#$" & vs4std.FormatEnglish(vs4std.CTDATE(CStr(txtDateEnd.SelectedValue))) & "#$"
         End If
 
-        If txtTPS2Code.Text <> "" Then
+        If txtTPS2Code.Text.Trim <> "" Then
             strSQL = strSQL & " AND TPdtTPS2Code='" & SqlText(txtTPS2Code.Text.Trim) & "'"
         End If
 

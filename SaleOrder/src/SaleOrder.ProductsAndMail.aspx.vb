@@ -297,7 +297,7 @@ Partial Public Class SaleOrder
     ''' </summary>
     Private Sub SaleOrder_PreRenderComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PreRenderComplete
         If Me.Page.IsPostBack Then
-            Recaclulate()
+            Recalculate()
         End If
     End Sub
 

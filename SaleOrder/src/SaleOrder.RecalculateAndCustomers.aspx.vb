@@ -6,7 +6,7 @@ Partial Public Class SaleOrder
 
     'สำหรับ ส่ง email
 
-    Protected Sub Recaclulate()
+    Protected Sub Recalculate()
         Dim aa As Integer
         Dim lblCodeBuf1, lblCodeBuf2, lblPriceNumberBuf As Label
         Dim nPriceTotal As Double = 0

@@ -199,7 +199,7 @@ Partial Public Class SaleOrder
         End If
         ' These run on every request, including postbacks. Setbuttons rereads the statuses each
         ' time, so the buttons follow the current database state.
-        Call Recaclulate()
+        Call Recalculate()
         Call Setbuttons()
         Image2.Visible = False
     End Sub

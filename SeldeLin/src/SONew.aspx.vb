@@ -405,10 +405,10 @@ Public Class SONew
                 Dim s As String = ""
             End If
 
-            Dim dXArr As String = CType(0, String)
+            Dim dXArr As String = "0"
             '\Keep chk Stock
             Dim Count As Integer = 0
-            bStock = CStr(0)
+            bStock = "0"
 
             For Each item As String In txtArray
                 Dim strDate As String = GetDateFromDiv(item)
@@ -474,7 +474,7 @@ Public Class SONew
                         bStock = (MaxUsePerDay - MyCmd.ExecuteScalar)
                     End If
                 Else
-                    bStock = CStr(0)
+                    bStock = "0"
                 End If
 
                 Count += 1
@@ -602,7 +602,7 @@ Public Class SONew
     End Sub
 
     Public Function GetDateFromDiv(ByVal bDay1 As String) As String
-        Dim bDay As String = CType(0, String)
+        Dim bDay As String = "0"
         Select Case bDay1
             Case "D1"
                 bDay = D1.Attributes("title")

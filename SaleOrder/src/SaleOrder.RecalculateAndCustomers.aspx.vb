@@ -7,7 +7,7 @@ Partial Public Class SaleOrder
     'สำหรับ ส่ง email
 
     Protected Sub Recalculate()
-        Dim aa As Integer
+        Dim iCodeItem As Integer
         Dim lblCodeBuf1, lblCodeBuf2, lblPriceNumberBuf As Label
         Dim nPriceTotal As Double = 0
         lblCodeBuf1 = New Label
@@ -39,10 +39,10 @@ Partial Public Class SaleOrder
 
                 ' Reselects the first item with the same code, so an earlier item sharing that
                 ' code wins over the one picked.
-                For aa = 0 To CodeDropDL.Items.Count - 1
-                    If Code.Text = GetPrimary(CodeDropDL.Items(aa).Text) Then
+                For iCodeItem = 0 To CodeDropDL.Items.Count - 1
+                    If Code.Text = GetPrimary(CodeDropDL.Items(iCodeItem).Text) Then
 
-                        CodeDropDL.SelectedIndex = aa
+                        CodeDropDL.SelectedIndex = iCodeItem
                         Exit For
                     End If
 

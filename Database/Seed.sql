@@ -37,7 +37,8 @@ GO
 -- (computed by running those two functions, copied verbatim from 003 StandardObject.vb).
 -- Level 2: the pages treat 0 as a salesperson (own orders and customers only, credit check),
 -- 1 as a supervisor (own and subordinates' orders) and 2 or more as seeing everything.
--- TUsrDisable / TUsrSecurity / TUsrProjectLevel are read (not checked) by api/System/Login.
+-- TUsrDisable 1 refuses the login; TUsrSecurity / TUsrProjectLevel are read (not checked) by
+-- api/System/Login.
 INSERT INTO VS4TUser (TUsrName, TUsrPassword, TUsrTEmpCode, TUsrFullName, TUsrDisable, TUsrSecurity, TUsrLevel, TUsrProjectLevel)
 VALUES ('admin', '4b6bd77e73a3dd4038610c1516b6a09f', 'ADMIN', 'Administrator', 0, 0, 2, 0)
 GO

@@ -77,7 +77,8 @@ Partial Public Class _Default
         DDap.SelectCommand.Parameters.AddWithValue("@TUsrPassword", vs4std.CalculateMD5(vs4std.EncryptBS(txtLpassword.Text, SystemPassword)))
         DDap.Fill(dt)
 
-        If dt.Rows.Count > 0 Then
+        ' A disabled user (TUsrDisable 1) is refused like a wrong password.
+        If dt.Rows.Count > 0 AndAlso Val("" & dt.Rows(0).Item("TUsrDisable")) <> 1 Then
             Session("UserID") = dt.Rows(0).Item("TUsrID")
             Session("Username") = txtLUserName.Text
             Session("EmpCode") = vs4dbl.GetFieldTextTR("TUsETUsrID", Session("UserID"), "", "", "TUsETEmpCode", "VS4TUserEmployee", DCon)

@@ -11,12 +11,17 @@ namespace Syrono.Tests
     /// </summary>
     public class WebApiLoginTests
     {
-        /// <summary>User webapi1 of employee WA1 (branch 00, Head Office); webapi2 of employee WA2, which has no row.</summary>
+        /// <summary>
+        /// User webapi1 of employee WA1 (branch 00, Head Office); webapi2 of employee WA2, which has no
+        /// row; webapi3 disabled; webapi4 with no employee link.
+        /// </summary>
         static WebApiLoginTests()
         {
             WebApi.Execute("DELETE FROM VS4TEmployee WHERE TEmpCode = 'WA1'");
             WebApi.Execute("INSERT INTO VS4TEmployee (TEmpCode, TEmpFullName, TEmpTBraCode) VALUES ('WA1', 'Web Api One', '00')");
-            foreach (var user in new[] { "1", "2" }) WebApi.MakeUser("webapi" + user, "pw-webapi" + user, "WA" + user);
+            foreach (var user in new[] { "1", "2", "3", "4" }) WebApi.MakeUser("webapi" + user, "pw-webapi" + user, "WA" + user);
+            WebApi.Execute("UPDATE VS4TUser SET TUsrDisable = 1 WHERE TUsrName = 'webapi3'");
+            WebApi.Execute("DELETE FROM VS4TUserEmployee WHERE TUsETEmpCode = 'WA4'");
         }
 
         static string Fields(JObject result, params string[] names)
@@ -34,8 +39,10 @@ namespace Syrono.Tests
         }
 
         [Fact]
-        public void AWrongPasswordOrAnUnknownUserAnswersTheEmptyResult()
+        public void AWrongPasswordAnUnknownUserOrAUserWhoMayNotLogInAnswersTheEmptyResult()
         {
+            Assert.Equal("0||-9|webapi3|", Fields(WebApi.Login("webapi3", "pw-webapi3"), "Type", "Token", "UserID", "UserName", "EmpCode"));
+            Assert.Equal("0||-9|webapi4|", Fields(WebApi.Login("webapi4", "pw-webapi4"), "Type", "Token", "UserID", "UserName", "EmpCode"));
             Assert.Equal("0||-9|webapi1|", Fields(WebApi.Login("webapi1", "pw-webapi2"), "Type", "Token", "UserID", "UserName", "EmpCode"));
             Assert.Equal("0||-9|nobody|", Fields(WebApi.Login("nobody", "pw-webapi1"), "Type", "Token", "UserID", "UserName", "EmpCode"));
         }

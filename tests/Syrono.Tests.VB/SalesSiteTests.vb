@@ -79,11 +79,12 @@ Public Class SalesSiteTests
     ''' </summary>
     Private Shared Sub Seed()
         Execute("DELETE FROM VS4TUserEmployee WHERE TUsETEmpCode IN ('E0', 'S1')")
-        Execute("DELETE FROM VS4TUser WHERE TUsrName IN ('sale0', 'sup1', 'pwuser')")
-        For Each User In {New Object() {"sale0", "E0", 0, "sale0@example.com"}, New Object() {"sup1", "S1", 1, ""}, New Object() {"pwuser", "E0", 0, ""}}
+        Execute("DELETE FROM VS4TUser WHERE TUsrName IN ('sale0', 'sup1', 'pwuser', 'off0')")
+        For Each User In {New Object() {"sale0", "E0", 0, "sale0@example.com"}, New Object() {"sup1", "S1", 1, ""}, New Object() {"pwuser", "E0", 0, ""}, New Object() {"off0", "E0", 0, ""}}
             Execute("INSERT INTO VS4TUser (TUsrName, TUsrPassword, TUsrTEmpCode, TUsrLevel, Email) VALUES (?, ?, ?, ?, ?)", User(0), PasswordHash("pw" & User(0)), User(1), User(2), User(3))
             Execute("INSERT INTO VS4TUserEmployee (TUsETUsrID, TUsETEmpCode) SELECT TUsrID, TUsrTEmpCode FROM VS4TUser WHERE TUsrName=?", User(0))
         Next
+        Execute("UPDATE VS4TUser SET TUsrDisable=1 WHERE TUsrName='off0'")
         Execute("DELETE FROM VS4TARHolder WHERE TARHCode IN ('E0', 'S1', 'E2')")
         Execute("INSERT INTO VS4TARHolder (TARHCode, TARHName, TARHParent) VALUES ('E0', 'Sale Zero', 'S1'), ('S1', 'Super One', ''), ('E2', 'Sale Two', 'X')")
         Execute("DELETE FROM VS4TSOMB WHERE TSOBTSODNo LIKE 'SOT-%'")
@@ -105,10 +106,12 @@ Public Class SalesSiteTests
     End Function
 
     <Fact>
-    Public Sub LoginRefusesAWrongPasswordThenOpensTheMenu()
+    Public Sub LoginRefusesAWrongPasswordOrADisabledUserThenOpensTheMenu()
         Site.Open("default.aspx")
         Site.Post("btnReset", "Reset")
         Site.LogIn("sale0", "wrong")
+        Assert.Contains("ชื่อผู้ใช้หรือรหัสไม่ถูกต้อง", Site.Html)
+        Site.LogIn("off0", "pwoff0")
         Assert.Contains("ชื่อผู้ใช้หรือรหัสไม่ถูกต้อง", Site.Html)
         Site.LogIn("sale0", "pwsale0")
         Assert.Equal({"Welcome: E0 - Sale Zero"}, Site.Texts("lblSaleName"))

@@ -65,6 +65,8 @@ namespace Syrono.Web.Controllers
 
 
                     var userEmployee = userEmployeeQuery.FirstOrDefault();
+                    // A user without an employee link, or one that is disabled, gets the empty result.
+                    if (userEmployee == null || userEmployee.TUsrDisable == 1) return result;
 
                     var employeeQuery = from d in db.VS4TEmployee
                                 where d.TEmpCode.Equals(userEmployee.TUsETEmpCode)

@@ -124,6 +124,9 @@ namespace Syrono.Tests
             Assert.Equal("1.0000", Rows("SELECT TSODExchangeRate FROM VS4TSO WHERE TSODNo = 'SO-TSB-1'"));
             Assert.Equal("1|PDT002;2|PDT001;3|PDT002", Rows("SELECT TSOBLn, TSOBTPOSCode FROM VS4TSOMB WHERE TSOBTSODNo = 'SO-TSB-1' ORDER BY TSOBLn"));
             Assert.Equal("1|PDT002;2|PDT001;3|PDT002", Rows("SELECT TMDSTSOBLn, TMDSProductCode FROM VS4TSODelivery WHERE TMDSTSOBTSODNo = 'SO-TSB-1' ORDER BY TMDSTSOBLn"));
+
+            Assert.Equal("SO-TSB-1R", (string)Answer("SOB5/PostVS4TSOSKUC", SaleOrder("SO-TSB-1", "SO-TSB-1R", "PDT001")));
+            Assert.Equal("SO-TSB-1R|1|PDT001", Rows("SELECT TSODNo, TSOBLn, TSOBTPOSCode FROM VS4TSO JOIN VS4TSOMB ON TSOBTSODNo = TSODNo WHERE TSODNo LIKE 'SO-TSB-1%'"));
         }
 
         [Fact]

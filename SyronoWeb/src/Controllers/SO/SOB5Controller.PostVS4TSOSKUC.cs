@@ -94,7 +94,7 @@ namespace Syrono.Web.Controllers.SO
                         }
                         else
                         {
-                            tso.TSODNo = head.TSODNo;
+                            string newTSODNo = head.TSODNo;
                             tso.TSODTPrjCode = head.TSODTPrjCode;
                             tso.TSODTRCACode = head.TSODTRCACode;
                             tso.TSODDate = head.TSODDate;
@@ -129,10 +129,14 @@ namespace Syrono.Web.Controllers.SO
                             tso.TSODEditCode = HttpContext.Current.Items["UserID"].ToString();
                             tso.TSODEditDate = DateTime.Now;
                             // When the user changed the order number, the key itself is renamed
-                            // with raw SQL from the old id to the new number.
-                            if (tso.TSODNo != id)
+                            // with raw SQL from the old id to the new number, and the tracked order
+                            // is attached again under it.
+                            if (newTSODNo != id)
                             {
-                                db.Database.ExecuteSqlCommand("UPDATE VS4TSO SET TSODNo=@p0 WHERE TSODNo=@p1", tso.TSODNo, id);
+                                db.Database.ExecuteSqlCommand("UPDATE VS4TSO SET TSODNo=@p0 WHERE TSODNo=@p1", newTSODNo, id);
+                                db.Entry(tso).State = EntityState.Detached;
+                                tso.TSODNo = newTSODNo;
+                                db.Entry(tso).State = EntityState.Modified;
                             }
                         }
                         // Lines are renumbered 1, 2, 3… in the order received, whatever numbers

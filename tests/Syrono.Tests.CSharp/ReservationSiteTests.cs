@@ -115,6 +115,9 @@ namespace Syrono.Tests
             Assert.Equal(new[] { "B1:1", "B2:0", "B3:0" }, Seats(3));
             Assert.Equal(order, Query("SELECT TSOBTSODNo FROM VS4TSOMB WHERE TSOBCustom1='B3' AND TSOBTUntCode='RSPRG'").Single()[0]);
             Assert.Equal("2", Query("SELECT TSODCustom5 FROM VS4TSO WHERE TSODNo=@p0", order).Single()[0]);
+            Post("Reservation/InsertSeat", "mSONo", order, "mDate", "3/6/2031", "mPdt", "RSPRG", "mAP_Agency", "RSAG", "mSeat", "B1|RSVIP");
+            Post("Reservation/InsertSeat", "mSONo", order, "mDate", "3/6/2031", "mPdt", "RSPRG", "mAP_Agency", "RSAG", "mSeatCancel", "B1|RSVIP");
+            Assert.Equal(new[] { "B1:1", "B2:0", "B3:0", "B1:1" }, Seats(3));
         }
 
         [Fact]

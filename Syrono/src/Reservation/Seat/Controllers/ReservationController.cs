@@ -255,7 +255,7 @@ namespace Syrono.Reservation.Seat.Controllers
                 for (int i = 0; i < Arr2.Length; i++)
                 {
                     string[] ArrSeatCancel = Arr2[i].Split('|');
-                    var TSOMB = Db.VS4TSOMBs.Where(p => p.TSOBTSODNo.Equals(Seat.mSONo) && p.TSOBCustom1.Equals(ArrSeatCancel[0])).SingleOrDefault();
+                    var TSOMB = Db.VS4TSOMBs.Where(p => p.TSOBTSODNo.Equals(Seat.mSONo) && p.TSOBCustom1.Equals(ArrSeatCancel[0]) && p.TSOBStatus.Equals(0)).SingleOrDefault();
                     if (TSOMB != null)
                     {
                         TSOMB.TSOBStatus = 1;

@@ -31,22 +31,26 @@ namespace Syrono.RDL
                 for (int i = 0; i < Baht.Length; i++)
                 {
                     strCh = Baht.Substring(i, 1);
+                    // Digits are read in groups of six from the right, and each group but the
+                    // last ends with ล้าน (million): 21000000 reads ยี่สิบเอ็ดล้าน.
+                    int position = (Baht.Length - i - 1) % 6;
                     if (strCh != "0")
                     {
                         // A final 1 after other digits is read as "เอ็ด", so 21 gives ยี่สิบเอ็ด.
-                        if (i == Baht.Length - 1 && strCh == "1" && Baht.Length > 1)
+                        if (position == 0 && strCh == "1" && i > 0)
                             BahtText += "เอ็ด";
-                        else if (i == Baht.Length - 2 && strCh == "2")
+                        else if (position == 1 && strCh == "2")
                             BahtText += "ยี่";
-                        else if (i == Baht.Length - 2 && strCh == "1")
+                        else if (position == 1 && strCh == "1")
                             BahtText = BahtText ?? (BahtText = "");
                         else
                             BahtText += strNumber[Convert.ToInt32(strCh)];
-                        // The place word comes from the digit's distance from the right: 125 reads
-                        // หนึ่งร้อยยี่สิบห้า. Eight or more baht digits run past strPosition and
-                        // throw.
-                        BahtText += strPosition[Baht.Length - i - 1];
+                        // The place word comes from the digit's distance from the right of its
+                        // group: 125 reads หนึ่งร้อยยี่สิบห้า.
+                        BahtText += strPosition[position];
                     }
+                    if (position == 0 && i < Baht.Length - 1)
+                        BahtText += strPosition[6];
                 }
                 BahtText += "บาท";
                 // STANG

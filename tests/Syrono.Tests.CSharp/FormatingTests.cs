@@ -14,15 +14,10 @@ namespace Syrono.Tests
         [InlineData("0.21", "บาทยี่สิบเอ็ดสตางค์")]
         [InlineData("-21.50", "ลบยี่สิบเอ็ดบาทห้าสิบสตางค์")]
         [InlineData("1234567.89", "หนึ่งล้านสองแสนสามหมื่นสี่พันห้าร้อยหกสิบเจ็ดบาทแปดสิบเก้าสตางค์")]
+        [InlineData("210000000", "สองร้อยสิบล้านบาทถ้วน")]
         public void ThaiBahtTextReadsBahtAndStang(string amount, string expected)
         {
             Assert.Equal(expected, Formating.ThaiBahtText(decimal.Parse(amount, System.Globalization.CultureInfo.InvariantCulture)));
-        }
-
-        [Fact]
-        public void ThaiBahtTextThrowsFromEightBahtDigits()
-        {
-            Assert.Throws<IndexOutOfRangeException>(() => Formating.ThaiBahtText(12345678m));
         }
     }
 }

@@ -13,7 +13,7 @@ Public Class BillFooterObject2
         Dim iTextA As String
         Dim iTextA2 As String
         Dim iTextTotal As String
-        Dim iqty As Long
+        Dim iqty As Double
         Dim iamount As Double
 
         iTextTotal = Trim(iDiscountText)
@@ -38,8 +38,8 @@ Public Class BillFooterObject2
         End If
 
         iamount = std.StrVal(iTextTotal)
-        iqty = CLng(iQuantity)
-        ' Quantity is converted to a whole number, and zero counts as 1.
+        iqty = iQuantity
+        ' Zero quantity counts as 1.
         If iqty = 0 Then iqty = 1
 
         If iamount <> 0 Then
@@ -126,17 +126,17 @@ ContinueLoop1:
                 Case "AN", "DU"
                     If iTotalDisc > iTotalDiscWhole Then iTotalDisc = iTotalDiscWhole + 1
                 Case "A54"
-                    Dim iNetPrice As Double = iUnitPrice - iTotalDisc
+                    Dim iNetPrice As Double = iUnitPrice - iTotalDisc / iQtyInc
                     Dim iNetPrice2 As Double = std.Round(iNetPrice, 2)
                     Dim iNetPriceWhole As Double = Fix(iNetPrice)
 
-                    ' This rounds the net price, not the discount. For price 100 and discount
+                    ' This rounds the net unit price, not the discount. For price 100 and discount
                     ' 12.50, the net is 87.50, which is above 87.44, so the net becomes 88 and the
-                    ' discount 12.
+                    ' discount 12 for each unit.
                     If iNetPrice2 > iNetPriceWhole + 0.44 Then
-                        iTotalDisc = iUnitPrice - (iNetPriceWhole + 1)
+                        iTotalDisc = (iUnitPrice - (iNetPriceWhole + 1)) * iQtyInc
                     Else
-                        iTotalDisc = iUnitPrice - std.Round(iNetPrice2, 0)
+                        iTotalDisc = (iUnitPrice - std.Round(iNetPrice2, 0)) * iQtyInc
                     End If
             End Select
         End If

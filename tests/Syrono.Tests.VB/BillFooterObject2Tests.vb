@@ -18,5 +18,7 @@ Public Class BillFooterObject2Tests
         Assert.Equal(12.0, footer.GetValueDiscountTextList(100, "12.3+DN"))
         Assert.Equal(13.0, footer.GetValueDiscountTextList(100, "12.3+AN"))
         Assert.Equal(12.0, footer.GetValueDiscountTextList(100, "12.5+A54"))
+        Assert.Equal(15.0, footer.GetValueDiscountTextList(100, "10%", 1.5))
+        Assert.Equal(36.0, footer.GetValueDiscountTextList(100, "12.5%+A54", 3))
     End Sub
 End Class

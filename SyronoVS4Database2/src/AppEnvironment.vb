@@ -510,9 +510,10 @@ Public Class AppEnvironment
         Dim ConDB As New OleDbConnection
         ConDB.ConnectionString = DataObj.ConnectionString
         ' One connection serves every lookup below, through the TR forms of the readers, instead
-        ' of opening one per setting.
+        ' of opening one per setting. It is closed even when a lookup throws.
         ConDB.Open()
 
+        Try
         Dim Sw As Boolean
         Sw = mvarAdvancedInput
         mvarAdvancedInput = (GetSystemValue3TR("UseAdvancedInput", ConDB) <> 0)
@@ -610,8 +611,10 @@ Public Class AppEnvironment
         ' root.
         mvarHostConfigFileName = mvarLogPath & "\" & "HOSTCONFIG" & "-" & mvarHostName.ToUpper & ".txt"
 
-        TransactionManager.DeEnlist(ConDB)
-        ConDB.Close()
+        Finally
+            TransactionManager.DeEnlist(ConDB)
+            ConDB.Close()
+        End Try
         FirstRefreshDone = True
         Return 1
     End Function

@@ -28,7 +28,7 @@ Public Class Machine
                 Response.Cookies.Add(newCookie_page)
             End If
         End If
-        If Not IsNothing(Session("txtDate")) And Not IsNothing("txtPdt") Then
+        If Not IsNothing(Session("txtDate")) And Not IsNothing(Session("txtPdt")) Then
             ' Consumed once: the values are cleared, so a later plain request does not reload the
             ' same search.
             If Session("txtDate") <> "" And Session("txtPdt") <> "" Then
@@ -236,6 +236,7 @@ Public Class Machine
 
         objDa = New OleDbDataAdapter(SQLStr, objConn)
         objDa.Fill(objDs, "VS4VSO")
+        objConn.Close()
         GridPdt.DataSource = objDs.Tables("VS4TProduct").DefaultView
         GridPdt.DataBind()
         Dim bdate2 As DateTime

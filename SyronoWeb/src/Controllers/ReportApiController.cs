@@ -125,6 +125,7 @@ namespace Syrono.Web.Controllers
                 }
                 IList<string> dataSetNames = ReportHelper.GetDataSetNames();
                 DataTable table = new DataTable();
+                ((List<Syncfusion.Reports.EJ.ReportDataSource>)reportOption.SubReportModel.DataSources).Clear();
                 foreach (string data in reportOption.SubReportModel.DataSourceName)
                 {
                     var Dset = report.DataSets.Where((t) => t.Name == data);
@@ -135,7 +136,6 @@ namespace Syrono.Web.Controllers
 
                     table = GetDataTable(sql, connectionString, param, reportOption.ReportModel.Parameters);
 
-                    ((List<Syncfusion.Reports.EJ.ReportDataSource>)reportOption.SubReportModel.DataSources).Clear();
                     ((List<Syncfusion.Reports.EJ.ReportDataSource>)reportOption.SubReportModel.DataSources).Add(new Syncfusion.Reports.EJ.ReportDataSource()
                     {
                         Name = data,

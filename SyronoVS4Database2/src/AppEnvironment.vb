@@ -321,8 +321,11 @@ Public Class AppEnvironment
         Dim ConDB As New OleDbConnection
         ConDB.ConnectionString = ConnectionString
         ConDB.Open()
-        Result = GetSystemText3TR(SystemName, ConDB, DecryptPassword)
-        ConDB.Close()
+        Try
+            Result = GetSystemText3TR(SystemName, ConDB, DecryptPassword)
+        Finally
+            ConDB.Close()
+        End Try
         Return Result
     End Function
 
@@ -360,8 +363,11 @@ Public Class AppEnvironment
         Dim ConDB As New OleDbConnection
         ConDB.ConnectionString = ConnectionString
         ConDB.Open()
-        Result = GetSystemValue3TR(SystemName, ConDB)
-        ConDB.Close()
+        Try
+            Result = GetSystemValue3TR(SystemName, ConDB)
+        Finally
+            ConDB.Close()
+        End Try
         Return Result
     End Function
 

@@ -66,10 +66,11 @@ Public Class AppEnvironmentTests
         Assert.Equal("Custom1", app.Custom1)
 
         ' A setting with no value throws, and the connection is still given back: with a pool of
-        ' one, the next refresh opens again and throws the same.
+        ' one, the next read opens again and throws the same.
         SetSystem("DecimalBOM", Nothing, Nothing)
         env.ConnectionString &= ";Max Pool Size=1;Connect Timeout=3"
         Assert.Throws(Of InvalidCastException)(Function() app.Refresh(env))
+        Assert.Throws(Of InvalidCastException)(Function() app.GetSystemValue3("DecimalBOM", env.ConnectionString))
         Assert.Throws(Of InvalidCastException)(Function() app.Refresh(env))
         Execute("DELETE FROM VS4TSystem WHERE TSysName='DecimalBOM'")
     End Sub

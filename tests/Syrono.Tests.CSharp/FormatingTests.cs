@@ -1,4 +1,3 @@
-using System;
 using Syrono.RDL;
 using Xunit;
 
